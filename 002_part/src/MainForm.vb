@@ -1,0 +1,806 @@
+Imports Tweaks
+Imports System.Runtime.InteropServices
+Imports Interfaces
+Imports Localizator
+
+Partial Friend NotInheritable Class MainForm
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+    Implements Interfaces.ISaveable
+
+
+#Region "Fields"
+    Private Const MainDockPanelStateRegName As String = "MainDockPanelState"
+    Private Const MainDockPanelWidthRegName As String = "MainDockPanelWidth"
+    Private Const MainDockPanelHeightRegName As String = "MainDockPanelHeight"
+    Private Shared mAdmin As Boolean
+    Private ReadOnly mGroups As ToolRibbonPage()
+    Private mIShowed As ToolEntry
+    Private mSMRTS As SmartReaderSource
+    Private mSmartRefreshCounter As Integer
+    Private mPartitions As DiskPanelItem()
+    Private mUsage As SummaryItem
+    Private mVolume As SensorItem()
+    Private mPhisicalDisk As HealthItem
+    Private mMonitorControl As ReportItem
+    Private mNeedRefreshSMART As Boolean
+#End Region
+
+    Private Shared Property ConfirmExit As Boolean
+        Get
+            Return SettingsRegistry.GetValue(StringDecoder.Decode("", 1), True)
+        End Get
+        Set(ByVal value As Boolean)
+            SettingsRegistry.SetValue(StringDecoder.Decode("", 2), value)
+        End Set
+    End Property
+
+#Region "Ctors"
+    Public Sub New(ByVal groups As ToolRibbonPage())
+        MyBase.New()
+        InitializeComponent()
+        mGroups = groups
+        InitControl()
+        With Me
+            .HelpButton = False
+            .OpenFolderButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+            .DockController.LookAndFeel.SkinName = StringDecoder.Decode("", 7)
+            .RibbonControl1.ColorScheme = DevExpress.XtraBars.Ribbon.RibbonControlColorScheme.Green
+            .RibbonControl1.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Office2010
+            .RibbonControl1.AutoSaveLayoutToXmlPath = AppSettings.GetDataFolder() & StringDecoder.Decode("", 1)
+            .RibbonControl1.AutoSaveLayoutToXml = True
+            AddHandler .ActivateButton.ItemClick, AddressOf ShowActivation
+            .RefreshTimer.Interval = 500
+            AddHandler .RefreshTimer.Tick, AddressOf OnRefreshTimerTick
+            .RefreshTimer.Enabled = True
+        End With
+
+        LocalizeCaptions()
+
+        UpdateLicenseButtons()
+
+
+        Text = StringDecoder.Decode("", 7)
+        SettingsRegistry.SetValue(StringDecoder.Decode("", 0), True)
+    End Sub
+
+#End Region
+
+#Region " Filds "
+    Private _issaving As Boolean = True
+    Private _isamimating As Boolean = True
+    Private ReadOnly mRunnings As New List(Of IRunable)
+#End Region
+
+#Region "ISaveable implementation"
+    Public Sub Save() Implements Interfaces.ISaveable.Save
+        LogControl1.Save(AppSettings.GetLogFolder())
+    End Sub
+#End Region
+
+#Region "Methods"
+    Private Sub LocalizeCaptions()
+        ExitSubItem.Caption = SG.Tr(StringDecoder.Decode("", 2), 1068)
+        ExitButton.Caption = SG.Tr(StringDecoder.Decode("", 2), 1069)
+        ExitRestartExplorerButton.Caption = SG.Tr(StringDecoder.Decode("", 7), 1070)
+        ExitLogOffButton.Caption = SG.Tr(StringDecoder.Decode("", 4), 1071)
+        ExitRestartButton.Caption = SG.Tr(StringDecoder.Decode("", 1), 1072)
+        UndoButton.Caption = SG.Tr(StringDecoder.Decode("", 8), 1073)
+        RestorePointButton.Caption = SG.Tr(StringDecoder.Decode("", 4), 1074)
+        SettingsButton.Caption = SG.Tr(StringDecoder.Decode("", 6), 1075)
+        OpenFolderButton.Caption = SG.Tr(StringDecoder.Decode("", 7), 1076)
+        ActivateButton.Caption = SG.Tr(StringDecoder.Decode("", 1), 1077)
+        ActivateButton.Description = SG.Tr(StringDecoder.Decode("", 8), 1078)
+        LicenseStatusButton.Caption = SG.Tr(StringDecoder.Decode("", 7), 1079)
+        LogDockPanel.Text = SG.Tr(StringDecoder.Decode("", 2), 1047)
+    End Sub
+    'Проводим инициализацию контрола, подключаем события, добавляем страницы
+    Private Sub InitControl()
+        With Me
+            .RibbonController.LookAndFeel.SkinName = StringDecoder.Decode("", 7)
+            .LogControl1.AddOverviewUpdatedHandler(New System.EventHandler(AddressOf OnLogOverviewUpdated))
+            .LogControl1.Load(AppSettings.GetLogFolder())
+            MessageBus.Register(CType(.LogControl1, IPanelHost))
+
+            .LogDockPanel.HideImmediately()
+
+
+            .Text = String.Format(StringDecoder.Decode("", 5),
+                            StringDecoder.Decode("", 5), StringDecoder.Decode("", 7), StringDecoder.Decode("", 5))
+
+            LayoutStore.Load(AppSettings.GetDataFolder())
+
+            LicenseManager.AddStatusChangedHandler(New System.EventHandler(AddressOf OnLicenseStatusChanged))
+
+
+            'Обязательно очищаем все вкладки, если вдруг были какие-то в дизайнере формы
+            .RibbonControl1.Pages.Clear()
+
+
+            'Базовая регистрация вспомогательных объектов
+            For Each page As ToolRibbonPage In .mGroups
+                If page.Items.Count = 0 Then Continue For
+                Me.RibbonControl1.Pages.Add(page)
+                AddHandler page.ItemSelected, AddressOf OnItemSelected
+                .RibbonControl1.Items.AddRange(page.Items.ToArray())
+            Next
+
+            'Регистрируем документы
+            For Each docpages As ToolRibbonPage In .mGroups
+                For Each entry As ToolEntry In docpages.Entries
+                    For Each doc As ConfigItem In entry.Provider.GetItems()
+                        Dim runable = TryCast(doc, Interfaces.IRunable)
+                        If runable Is Nothing Then Continue For
+                        RegisterRunable(runable)
+                    Next
+                Next
+            Next
+
+            'Показываем первую вкладку
+            If .mGroups(0).Entries.Count > 0 Then
+                Dim page = .mGroups(0)
+                Dim gr = page.Entries(0)
+                page.RaiseItemSelected(gr)
+            End If
+
+            .ContentPanel.BackColor = AppSettings.PanelColor
+
+            AddHandler .Shown, AddressOf OnFormShown
+            AddHandler .FormClosed, AddressOf OnFormClosed
+
+            LoadSizeAndLocation()
+
+
+            .RibbonStatusBar1.AutoSize = False
+            .RibbonStatusBar1.Height = 50
+
+            LogService.Start()
+            RestoreDockPanelSize()
+            LogService.AddViewRequestedHandler(New System.EventHandler(AddressOf OnViewRequested))
+        End With
+    End Sub
+
+    Private Sub RegisterRunable(ByVal runable As IRunable)
+        AddHandler runable.Started,
+            Sub(sender As Object, e As System.EventArgs)
+                Try
+                    mRunnings.Add(runable)
+                    TaskbarNotifier.SetState(Me.Handle, NotifyMode.Busy)
+                Catch ex As Exception
+                    ErrorLog.Trace(ex)
+                End Try
+            End Sub
+        AddHandler runable.Stopped,
+            Sub(sender As Object, e As System.EventArgs)
+                Try
+                    If Me.Disposing OrElse Me.IsDisposed Then Return
+                    mRunnings.Remove(runable)
+                    If mRunnings.Count = 0 Then
+                        TaskbarNotifier.SetState(Me.Handle, NotifyMode.Normal)
+                    End If
+                Catch ex As Exception
+                    ErrorLog.Trace(ex)
+                End Try
+            End Sub
+    End Sub
+
+
+    Private Sub LoadStartupPanels()
+        mSMRTS = New SmartReaderSource()
+        Dim data = mSMRTS.GetSnapshot()
+        If Me.Disposing OrElse Me.IsDisposed Then Return
+        Me.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    mPartitions = New DiskPanelItem(data.GetDisks().Length - 1) {}
+                    For i = 0 To data.GetDisks().Length - 1
+                        Dim index = i
+                        Dim panel = New DiskPanelItem(data, index)
+                        mPartitions(i) = panel
+                        Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {panel}),
+                                                  StringDecoder.Decode("", 6),
+                                                  String.Format(SG.Tr(StringDecoder.Decode("", 4), 1036),
+                                                                If(data.GetDisks().Length > 1, String.Concat(StringDecoder.Decode("", 1), index, 1), "")),
+                                                  SG.Tr(StringDecoder.Decode("", 6), 1037),
+                                                  False)
+                        Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
+                        page.AddEntry(entry)
+                        RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
+                    Next
+                Catch ex As Exception
+                    ErrorLog.Warn(ex)
+                End Try
+            End Sub))
+        System.Threading.Thread.Sleep(50)
+
+        If Me.Disposing OrElse Me.IsDisposed Then Return
+        Me.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    mUsage = New SummaryItem(data)
+                    Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {mUsage}),
+                                              StringDecoder.Decode("", 7),
+                                              SG.Tr(StringDecoder.Decode("", 5), 1038),
+                                              SG.Tr(StringDecoder.Decode("", 6), 1039),
+                                              False)
+                    Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
+                    page.AddEntry(entry)
+                    RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
+                Catch ex As Exception
+                    ErrorLog.Warn(ex)
+                End Try
+            End Sub))
+        System.Threading.Thread.Sleep(50)
+
+        If Me.Disposing OrElse Me.IsDisposed Then Return
+        Me.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    If data.GetSensors().Length > 0 Then
+                        Dim items = New ConfigItem(data.GetSensors().Length - 1) {}
+                        mVolume = New SensorItem(data.GetSensors().Length - 1) {}
+                        For i = 0 To data.GetSensors().Length - 1
+                            Dim sensor = New SensorItem(data, i)
+                            mVolume(i) = sensor
+                            items(i) = sensor
+                        Next
+                        Dim entry = New ToolEntry(New IToolSource(items),
+                                                  StringDecoder.Decode("", 2),
+                                                  StringDecoder.Decode("", 5),
+                                                  SG.Tr(StringDecoder.Decode("", 7), 1040),
+                                                  False)
+                        Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
+                        page.AddEntry(entry)
+                        RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
+                    End If
+                Catch ex As Exception
+                    ErrorLog.Warn(ex)
+                End Try
+            End Sub))
+        System.Threading.Thread.Sleep(50)
+
+        If Me.Disposing OrElse Me.IsDisposed Then Return
+        Me.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    If data.GetDrives().Length > 0 Then
+                        For i = 0 To data.GetDrives().Length - 1
+                            mPhisicalDisk = New HealthItem(data, i)
+                            Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {mPhisicalDisk}),
+                                                      StringDecoder.Decode("", 4),
+                                                      String.Format(SG.Tr(StringDecoder.Decode("", 2), 1041),
+                                                                    If(data.GetDisks().Length > 1, String.Concat(StringDecoder.Decode("", 0), i, 1), "")),
+                                                      SG.Tr(StringDecoder.Decode("", 6), 1042),
+                                                      False)
+                            Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
+                            page.AddEntry(entry)
+                            RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
+                        Next
+                    End If
+                Catch ex As Exception
+                    ErrorLog.Warn(ex)
+                End Try
+            End Sub))
+        System.Threading.Thread.Sleep(50)
+
+
+        If Me.Disposing OrElse Me.IsDisposed Then Return
+        Me.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    mMonitorControl = New ReportItem(data)
+                    Dim entry = New ToolEntry(CType(mMonitorControl, IToolSource),
+                                              StringDecoder.Decode("", 8),
+                                              SG.Tr(StringDecoder.Decode("", 7), 1043),
+                                              SG.Tr(StringDecoder.Decode("", 2), 1044),
+                                              False)
+                    Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
+                    page.AddEntry(entry)
+                    RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
+                Catch ex As Exception
+                    ErrorLog.Warn(ex)
+                End Try
+            End Sub))
+        If Me.Disposing OrElse Me.IsDisposed Then Return
+        mNeedRefreshSMART = True
+
+    End Sub
+
+    Private Sub LoadSmartDisks()
+        Dim reader = New HDDObserver.Implementation.SmartReader()
+        reader.Init()
+        Try
+            Dim number = 1
+            For i = 0 To reader.HddCount - 1
+                Dim index = i
+                reader.Refresh(i)
+                If reader.IsSmartCorrect Then
+                    Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {New DiskItem(reader, index)}),
+                                              StringDecoder.Decode("", 7),
+                                              String.Format(SG.Tr(StringDecoder.Decode("", 5), 1045), number),
+                                              SG.Tr(StringDecoder.Decode("", 4), 1046),
+                                              True)
+                    number += 1
+                    Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
+                    page.AddEntry(entry)
+                    RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
+                End If
+            Next
+        Catch ex As Exception
+            ErrorLog.Warn(ex)
+        End Try
+    End Sub
+
+    Private Sub ApplySMARTData()
+        Try
+            If Not mNeedRefreshSMART Then Return
+            Dim disks = Me.mSMRTS.GetSnapshot()
+            For Each v In mPartitions
+                v.Update(disks)
+            Next
+
+            mUsage.Update(disks)
+            mPhisicalDisk.Update(disks.GetDrives())
+            mMonitorControl.Update(disks)
+        Catch ex As Exception
+            RefreshTimer.Enabled = False
+            ErrorLog.Report(ex)
+        End Try
+    End Sub
+    Private Sub OnLogOverviewUpdated(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim status = LogControl1.GetStatus()
+        Select Case status
+            Case 0
+                LogDockPanel.Text = SG.Tr(StringDecoder.Decode("", 3), 1047)
+            Case 1
+                LogDockPanel.Text = SG.Tr(StringDecoder.Decode("", 6), 1048)
+            Case Else
+                LogDockPanel.Text = String.Format(SG.Tr(StringDecoder.Decode("", 4), 1049), status)
+        End Select
+
+
+    End Sub
+    Private Sub OnViewRequested(ByVal sender As Object, ByVal e As EventArgs)
+
+
+        Dim gr As Type = DirectCast(sender, Type)
+        Dim runable As Interfaces.IRunable
+        For Each pg As ToolRibbonPage In mGroups
+            For Each dc As ToolEntry In pg.Entries
+                If dc.ViewType Is gr Then
+                    If ShowEntry(dc) Then
+                        Application.DoEvents()
+                        runable = TryCast(dc.Provider.GetItems()(0), Interfaces.IRunable)
+                        If runable IsNot Nothing AndAlso DirectCast(dc.Provider, Control).Enabled Then
+                            runable.StartRun()
+                        End If
+                        RibbonControl1.SelectedPage = pg
+                    End If
+                    Return
+                End If
+            Next
+        Next
+
+
+
+    End Sub
+
+    'Восстанавливаем последний размер и полжение панели
+    Private Sub RestoreDockPanelSize()
+        Try
+            Dim sw = SettingsRegistry.GetValue(StringDecoder.Decode("", 6), 930)
+            Dim sh = SettingsRegistry.GetValue(StringDecoder.Decode("", 6), 170)
+            LogDockPanel.Size = New Size(sw, sh)
+        Catch ex As Exception
+            ErrorLog.Warn(ex)
+        End Try
+    End Sub
+
+    Private Sub OnLicenseStatusChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        UpdateLicenseButtons()
+    End Sub
+
+    Private Sub UpdateLicenseButtons()
+        If AppSettings.IsLimitedEdition Then
+            ActivateButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
+            LicenseStatusButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
+
+            LicenseStatusButton.Caption = SG.Tr(StringDecoder.Decode("", 0), 1050)
+            ActivateButton.Caption = SG.Tr(StringDecoder.Decode("", 4), 1051)
+            Return
+        ElseIf LicenseManager.IsActivated() Then
+            ActivateButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+            LicenseStatusButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+            Return
+        Else
+            ActivateButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
+            LicenseStatusButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
+            Return
+        End If
+    End Sub
+    Private Sub OnFormShown(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Try
+            LicenseManager.Refresh(True)
+            If LicenseManager.IsExpired() AndAlso Not AskForActivation() Then
+                Application.Exit()
+                Return
+            End If
+
+            If Not Me.LogControl1.IsHandleCreated Then
+                Me.LogControl1.EnsureHandle()
+            End If
+
+            mAdmin = SettingsRegistry.GetValue(StringDecoder.Decode("", 4), False)
+            If Not mAdmin Then
+                Messages.ShowNotice(SG.Tr(StringDecoder.Decode("", 2), 1052))
+                ShowWelcome()
+                SettingsRegistry.SetValue(StringDecoder.Decode("", 1), True)
+            End If
+
+
+            System.Threading.ThreadPool.QueueUserWorkItem(AddressOf LoadSmartInfo)
+
+            Using g = Me.CreateGraphics()
+                Dim dpi = g.DpiX
+                If dpi > 96 Then
+
+
+                    If Not SettingsRegistry.GetValue(StringDecoder.Decode("", 7), False) Then
+
+                        If Messages.AskYesNo(String.Format(SG.Tr(StringDecoder.Decode("", 7), 2580), StringDecoder.Decode("", 8))) = DialogResult.Yes Then
+                            Dim info = New ProcessStartInfo(StringDecoder.Decode("", 7), StringDecoder.Decode("", 5))
+                            info.UseShellExecute = True
+
+                            Process.Start(info)
+                        End If
+
+                        SettingsRegistry.SetValue(StringDecoder.Decode("", 1), True)
+
+                    End If
+                End If
+            End Using
+
+
+
+            If Environment.MachineName.ToLower = StringDecoder.Decode("", 4) Then
+                MessageBus.Publish(New Notification("Activated",
+                                                    NotificationLevel.Information,
+                                                    StringDecoder.Decode("", 5),
+                                                    String.Format(StringDecoder.Decode("", 3), (Now - Startup.StartTime).TotalMilliseconds)))
+            End If
+
+            Me.Activate()
+            Return
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+        End Try
+    End Sub
+
+
+    'Выполняем все длительные действия с SMART в пуле потоков
+    Private Sub LoadSmartInfo()
+        Try
+            LoadStartupPanels()
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+        End Try
+
+        Try
+            LoadSmartDisks()
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+        End Try
+    End Sub
+
+    Private Shared Sub ShowWelcome()
+
+
+        Try
+
+            Dim s As String =
+                SG.Tr(StringDecoder.Decode("", 5), 1053)
+
+            AppState.RunWithMessage(Nothing, s, AddressOf LaunchWelcome)
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+        End Try
+    End Sub
+
+    Private Shared Function AskForActivation() As Boolean
+        If Not LicenseManager.IsActivated() AndAlso LicenseManager.TrialDaysLeft() <= 0 AndAlso
+           Messages.AskYesNo(SG.Tr(StringDecoder.Decode("", 6), 1056)) = System.Windows.Forms.DialogResult.Yes AndAlso
+           ActivationForm.ShowActivation() = DialogResult.OK Then
+            Return True
+        End If
+        Return False
+    End Function
+
+
+    Private Sub OnFormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+        Microsoft.Win32.Registry.ClassesRoot.Close()
+        Microsoft.Win32.Registry.CurrentUser.Close()
+        Microsoft.Win32.Registry.LocalMachine.Close()
+        Microsoft.Win32.Registry.Users.Close()
+        Microsoft.Win32.Registry.CurrentConfig.Close()
+
+        'Сохраняем 
+        Me.LogControl1.Save(AppSettings.GetLogFolder())
+        Scaners.Base.UnselectedItems.GetDefault(AppSettings.GetDataFolder()).Save()
+        LayoutStore.Save(AppSettings.GetDataFolder())
+    End Sub
+
+    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As ItemSelectedEventArgs)
+        Try
+            If e.Entry.Provider.RequiresConfirmation() Then
+                If Not e.Entry.IsHighlighted OrElse Not AppSettings.IsLimitedEdition Then
+                    AppState.RunWithMessage(Me, SG.Tr(StringDecoder.Decode("", 4), 1057), Sub() ShowEntry(e.Entry))
+                    Return
+                End If
+            End If
+            ShowEntry(e.Entry)
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+        End Try
+    End Sub
+
+    Private Function ShowEntry(ByVal entry As ToolEntry) As Boolean
+        Try
+            If entry.IsHighlighted AndAlso AppSettings.IsLimitedEdition Then
+                Dim about As New AboutForm(entry.Caption)
+                about.ShowDialog()
+                UpdateButtonStates()
+                Return False
+            ElseIf Me.mIShowed Is entry Then
+                Return True
+            End If
+
+            Me.mIShowed = entry
+            entry.Provider.SetTitle(entry.Caption & entry.Description)
+            UpdateButtonStates()
+            System.Windows.Forms.Application.DoEvents()
+            ContentPanel.Controls.Clear()
+            DirectCast(entry.Provider, Control).Size = ContentPanel.ClientSize
+            DirectCast(entry.Provider, Control).Location = New Point(0, 0)
+            DirectCast(entry.Provider, Control).Dock = DockStyle.Fill
+            ContentPanel.Controls.Add(DirectCast(entry.Provider, Control))
+            System.Windows.Forms.Application.DoEvents()
+            entry.Provider.Initialize()
+            entry.Provider.ShowContent()
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+            Return False
+        End Try
+
+        Return True
+    End Function
+    Private Sub UpdateButtonStates()
+        For i = 0 To RibbonControl1.Items.Count - 1
+            Dim button = TryCast(RibbonControl1.Items.Item(i), DevExpress.XtraBars.BarButtonItem)
+            If button IsNot Nothing Then button.Down = (button.Tag Is Me.mIShowed)
+        Next
+    End Sub
+    Private Sub OnFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+
+        LogService.Stop()
+
+        If ConfirmExit Then
+
+
+            Dim actives = mRunnings.ToArray
+
+
+            If actives.Length > 0 Then
+                Dim warnings = String.Concat(actives(0).RunableName, StringDecoder.Decode("", 1))
+                If actives.Length > 1 Then
+                    Dim attachment = String.Join(StringDecoder.Decode("", 0), (From act In actives
+                                                                              Take actives.Length - 1
+                                                                              Select act.RunableName))
+
+                    attachment = String.Concat(attachment, StringDecoder.Decode("", 5), actives(actives.Length - 1).RunableName)
+
+                    warnings = String.Concat(attachment, StringDecoder.Decode("", 2))
+                End If
+
+                If Messages.AskYesNo(warnings) <> System.Windows.Forms.DialogResult.Yes Then
+                    e.Cancel = True
+                    Return
+                End If
+            End If
+
+
+            If ChangeJournal.HasChanges() Then
+                Dim result = Messages.Ask(SG.Tr(StringDecoder.Decode("", 3), 1059), MessageBoxButtons.YesNoCancel)
+                If result = DialogResult.Cancel Then
+                    e.Cancel = True
+                    Return
+                End If
+                If result = DialogResult.No Then
+                    ChangeJournal.RollBack()
+                    ChangeJournal.Clear()
+                End If
+            End If
+
+
+            Dim noPotion = Not mAdmin
+            If Not noPotion AndAlso Not LicenseManager.IsActivated() AndAlso Not AppSettings.IsLimitedEdition Then
+                Dim notifiy = String.Format(SG.Tr(StringDecoder.Decode("", 5), 1058),
+                                            LicenseManager.TrialDaysLeft())
+
+                Dim trial = New TrialDialog(notifiy)
+                trial.ShowDialog()
+            End If
+        End If
+        _issaving = False
+        SaveSizeAndLocation()
+
+        SHChangeNotify(&H8000000UI, 0UI, IntPtr.Zero, IntPtr.Zero)
+    End Sub
+    Private Sub SaveSizeAndLocation()
+        If Me.WindowState = FormWindowState.Normal Then
+            SettingsRegistry.SetValue(StringDecoder.Decode("", 3), Me.Location.X)
+            SettingsRegistry.SetValue(StringDecoder.Decode("", 1), Me.Location.Y)
+            SettingsRegistry.SetValue(StringDecoder.Decode("", 3), Me.Width)
+            SettingsRegistry.SetValue(StringDecoder.Decode("", 2), Me.Height)
+        End If
+
+        If Me.WindowState <> FormWindowState.Minimized Then
+            SettingsRegistry.SetValue(StringDecoder.Decode("", 5), Me.WindowState)
+        End If
+
+        SettingsRegistry.SetValue(StringDecoder.Decode("", 7), LogDockPanel.Visibility)
+        SettingsRegistry.SetValue(StringDecoder.Decode("", 4), LogDockPanel.Size.Width)
+        SettingsRegistry.SetValue(StringDecoder.Decode("", 3), LogDockPanel.Size.Height)
+        SettingsRegistry.Flush()
+    End Sub
+
+    Private Sub LoadSizeAndLocation()
+        Try
+            Me.WindowState = SettingsRegistry.GetValue(StringDecoder.Decode("", 7), FormWindowState.Normal)
+            If Me.WindowState = FormWindowState.Normal Then
+                Me.Width = SettingsRegistry.GetValue(StringDecoder.Decode("", 3), 938)
+                Me.Height = SettingsRegistry.GetValue(StringDecoder.Decode("", 8), 663)
+                Me.Location = New Point(SettingsRegistry.GetValue(StringDecoder.Decode("", 8), 50),
+                                        SettingsRegistry.GetValue(StringDecoder.Decode("", 2), 50))
+            End If
+        Catch ex As Exception
+            ErrorLog.Warn(ex)
+        End Try
+    End Sub
+
+    Private Sub OnSettingsClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        Dim settings As New SettingsForm()
+        settings.ShowDialog()
+    End Sub
+    Private Sub OnRestorePointClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        If Messages.AskYesNo(SG.Tr(StringDecoder.Decode("", 5), 1061)) = System.Windows.Forms.DialogResult.Yes Then
+            Dim s = StringDecoder.Decode("", 8)
+
+            AppState.RunWithMessage(Nothing, s, AddressOf LaunchRestore)
+            Messages.ShowInfo(SG.Tr(StringDecoder.Decode("", 1), 1062))
+        End If
+    End Sub
+    Private Sub OnUndoClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        If Messages.AskYesNo(SG.Tr(StringDecoder.Decode("", 0), 1063)) = System.Windows.Forms.DialogResult.Yes Then
+            ChangeJournal.RollBack()
+        End If
+    End Sub
+
+    Private Sub OnExitClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        ConfirmExit = False
+
+        Me.Close()
+    End Sub
+    Private Sub OnExitRestartExplorerClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        ConfirmExit = False
+        ExitService.SetMode(ExitMode.RestartExplorer)
+
+        Me.Close()
+    End Sub
+    Private Sub OnExitLogOffClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        ConfirmExit = False
+        ExitService.SetMode(ExitMode.LogOff)
+        Me.Close()
+    End Sub
+    Private Sub OnExitRestartClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        ConfirmExit = False
+        ExitService.SetMode(ExitMode.Restart)
+        Me.Close()
+    End Sub
+
+    Private Shared Sub ShowActivation()
+        If AppSettings.IsLimitedEdition Then
+            ContactSupport()
+            Return
+        End If
+        ActivationForm.ShowActivation()
+    End Sub
+
+    Private Shared Sub ContactSupport()
+        Try
+            Process.Start("mailto:support@contact.example")
+        Catch
+            Try
+                Process.Start("explorer.exe", "https://www.contact.example/index.php?mo=contacts&ac=index")
+            Catch
+                Messages.ShowInfo(String.Format(SG.Tr(StringDecoder.Decode("", 4), 1064),
+                                                "https://www.contact.example/index.php?mo=contacts&ac=index"))
+            End Try
+        End Try
+    End Sub
+
+    Private Sub OnRefreshTimerTick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ApplySMARTData()
+        mSmartRefreshCounter += 1
+
+        If Not AppSettings.IsLimitedEdition AndAlso LicenseManager.IsActivated() Then
+            LicenseStatusButton.Glyph = Nothing
+            LicenseStatusButton.Caption = Nothing
+            Return
+        End If
+
+        If mSmartRefreshCounter <= 11 Then
+            If _isamimating Then
+                LicenseStatusButton.Caption = Nothing
+                LicenseStatusButton.Glyph = Images.GetImage("Pics/Guaranty.png")
+            Else
+                LicenseStatusButton.Glyph = Images.GetImage("Pics/Warning.png")
+                LicenseStatusButton.Caption = If(AppSettings.IsLimitedEdition, SG.Tr(StringDecoder.Decode("", 8), 1065),
+                                String.Format(SG.Tr(StringDecoder.Decode("", 2), 1066), LicenseManager.TrialDaysLeft()))
+            End If
+            _isamimating = Not _isamimating
+        End If
+    End Sub
+    Private Sub OnLicenseStatusClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        ShowActivation()
+    End Sub
+    Private Sub OnPanelMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    End Sub
+
+    Private Sub OnHelpButtonClicked(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Try
+            Dim startup_directory = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
+            Dim attributs As String = String.Format(StringDecoder.Decode("", 6), startup_directory)
+            Process.Start("hh.exe", attributs)
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+        End Try
+    End Sub
+    Private Sub OnOpenFolderClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        Try
+            Dim StartupDirectory As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
+
+            Dim parameters As String = String.Format(StringDecoder.Decode("", 3), StartupDirectory)
+            Process.Start("Explorer.exe", parameters)
+        Catch ex As Exception
+            ErrorLog.Report(ex)
+        End Try
+    End Sub
+
+    Private Sub OnStatusItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+    End Sub
+#End Region
+
+#Region "Shell"
+    <DllImport("shell32.dll", EntryPoint:="SHChangeNotify", CharSet:=CharSet.Auto)>
+    Private Shared Sub SHChangeNotify(ByVal eventId As UInteger,
+                                      ByVal flags As UInteger,
+                                      ByVal item1 As IntPtr,
+                                      ByVal item2 As IntPtr)
+    End Sub
+#End Region
+
+#Region "Link processing"
+    Private Shared Sub LaunchWelcome()
+        Application.DoEvents()
+        Dim f = New Launcher(String.Format(StringDecoder.Decode("", 1), StringDecoder.Decode("", 5), StringDecoder.Decode("", 2)))
+        f.Launch()
+    End Sub
+
+    Private Shared Sub LaunchRestore()
+        Dim f = New Launcher(String.Format(StringDecoder.Decode("", 1), StringDecoder.Decode("", 5), StringDecoder.Decode("", 5)))
+        f.Launch()
+    End Sub
+#End Region
+
+End Class

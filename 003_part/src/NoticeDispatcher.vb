@@ -1,0 +1,92 @@
+''' <summary>
+''' Static handler for passing notices to listeners
+''' </summary>
+Public Class NoticeDispatcher
+    ''' <summary>
+    ''' Registered listeners
+    ''' </summary>
+    Private Shared ReadOnly _actions As List(Of INoticeListener)
+
+    Shared Sub New()
+        _actions = New List(Of INoticeListener)()
+    End Sub
+
+    ''' <summary>
+    ''' Dispatches notice to listeners
+    ''' </summary>
+    ''' <param name="action">Notice</param>
+    Public Shared Sub Notify(ByVal action As Notice)
+        Try
+            For Each act As INoticeListener In _actions
+                act.a(action)
+            Next
+        Catch ex As Exception
+            ErrorLogger.LogToEventLog(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Dispatches text message to listeners
+    ''' </summary>
+    ''' <param name="text">Message</param>
+    Public Shared Sub NotifyMessage(ByVal text As String)
+        Try
+            For Each act As INoticeListener In _actions
+                act.a(text)
+            Next
+        Catch ex As Exception
+            ErrorLogger.LogToEventLog(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Notifies all listeners
+    ''' </summary>
+    Public Shared Sub NotifyAll()
+        Try
+            For Each act As INoticeListener In _actions
+                act.a()
+            Next
+        Catch ex As Exception
+            ErrorLogger.LogToEventLog(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds listener
+    ''' </summary>
+    ''' <param name="listener">Listener to add</param>
+    Public Shared Sub AddListener(ByVal listener As INoticeListener)
+        Try
+            _actions.Add(listener)
+        Catch ex As Exception
+            ErrorLogger.LogToEventLog(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Removes listener
+    ''' </summary>
+    ''' <param name="listener">Listener to remove</param>
+    Public Shared Sub RemoveListener(ByVal listener As INoticeListener)
+        Try
+            _actions.Remove(listener)
+        Catch ex As Exception
+            ErrorLogger.LogToEventLog(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Passes message dismissal to listeners
+    ''' </summary>
+    ''' <param name="text">Message</param>
+    Public Shared Sub DismissMessage(ByVal text As String)
+        Try
+            For Each act As INoticeListener In _actions
+                act.b(text)
+            Next
+        Catch ex As Exception
+            ErrorLogger.LogToEventLog(ex)
+        End Try
+    End Sub
+End Class

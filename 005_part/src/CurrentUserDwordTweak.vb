@@ -1,0 +1,27 @@
+Public Class CurrentUserDwordTweak
+    Implements Interfaces.IBooleanTweaker
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+        Get
+            Return Localizator.SG.Tr(StringLookup.a("", 4), 2288)
+        End Get
+    End Property
+    Public ReadOnly Property Description() As String Implements Interfaces.IBooleanTweaker.Description
+        Get
+            Return Localizator.SG.Tr(StringLookup.a("", 3), 2289)
+        End Get
+    End Property
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+        Get
+            Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, _
+                                    StringLookup.a("", 1), StringLookup.a("", 2), 0, True)
+        End Get
+        Set(value As Boolean)
+            If value Then
+                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), _
+                                 StringLookup.a("", 7), 1, Microsoft.Win32.RegistryValueKind.DWord)
+            Else
+                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 6), StringLookup.a("", 8), 0, Microsoft.Win32.RegistryValueKind.DWord)
+            End If
+        End Set
+    End Property
+End Class

@@ -1,0 +1,29 @@
+Public Class CurrentUserPolicyTweak
+    Implements Interfaces.IBooleanTweaker
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+        Get
+            Return Localizator.SG.Tr(StringLookup.a("", 5), 2292)
+        End Get
+    End Property
+    Public ReadOnly Property Description() As String Implements Interfaces.IBooleanTweaker.Description
+        Get
+            Return Localizator.SG.Tr(StringLookup.a("", 6), 2293)
+        End Get
+    End Property
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+        Get
+            Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, _
+                                    StringLookup.a("", 3), StringLookup.a("", 3), _
+                                    0, True)
+        End Get
+        Set(ByVal value As Boolean)
+            If value Then
+                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 6), StringLookup.a("", 2), _
+                                  1, Microsoft.Win32.RegistryValueKind.DWord)
+            Else
+                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 1), _
+                                 0, Microsoft.Win32.RegistryValueKind.DWord)
+            End If
+        End Set
+    End Property
+End Class

@@ -1,0 +1,26 @@
+Public Class LocalMachineDwordTweak
+    Implements Interfaces.IBooleanTweaker
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+        Get
+            Return Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 5), 2296), 2296)
+        End Get
+    End Property
+    Public ReadOnly Property Description() As String Implements Interfaces.IBooleanTweaker.Description
+        Get
+            Return Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 1), 2296), 2296)
+        End Get
+    End Property
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+        Get
+            Return RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 7), _
+                                    0, True)
+        End Get
+        Set(ByVal value As Boolean)
+            If value Then
+                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 8), 1, Microsoft.Win32.RegistryValueKind.DWord)
+            Else
+                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 7), 0, Microsoft.Win32.RegistryValueKind.DWord)
+            End If
+        End Set
+    End Property
+End Class

@@ -1,0 +1,26 @@
+Public Class MachineLevelToggle
+    Implements Interfaces.IBooleanTweaker
+    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Title
+        Get
+            Return Localizator.SG.Tr("", 2331, New Object() {})
+        End Get
+    End Property
+    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Info
+        Get
+            Return Localizator.SG.Tr("", 2332, New Object() {})
+        End Get
+    End Property
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
+        Get
+            Dim level As Integer = Convert.ToInt32(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, "SOFTWARE\Policies\Microsoft\Windows\Explorer", "DesktopFloatLayout", 0))
+            Return (level = 4) OrElse ((level = 2) AndAlso False)
+        End Get
+        Set(ByVal Value As Boolean)
+            If Value Then
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "SOFTWARE\Policies\Microsoft\Windows\Explorer", "DesktopFloatLayout", 4, Microsoft.Win32.RegistryValueKind.DWord)
+            Else
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "SOFTWARE\Policies\Microsoft\Windows\Explorer", "DesktopFloatLayout", 2, Microsoft.Win32.RegistryValueKind.DWord)
+            End If
+        End Set
+    End Property
+End Class

@@ -1,0 +1,36 @@
+Public Class MachineTimeoutSetting
+    Implements Interfaces.IIntervalSelecter
+    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Title
+        Get
+            Return Localizator.SG.Tr("", 2336, New Object() {})
+        End Get
+    End Property
+    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Info
+        Get
+            Return Localizator.SG.Tr("", 2337, New Object() {})
+        End Get
+    End Property
+    Public Property Value() As Integer Implements Interfaces.IIntervalSelecter.Value
+        Get
+            Return Convert.ToInt32(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, "SYSTEM\CurrentControlSet\Control", "WaitToKillAppTimeout", 20000))
+        End Get
+        Set(ByVal Value As Integer)
+            RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "SYSTEM\CurrentControlSet\Control", "WaitToKillAppTimeout", Value, Microsoft.Win32.RegistryValueKind.String)
+        End Set
+    End Property
+    Public ReadOnly Property MaximumValue() As Integer Implements Interfaces.IIntervalSelecter.Maximum
+        Get
+            Return 20000
+        End Get
+    End Property
+    Public ReadOnly Property MinimumValue() As Integer Implements Interfaces.IIntervalSelecter.Minimum
+        Get
+            Return 2000
+        End Get
+    End Property
+    Public ReadOnly Property StepSize() As Integer Implements Interfaces.IIntervalSelecter.SmallStep
+        Get
+            Return 2000
+        End Get
+    End Property
+End Class

@@ -1,0 +1,93 @@
+Public Class ActionRowControl
+    Inherits UserControl
+
+    Public Event PrimaryAction As EventHandler
+    Public Event SecondaryAction As EventHandler
+
+    Private _groupControlTag As RowInfo
+
+    Public Sub New(header As RowInfo)
+        InitializeComponent()
+        SetText()
+
+        Me.Caption = header
+        OnResize(EventArgs.Empty)
+    End Sub
+
+    Private Sub SetText()
+        btnState.ToolTip = Localizator.SG.Tr("Click here to start a certain component", 1011, New Object() {})
+        btnActionButton.Text = Localizator.SG.Tr("Reboot", 1851, New Object() {})
+        grCaption.Text = Localizator.SG.Tr("A firewall component", 1852, New Object() {})
+    End Sub
+
+    Public Property Caption As RowInfo
+        Get
+            Return _groupControlTag
+        End Get
+        Set(value As RowInfo)
+            _groupControlTag = value
+            Me.grCaption.Text = _groupControlTag.Caption
+            Me.lbl_Description.Text = _groupControlTag.Description
+            Me.btnState.Visible = _groupControlTag.IsTogglable
+            If Not _groupControlTag.IsTogglable Then
+                Me.btnActionButton.Location = Me.btnState.Location
+            End If
+            Me.btnActionButton.Text = _groupControlTag.ActionButtonCaption
+            If _groupControlTag.PerformActionButtonAction Is Nothing AndAlso _groupControlTag.PerformActionButtonActionWithArgs Is Nothing Then
+                Me.btnActionButton.Visible = False
+                Me.btnState.Visible = True
+            End If
+            Me.grCaption.AppearanceCaption.ForeColor = GetPropertyColor()
+        End Set
+    End Property
+
+    Private Function GetPropertyColor() As Color
+        Select Case _groupControlTag.ComponentType
+            Case RowSeverity.Neutral
+                Return Color.LightBlue
+            Case RowSeverity.Inactive
+                Return Color.Navy
+            Case RowSeverity.ProtectOnly
+                Return Color.Navy
+            Case RowSeverity.ProtectWithHIPS
+                Return Color.Maroon
+            Case RowSeverity.Active
+                Return Color.Red
+            Case Else
+                Return BackColor
+        End Select
+    End Function
+
+
+    Private Sub CurrentState_Click(sender As Object, e As EventArgs)
+        RaiseEvent PrimaryAction(Me, EventArgs.Empty)
+    End Sub
+
+
+    Private Sub btnActionButton_Click(sender As Object, e As EventArgs)
+        If _groupControlTag Is Nothing Then
+            Return
+        End If
+
+        If _groupControlTag.IsRebootRequired Then
+            RaiseEvent SecondaryAction(Me, EventArgs.Empty)
+        End If
+
+        If _groupControlTag.PerformActionButtonAction IsNot Nothing Then
+            _groupControlTag.PerformActionButtonAction.Invoke()
+        Else
+            _groupControlTag.PerformActionButtonActionWithArgs.Invoke(_groupControlTag.PerformActionButtonActionArgs)
+        End If
+    End Sub
+
+    Private Sub ActionRowControl_Click(sender As Object, e As EventArgs)
+        IsClickSuppressed = False
+    End Sub
+
+    Private Sub grCaption_MouseMove(sender As Object, e As MouseEventArgs)
+        IsClickSuppressed = False
+    End Sub
+
+    Public Shared IsClickSuppressed As Boolean = True
+
+End Class
