@@ -5,7 +5,7 @@ using System.Security.Cryptography;
 public class ProductInfo
 {
 	public static readonly DateTime BuildDate = new DateTime(2014, 5, 21, 12, 16, 4);
-	public static readonly Guid ProductId = new Guid(StringDecoder.DecodeString("", 8));
+	public static Guid ProductId { get { Guid id; Guid.TryParse(StringDecoder.DecodeString("", 8), out id); return id; } }
 	public static readonly bool EnableTelemetry = false;
 	public static readonly bool AllowOfflineActivation = true;
 	public static readonly bool IsDemoMode = false;
@@ -23,7 +23,7 @@ public class ProductInfo
 	public static readonly Color DisabledTextColor = System.Drawing.SystemColors.ControlText;
 
 	public const string Version = "2.2.2";
-	public static readonly int VersionNumber = Int32.Parse("2.2.2".Replace(StringDecoder.DecodeString("", 0), ""));
+	public static int VersionNumber { get { return Int32.Parse("2.2.2".Replace(StringDecoder.DecodeString("", 0), "")); } }
 	public const int RevisionNumber = 15;
 	public const string Edition = "Pro";
 	public const string TargetSuite = "Office 2010 Silver";

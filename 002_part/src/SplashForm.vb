@@ -17,7 +17,7 @@ Public NotInheritable Class SplashForm
                                             workItem.Invoke()
                                         Catch exception As Exception
                                             Invoke(New MethodInvoker(AddressOf Close))
-                                            parentForm.Invoke(New MethodInvoker(Sub() ErrorLog.a(StringDecoder.Decode("È°­ÍE°f·üÅÔÎªæ   ", 7), exception)))
+                                            parentForm.Invoke(New MethodInvoker(Sub() ErrorLogger.ShowErrorDialog(StringDecoder.Decode("È°­ÍE°f·üÅÔÎªæ   ", 7), exception)))
                                         End Try
                                     End Sub
         AddHandler Shown, Sub(ByVal sender As Object, ByVal args As EventArgs)

@@ -13,6 +13,11 @@ Friend Class StringDecoder
             mask += 1
             chars(index) = ChrW(((high << 8) Or low) And &HFFFF)
         Next
-        Return String.Intern(New String(chars))
+        ' The stored values here are damaged: what does not form valid text (a lone surrogate) becomes U+FFFD, which every window system takes
+        Return String.Intern(System.Text.Encoding.UTF8.GetString(System.Text.Encoding.UTF8.GetBytes(New String(chars))))
+    End Function
+
+    Friend Shared Function a(ByVal value As String, ByVal key As Integer) As String
+        Return Decode(value, key)
     End Function
 End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' A worker thread that WorkerRegistry can cancel and wait for
+''' </summary>
+Public Interface Worker
+    Sub Cancel()
+    Function Waiter() As System.Threading.Thread
+End Interface

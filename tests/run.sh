@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Builds the solution and runs the xunit tests under Mono inside Xvfb, with an empty emulated registry.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+dotnet build App.sln -nologo -v q -clp:ErrorsOnly
+runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)
+export HOME=$(mktemp -d) MONO_IOMAP=all
+out=$(mktemp)
+status=0
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "$@" | tee "$out" || status=$?
+total=$(grep -oP 'Total: \K[0-9]+' "$out" | tail -1); failed=$(grep -oP 'Failed: \K[0-9]+' "$out" | tail -1); errors=$(grep -oP 'Errors: \K[0-9]+' "$out" | tail -1)
+skipped=$(grep -oP 'Skipped: \K[0-9]+' "$out" | tail -1)
+echo "$(( ${total:-0} - ${failed:-0} - ${skipped:-0} )) passed, $(( ${failed:-0} + ${errors:-0} )) failed"
+[ "${total:-0}" -gt 0 ] || status=1
+exit $status
