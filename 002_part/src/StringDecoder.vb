@@ -20,4 +20,8 @@ Friend Class StringDecoder
     Friend Shared Function a(ByVal value As String, ByVal key As Integer) As String
         Return Decode(value, key)
     End Function
+
+    Friend Shared Function GetString(ByVal value As String, ByVal key As Integer) As String
+        Return Decode(value, key)
+    End Function
 End Class

@@ -21,3 +21,56 @@ Namespace Interfaces
         Sub RefreshValue()
     End Interface
 End Namespace
+
+Namespace Interfaces
+    ''' <summary>
+    ''' A tweak with the text it is shown under
+    ''' </summary>
+    Public Interface ITweak
+        ReadOnly Property Name As String
+        ReadOnly Property Description As String
+    End Interface
+
+    ''' <summary>
+    ''' An on-off tweak
+    ''' </summary>
+    Public Interface IBooleanTweaker
+        Inherits ITweak
+        Property Value As Boolean
+    End Interface
+
+    ''' <summary>
+    ''' A tweak that takes a number between Minimum and Maximum, in steps of SmallStep
+    ''' </summary>
+    Public Interface IIntervalSelecter
+        Inherits ITweak
+        Property Value As Integer
+        ReadOnly Property Minimum As Integer
+        ReadOnly Property Maximum As Integer
+        ReadOnly Property SmallStep As Integer
+    End Interface
+
+    ''' <summary>
+    ''' A tweak that takes one of its options
+    ''' </summary>
+    Public Interface ISelectTweaker
+        Inherits ITweak
+        ReadOnly Property Options As IBooleanTweaker()
+    End Interface
+
+    ''' <summary>
+    ''' A tweak that runs a program or an action
+    ''' </summary>
+    Public Interface IProgramsLauncher
+        Inherits ITweak
+        Sub Launch()
+    End Interface
+
+    ''' <summary>
+    ''' Marks a tweak that applies to Windows Vista and later only
+    ''' </summary>
+    <AttributeUsage(AttributeTargets.Class)> _
+    Public NotInheritable Class VistaOnlyAttribute
+        Inherits Attribute
+    End Class
+End Namespace

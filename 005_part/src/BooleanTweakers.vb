@@ -16,7 +16,7 @@ Public Class UserRegistryTweak
         End Get
     End Property
 
-    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 2), 0, True)
         End Get
@@ -49,7 +49,7 @@ Public Class UserSingleFlagTweak
         End Get
     End Property
 
-    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 4), 0, True)
         End Get
@@ -80,7 +80,7 @@ Public Class DualHiveFlagTweak
         End Get
     End Property
 
-    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
 
             Dim userFlag As Boolean = RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), StringLookup.a("", 4), 0, True)
@@ -120,7 +120,7 @@ Public Class MachineStringFlagTweak
         End Get
     End Property
 
-    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return (System.Convert.ToString(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 2), Nothing)) = StringLookup.a("", 5))
         End Get
@@ -151,7 +151,7 @@ Public Class DualScopeFlagTweak
         End Get
     End Property
 
-    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 1), 0, True) AndAlso RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 6), StringLookup.a("", 4), 0, True)
         End Get
@@ -184,7 +184,7 @@ Public Class MachineFlagTweak
         End Get
     End Property
 
-    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 4), 0, True)
         End Get
@@ -215,7 +215,7 @@ Public Class MachineValueTweak
         End Get
     End Property
 
-    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 2), 0, True)
         End Get

@@ -1,6 +1,6 @@
 Public Class ClassesRootShellTweak
     Implements Interfaces.IBooleanTweaker
-    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get
             Return Localizator.SG.Tr(StringLookup.a("", 8), 2294)
         End Get
@@ -10,7 +10,7 @@ Public Class ClassesRootShellTweak
             Return Localizator.SG.Tr(StringLookup.a("", 8), 2295)
         End Get
     End Property
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return StringLookup.a("", 3) = Convert.ToString(RegistryHelper.a(Microsoft.Win32.Registry.ClassesRoot, StringLookup.a("", 4), "", 0))
         End Get

@@ -1,6 +1,6 @@
 Public Class CurrentUserDwordTweak
     Implements Interfaces.IBooleanTweaker
-    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get
             Return Localizator.SG.Tr(StringLookup.a("", 4), 2288)
         End Get
@@ -10,7 +10,7 @@ Public Class CurrentUserDwordTweak
             Return Localizator.SG.Tr(StringLookup.a("", 3), 2289)
         End Get
     End Property
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, _
                                     StringLookup.a("", 1), StringLookup.a("", 2), 0, True)

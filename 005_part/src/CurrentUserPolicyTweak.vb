@@ -1,6 +1,6 @@
 Public Class CurrentUserPolicyTweak
     Implements Interfaces.IBooleanTweaker
-    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get
             Return Localizator.SG.Tr(StringLookup.a("", 5), 2292)
         End Get
@@ -10,7 +10,7 @@ Public Class CurrentUserPolicyTweak
             Return Localizator.SG.Tr(StringLookup.a("", 6), 2293)
         End Get
     End Property
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, _
                                     StringLookup.a("", 3), StringLookup.a("", 3), _

@@ -1,6 +1,6 @@
 Public Class FileExistenceTweak
     Implements Interfaces.IBooleanTweaker
-    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get
             Return Localizator.SG.Tr(StringLookup.a("", 5), 2290)
         End Get
@@ -10,7 +10,7 @@ Public Class FileExistenceTweak
             Return Localizator.SG.Tr(StringLookup.a("", 5), 2291)
         End Get
     End Property
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return Not IO.File.Exists(Environment.ExpandEnvironmentVariables(StringLookup.a("", 4)) & StringLookup.a("", 5))
         End Get

@@ -20,7 +20,7 @@ Public Class LocalMachineToggle
 		End Get
 		Set(ByVal value As Boolean)
 			Me.RegTree = Microsoft.Win32.Registry.LocalMachine
-			Me.SetRegKey("", "FlashPlayerUpdate", value)
+			Me.SetRegKey("SOFTWARE\Macromedia", "FlashPlayerUpdate", value)
 		End Set
 	End Property
 
@@ -45,7 +45,7 @@ Public Class CurrentUserToggle
 	Public Property IsEnabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
 		Get
 			Me.RegTree = Microsoft.Win32.Registry.CurrentUser
-			Return Me.RegKeyExists("SOFTWARE\Google", "Dictionary")
+			Return Me.RegKeyExists("Software\Classes\Software", "GoogleToolbarInstallState")
 		End Get
 		Set(ByVal value As Boolean)
 			Me.RegTree = Microsoft.Win32.Registry.CurrentUser
@@ -74,7 +74,7 @@ Public Class CurrentUserAltToggle
 	Public Property IsEnabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
 		Get
 			Me.RegTree = Microsoft.Win32.Registry.CurrentUser
-			Return Me.RegKeyExists("Software\Classes\Software", "UseThirdPartyCookies")
+			Return Me.RegKeyExists("Software\Microsoft\Internet Explorer\Main", "Use_Third_Party_Cookies")
 		End Get
 		Set(ByVal value As Boolean)
 			Me.RegTree = Microsoft.Win32.Registry.CurrentUser
@@ -104,7 +104,7 @@ Public Class VistaDwordToggle
 		Get
 			Using regkey As Microsoft.Win32.RegistryKey = _
 			Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\DWM")
-				Return regkey.GetValue("Composition", CObj("")).ToString() = ""
+				Return regkey.GetValue("Composition", CObj(1)).ToString() = "1"
 			End Using
 		End Get
 		Set(ByVal value As Boolean)

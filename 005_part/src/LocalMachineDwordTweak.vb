@@ -1,6 +1,6 @@
 Public Class LocalMachineDwordTweak
     Implements Interfaces.IBooleanTweaker
-    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get
             Return Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 5), 2296), 2296)
         End Get
@@ -10,7 +10,7 @@ Public Class LocalMachineDwordTweak
             Return Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 1), 2296), 2296)
         End Get
     End Property
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.IsApplied
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 7), _
                                     0, True)

@@ -1,22 +1,22 @@
 Public Class MachineFlagToggle
     Implements Interfaces.IBooleanTweaker
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get
             Return Localizator.SG.Tr("", 2334, New Object() {})
         End Get
     End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Info
+    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
         Get
             Return Localizator.SG.Tr("", 2335, New Object() {})
         End Get
     End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\Windows NT\CurrentVersion\ProfileList", "ProfilesDirectory", 0, True)
+            Return RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\Windows\CurrentVersion\Policies\System", "RestrictProfileSize", 0, True)
         End Get
         Set(ByVal Value As Boolean)
             If Value = True Then
-                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\Windows NT\CurrentVersion\ProfileList", "ProfilesDirectory", 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\Windows\CurrentVersion\Policies\System", "RestrictProfileSize", 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
                 RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\Windows\CurrentVersion\Policies\System", "RestrictProfileSize", 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If

@@ -1,11 +1,11 @@
 Public Class MachineLevelToggle
     Implements Interfaces.IBooleanTweaker
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get
             Return Localizator.SG.Tr("", 2331, New Object() {})
         End Get
     End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Info
+    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
         Get
             Return Localizator.SG.Tr("", 2332, New Object() {})
         End Get

@@ -1,11 +1,11 @@
 Public Class MachineTimeoutSetting
     Implements Interfaces.IIntervalSelecter
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get
             Return Localizator.SG.Tr("", 2336, New Object() {})
         End Get
     End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Info
+    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
         Get
             Return Localizator.SG.Tr("", 2337, New Object() {})
         End Get

@@ -18,7 +18,7 @@ Public Class OemInfoSettings
         Catch ex As System.ArgumentException
 
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
             Throw
         End Try
     End Sub

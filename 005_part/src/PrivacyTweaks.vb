@@ -5,7 +5,7 @@ Imports Localizator
 Public Class MachineTweakOne
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(1, 2340)
         End Get
@@ -17,7 +17,7 @@ Public Class MachineTweakOne
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Dim cortanaState As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.WindowsSearch}", "AllowCortana", 0))
             If cortanaState = 4 Then Return True
@@ -27,7 +27,7 @@ Public Class MachineTweakOne
             If value Then
                 RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.WindowsSearch}", "AllowCortana", 4, RegistryValueKind.DWord)
             Else
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.CurrentVersion}{K.Backslash}{K.Search}", "SearchboxTaskbarMode", 2, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.WindowsSearch}", "AllowCortana", 2, RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -36,7 +36,7 @@ End Class
 Public Class MachineTweakTwo
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(5, 2342)
         End Get
@@ -48,9 +48,9 @@ Public Class MachineTweakTwo
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
-            Dim allowTelemetry As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.DataCollection}", "AllowTelemetry", 0))
+            Dim allowTelemetry As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.DataCollection}", "AllowTelemetry", 0))
             If allowTelemetry = 4 Then Return True
             If allowTelemetry = 2 Then Return False
         End Get
@@ -58,7 +58,7 @@ Public Class MachineTweakTwo
             If value Then
                 RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.DataCollection}", "AllowTelemetry", 4, RegistryValueKind.DWord)
             Else
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.PreviewBuilds}", "AllowTelemetry", 2, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.DataCollection}", "AllowTelemetry", 2, RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -67,7 +67,7 @@ End Class
 Public Class MachineTweakThree
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(3, 2344)
         End Get
@@ -79,15 +79,15 @@ Public Class MachineTweakThree
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
-            Dim allowTelemetry As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.CurrentVersion}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 0))
+            Dim allowTelemetry As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 0))
             If allowTelemetry = 4 Then Return True
             If allowTelemetry = 2 Then Return False
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Windows}{K.Backslash}{K.CurrentVersion}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 4, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 4, RegistryValueKind.DWord)
             Else
                 RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 2, RegistryValueKind.DWord)
             End If
@@ -98,7 +98,7 @@ End Class
 Public Class ClassesRootTweak
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(6, 2346)
         End Get
@@ -110,7 +110,7 @@ Public Class ClassesRootTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Return False
         End Get
@@ -129,7 +129,7 @@ End Class
 Public Class UserTweakOne
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(StringLookup.GetString("", 0), 2348)
         End Get
@@ -141,7 +141,7 @@ Public Class UserTweakOne
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Dim currentValue As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.CurrentUser, StringLookup.GetString("", 8), StringLookup.GetString("", 8), 0))
             If currentValue = 4 Then Return True
@@ -160,7 +160,7 @@ End Class
 Public Class UserTweakTwo
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(StringLookup.GetString("", 8), 2349)
         End Get
@@ -172,7 +172,7 @@ Public Class UserTweakTwo
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Return RegistryHelper.GetBoolean(Registry.CurrentUser, StringLookup.GetString("", 2), StringLookup.GetString("", 5), 0, True)
         End Get
@@ -189,7 +189,7 @@ End Class
 Public Class UserTweakThree
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(StringLookup.GetString("", 1), 2350)
         End Get
@@ -201,7 +201,7 @@ Public Class UserTweakThree
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Return RegistryHelper.GetBoolean(Registry.CurrentUser, StringLookup.GetString("", 0), StringLookup.GetString("", 5), 0, True)
         End Get
@@ -218,7 +218,7 @@ End Class
 Public Class UserTweakFour
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(StringLookup.GetString("", 4), 2351)
         End Get
@@ -230,7 +230,7 @@ Public Class UserTweakFour
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Return RegistryHelper.GetBoolean(Registry.CurrentUser, StringLookup.GetString("", 7), StringLookup.GetString("", 4), 0, True)
         End Get
@@ -247,7 +247,7 @@ End Class
 Public Class UserTweakFive
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(StringLookup.GetString("", 1), 2352)
         End Get
@@ -259,7 +259,7 @@ Public Class UserTweakFive
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Return RegistryHelper.GetBoolean(Registry.CurrentUser, StringLookup.GetString("", 3), StringLookup.GetString("", 7), 0, True)
         End Get
@@ -276,7 +276,7 @@ End Class
 Public Class UserTweakSix
     Implements IBooleanTweaker
 
-    Public ReadOnly Property Title As String Implements IBooleanTweaker.Title
+    Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
         Get
             Return SG.Tr(StringLookup.GetString("", 2), 2353)
         End Get
@@ -288,7 +288,7 @@ Public Class UserTweakSix
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             Return RegistryHelper.GetBoolean(Registry.CurrentUser, StringLookup.GetString("", 0), StringLookup.GetString("", 2), 0, True)
         End Get

@@ -1,11 +1,11 @@
 Public Class ProgramLauncher
     Implements Interfaces.IProgramsLauncher
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get
             Return "Ad-Aware"
         End Get
     End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Info
+    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
         Get
             Return "Ad-Aware"
         End Get

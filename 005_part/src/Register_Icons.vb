@@ -27,7 +27,7 @@ Public Class RegistryToggleTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
             Return _RegKey.GetValue("DontUsePowerOptions", "1")
@@ -56,7 +56,7 @@ Public Class PlainRegistryToggleTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
             Return _RegKey.GetValue("IconsOnly", "0")
@@ -85,7 +85,7 @@ Public Class VistaOnlyRegistryToggleTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
             Return _RegKey.GetValue("ShowRTPreviewPane", "")
@@ -113,7 +113,7 @@ Public Class DescriptionlessRegistryToggleTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
             Return _RegKey.GetValue("ListviewAlphaSelect", "1")
@@ -141,7 +141,7 @@ Public Class SystemRegistryToggleTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
             Return _RegKey.GetValue("ListviewShadow", "1")
@@ -169,7 +169,7 @@ Public Class ExplorerRegistryToggleTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
             Return _RegKey.GetValue("Start_ShowOverlays", "1")
@@ -197,7 +197,7 @@ Public Class ShellRegistryToggleTweak
         End Get
     End Property
 
-    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.IsEnabled
+    Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
             Return _RegKey.GetValue("Start_TaskGroups_Enable", "1")
@@ -228,7 +228,7 @@ Public Class ExecutableFileLauncher
 
     Public Sub Launch() Implements IProgramsLauncher.Launch
         Try
-            If ConfirmationPrompt.Ask("") <> DialogResult.Yes Then
+            If MessageBoxHelper.ShowQuestion("") <> DialogResult.Yes Then
                 Return
             End If
             Dim dialog As New OpenFileDialog()
@@ -282,7 +282,7 @@ Public Class RestorePointCreator
         If result <> "" Then
             Throw New ApplicationException(Localizator.SG.Tr("", 2271))
         End If
-        SettingsStore.SetValue(Of DateTime)("", DateTime.Now)
+        RegistrySettings.Write(Of DateTime)("", DateTime.Now)
     End Sub
 
     Public ReadOnly Property Description() As String Implements IProgramsLauncher.Description

@@ -1,11 +1,11 @@
 Public Class UserIntervalSetting
     Implements Interfaces.IIntervalSelecter
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Title
+    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get
             Return Localizator.SG.Tr("", 2326, New Object() {})
         End Get
     End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Info
+    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
         Get
             Return Nothing
         End Get

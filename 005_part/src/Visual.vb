@@ -15,7 +15,7 @@ Public Class VistaMachineRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.LocalMachine, _
@@ -61,7 +61,7 @@ Public Class MachineRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.LocalMachine, _
@@ -107,7 +107,7 @@ Public Class UserRegistryTweak2 : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.CurrentUser, _
@@ -153,7 +153,7 @@ Public Class UserRegistryAltTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.CurrentUser, _
@@ -199,7 +199,7 @@ Public Class UserPolicyRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.CurrentUser, _
@@ -245,7 +245,7 @@ Public Class UserExplorerRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.CurrentUser, _
@@ -291,7 +291,7 @@ Public Class UserShellRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.CurrentUser, _
@@ -337,7 +337,7 @@ Public Class UserSearchRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.CurrentUser, _
@@ -383,10 +383,10 @@ Public Class MachineUserRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
-                Microsoft.Win32.Registry.LocalMachine, _
+                Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 5), _
                 StringLookup.a("", 8), _
                 0, _
@@ -429,7 +429,7 @@ Public Class UserPrivacyRegistryTweak : Implements Interfaces.IBooleanTweaker
         End Get
     End Property
 
-    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Enabled
+    Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return RegistryHelper.a( _
                 Microsoft.Win32.Registry.CurrentUser, _

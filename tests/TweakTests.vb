@@ -1,0 +1,94 @@
+Public Class RegistryHelperTests
+    Private Const TestKey As String = "Software\RegistryHelperTest"
+
+    Public Sub New()
+        Registry.CurrentUser.DeleteSubKeyTree(TestKey, False)
+    End Sub
+
+    <Fact>
+    Public Sub FlagReadTakesDefaultAndInvertedForm()
+        Dim hive As RegistryKey = Registry.CurrentUser
+        Assert.False(RegistryHelper.a(hive, TestKey, "Flag", 0, True))
+        Assert.True(RegistryHelper.a(hive, TestKey, "Flag", 1, True))
+        Assert.True(RegistryHelper.a(hive, TestKey, "Flag", 0, False))
+        RegistryHelper.a(hive, TestKey, "Flag", 1, RegistryValueKind.DWord)
+        Assert.True(RegistryHelper.GetBoolean(hive, TestKey, "Flag", 0, True))
+        Assert.False(RegistryHelper.GetValue(hive, TestKey, "Flag", 0, False))
+    End Sub
+
+    <Fact>
+    Public Sub WriteStoresTheGivenKindAndCreatesTheKey()
+        RegistryHelper.SetValue(Registry.CurrentUser, TestKey & "\Deep", "Text", 300, RegistryValueKind.String)
+        RegistryHelper.a(Registry.CurrentUser, TestKey & "\Deep", "Number", 7, RegistryValueKind.DWord)
+        Assert.Equal("300", RegistryHelper.a(Registry.CurrentUser, TestKey & "\Deep", "Text", Nothing))
+        Assert.Equal(7, RegistryHelper.GetValue(Registry.CurrentUser, TestKey & "\Deep", "Number", 0))
+        Assert.Equal("none", RegistryHelper.a(Registry.CurrentUser, TestKey & "\Absent", "Text", "none"))
+    End Sub
+
+    <Fact>
+    Public Sub EachDeleteFormRemovesWhatItNames()
+        Dim hive As RegistryKey = Registry.CurrentUser
+        RegistryHelper.a(hive, TestKey & "\Parent\Child\Leaf", "V", 1, RegistryValueKind.DWord)
+        RegistryHelper.a(hive, TestKey & "\Values", "Keep", 1, RegistryValueKind.DWord)
+        RegistryHelper.a(hive, TestKey & "\Values", "Drop", 1, RegistryValueKind.DWord)
+        RegistryHelper.b(hive, TestKey & "\Values", "Drop")
+        Assert.Null(RegistryHelper.a(hive, TestKey & "\Values", "Drop", Nothing))
+        Assert.Equal(1, RegistryHelper.a(hive, TestKey & "\Values", "Keep", Nothing))
+        RegistryHelper.DeleteSubKey(hive, TestKey & "\Parent", "Child")
+        Assert.Null(hive.OpenSubKey(TestKey & "\Parent\Child"))
+        Assert.NotNull(hive.OpenSubKey(TestKey & "\Parent"))
+        RegistryHelper.a(hive, TestKey)
+        Assert.Null(hive.OpenSubKey(TestKey))
+        Registry.ClassesRoot.CreateSubKey("RegistryHelperTestClass\shell").Close()
+        RegistryHelper.DeleteKey("RegistryHelperTestClass")
+        Assert.Null(Registry.ClassesRoot.OpenSubKey("RegistryHelperTestClass"))
+    End Sub
+
+    <Fact>
+    Public Sub OneStringFormRunsTheCommandAndWaits()
+        Dim marker As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        RegistryHelper.a("touch " & marker)
+        Assert.True(File.Exists(marker))
+    End Sub
+End Class
+
+Public Class TweakRoundTripTests
+    <Fact>
+    Public Sub OnOffTweakWritesAndReadsItsValue()
+        Dim tweak As Interfaces.IBooleanTweaker = New UserRegistryToggle()
+        tweak.Value = True
+        Assert.True(tweak.Value)
+        Assert.Equal(1, Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
+        tweak.Value = False
+        Assert.False(tweak.Value)
+    End Sub
+
+    <Fact>
+    Public Sub IntervalTweakStoresTextAndGivesItsBounds()
+        Dim tweak As Interfaces.IIntervalSelecter = New UserIntervalSetting()
+        Assert.Equal(400, tweak.Value)
+        tweak.Value = 300
+        Assert.Equal(300, tweak.Value)
+        Assert.Equal("300", Registry.CurrentUser.OpenSubKey("Control Panel\Desktop").GetValue("MenuShowDelay"))
+        Assert.Equal(New Integer() {0, 1000, 100}, New Integer() {tweak.Minimum, tweak.Maximum, tweak.SmallStep})
+    End Sub
+
+    <Fact>
+    Public Sub ChoiceOptionReadsBackAsSelected()
+        Dim choice As Interfaces.ISelectTweaker = New VistaThreeWayChoice()
+        Assert.Equal(3, choice.Options.Length)
+        choice.Options(0).Value = True
+        Assert.True(New VistaThreeWayChoice().Options(0).Value)
+    End Sub
+
+    <Fact>
+    Public Sub MendedGettersReadWhatTheirSettersWrite()
+        Dim tweaks As Interfaces.IBooleanTweaker() = {New MachineFlagToggle(), New MachineTweakOne(), New MachineTweakTwo(), New MachineTweakThree(), New MachineUserRegistryTweak(), New LocalMachineToggle(), New CurrentUserToggle(), New CurrentUserAltToggle(), New VistaDwordToggle()}
+        For Each tweak In tweaks
+            tweak.Value = True
+            Assert.True(tweak.Value, tweak.GetType().Name)
+            tweak.Value = False
+            Assert.False(tweak.Value, tweak.GetType().Name)
+        Next
+    End Sub
+End Class
