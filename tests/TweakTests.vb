@@ -92,3 +92,11 @@ Public Class TweakRoundTripTests
         Next
     End Sub
 End Class
+
+Public Class IconLocationTests
+    <Fact>
+    Public Sub FullPathStaysAndBareNameIsInSystemFolder()
+        Assert.Equal(New String() {"C:\Program Files\x.exe", "3"}, IconExtractor.ParseIconLocation("""C:\Program Files\x.exe"",3"))
+        Assert.Equal(New String() {Environment.SystemDirectory & "\shell32.dll", "0"}, IconExtractor.ParseIconLocation("shell32.dll"))
+    End Sub
+End Class

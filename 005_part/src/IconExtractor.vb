@@ -213,7 +213,7 @@ Public Module IconExtractor
             IconEntry(0) = IconEntry(0).Split(""""c)(1)
         End If
 
-        If InStr(IconEntry(0), """") = 0 Then
+        If InStr(IconEntry(0), "\") = 0 Then
             IconEntry(0) = System.Environment.SystemDirectory + "\" + IconEntry(0)
         End If
 
