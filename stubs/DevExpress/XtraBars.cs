@@ -175,6 +175,8 @@ namespace DevExpress.XtraBars
             : this(item, false) { UserDefine = userDefine; PaintStyle = paintStyle; }
         public LinkPersistInfo(BarLinkUserDefines userDefine, BarItem item, bool beginGroup)
             : this(item, beginGroup) { UserDefine = userDefine; }
+        public LinkPersistInfo(BarLinkUserDefines userDefine, bool mostRecentlyUsed, BarItem item, bool beginGroup)
+            : this(item, beginGroup) { UserDefine = userDefine; }
         public LinkPersistInfo(BarLinkUserDefines userDefine, BarItem item, string keyTip, bool beginGroup, bool visible,
             bool mostRecentlyUsed, int width, Image glyph, BarItemPaintStyle paintStyle)
             : this(item, beginGroup) { UserDefine = userDefine; PaintStyle = paintStyle; }
