@@ -591,6 +591,7 @@ namespace DevExpress.XtraBars
         private readonly bool large;
         private readonly List<KeyValuePair<BarItem, EventHandler>> hooks = new List<KeyValuePair<BarItem, EventHandler>>();
         private readonly List<BarItemViews> children = new List<BarItemViews>();
+        private readonly Dictionary<ToolStripDropDownItem, BarItemViews> subViews = new Dictionary<ToolStripDropDownItem, BarItemViews>();
         internal Func<BarItem, Image> ImageLookup;
 
         internal BarItemViews(ToolStripItemCollection target, bool menuStyle, bool large = false)
@@ -628,11 +629,7 @@ namespace DevExpress.XtraBars
             var container = item as BarLinkContainerItem;
             if (container != null)
             {
-                ToolStripDropDownItem dd = menuStyle ? (ToolStripDropDownItem)new ToolStripMenuItem() : new ToolStripDropDownButton();
-                var sub = new BarItemViews(dd.DropDownItems, true) { ImageLookup = ImageLookup };
-                sub.Fill(container.ItemLinks);
-                children.Add(sub);
-                ti = dd;
+                ti = menuStyle ? (ToolStripDropDownItem)new ToolStripMenuItem() : new ToolStripDropDownButton();
             }
             else if (item is BarStaticItem)
             {
@@ -673,6 +670,19 @@ namespace DevExpress.XtraBars
             ti.Visible = item.IsShown && link.Visible;
             ti.ToolTipText = string.IsNullOrEmpty(item.Hint) ? item.Description : item.Hint;
             ti.Alignment = item.Alignment == BarItemLinkAlignment.Right ? ToolStripItemAlignment.Right : ToolStripItemAlignment.Left;
+            var container = item as BarLinkContainerItem;
+            var dd = ti as ToolStripDropDownItem;
+            if (container != null && dd != null)
+            {
+                // Rebuild the drop-down from the container's current links.
+                BarItemViews old;
+                if (subViews.TryGetValue(dd, out old)) { old.Detach(); children.Remove(old); }
+                dd.DropDownItems.Clear();
+                var sub = new BarItemViews(dd.DropDownItems, true) { ImageLookup = ImageLookup };
+                sub.Fill(container.ItemLinks);
+                children.Add(sub);
+                subViews[dd] = sub;
+            }
             var button = item as BarButtonItem;
             if (button != null)
             {
@@ -689,6 +699,7 @@ namespace DevExpress.XtraBars
             hooks.Clear();
             foreach (var c in children) c.Detach();
             children.Clear();
+            subViews.Clear();
         }
     }
 }

@@ -171,19 +171,12 @@ namespace DevExpress.XtraEditors
         }
 
         public event EventHandler EditValueChanged;
-        public event ChangingEventHandler EditValueChanging;
 
         protected override void OnTextChanged(EventArgs e)
         {
             base.OnTextChanged(e);
             var h = EditValueChanged;
             if (h != null) h(this, EventArgs.Empty);
-        }
-
-        internal void RaiseChanging(ChangingEventArgs e)
-        {
-            var h = EditValueChanging;
-            if (h != null) h(this, e);
         }
     }
 
@@ -544,14 +537,6 @@ namespace DevExpress.XtraEditors.Controls
         public EditorButton Button { get; private set; }
     }
     public delegate void ButtonPressedEventHandler(object sender, ButtonPressedEventArgs e);
-
-    public class ChangingEventArgs : CancelEventArgs
-    {
-        public ChangingEventArgs(object oldValue, object newValue) { OldValue = oldValue; NewValue = newValue; }
-        public object OldValue { get; private set; }
-        public object NewValue { get; set; }
-    }
-    public delegate void ChangingEventHandler(object sender, ChangingEventArgs e);
 
     /// <summary>One choice of a RadioGroup.</summary>
     public class RadioGroupItem
