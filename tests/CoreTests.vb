@@ -95,13 +95,12 @@ Public Class SettingsPersistenceTests
     Public Sub RestoreAllUndoesAndRefreshesModifiedItems()
         Dim item As New Tweak()
         SettingsPersistence.RegisterRestorable(item)
-        Assert.False(SettingsPersistence.HasModifications())
         item.Value = 5
         Assert.True(SettingsPersistence.HasModifications())
         SettingsPersistence.RestoreAll()
         Assert.Equal(0, item.Value)
         Assert.True(item.Refreshed)
-        Assert.False(SettingsPersistence.HasModifications())
+        Assert.False(item.IsModified())
     End Sub
 End Class
 

@@ -66,6 +66,7 @@ Public Class TweakRoundTripTests
     <Fact>
     Public Sub IntervalTweakStoresTextAndGivesItsBounds()
         Dim tweak As Interfaces.IIntervalSelecter = New UserIntervalSetting()
+        Registry.CurrentUser.CreateSubKey("Control Panel\Desktop").DeleteValue("MenuShowDelay", False)
         Assert.Equal(400, tweak.Value)
         tweak.Value = 300
         Assert.Equal(300, tweak.Value)
@@ -75,15 +76,15 @@ Public Class TweakRoundTripTests
 
     <Fact>
     Public Sub ChoiceOptionReadsBackAsSelected()
-        Dim choice As Interfaces.ISelectTweaker = New VistaThreeWayChoice()
+        Dim choice As Interfaces.ISelectTweaker = New SelectTweakOne()
         Assert.Equal(3, choice.Options.Length)
-        choice.Options(0).Value = True
-        Assert.True(New VistaThreeWayChoice().Options(0).Value)
+        choice.Options(1).Value = True
+        Assert.Equal(New Boolean() {False, True, False}, Array.ConvertAll(New SelectTweakOne().Options, Function(o) o.Value))
     End Sub
 
     <Fact>
     Public Sub MendedGettersReadWhatTheirSettersWrite()
-        Dim tweaks As Interfaces.IBooleanTweaker() = {New MachineFlagToggle(), New MachineTweakOne(), New MachineTweakTwo(), New MachineTweakThree(), New MachineUserRegistryTweak(), New LocalMachineToggle(), New CurrentUserToggle(), New CurrentUserAltToggle(), New VistaDwordToggle()}
+        Dim tweaks As Interfaces.IBooleanTweaker() = {New MachineFlagToggle(), New MachineTweakOne(), New MachineTweakTwo(), New MachineTweakThree(), New MachineUserRegistryTweak(), New LocalMachineToggle(), New CurrentUserToggle(), New CurrentUserAltToggle(), New BooleanTweakOne()}
         For Each tweak In tweaks
             tweak.Value = True
             Assert.True(tweak.Value, tweak.GetType().Name)

@@ -86,7 +86,7 @@ Public Class CurrentUserAltToggle
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class VistaDwordToggle
+Public Class BooleanTweakOne
 	Implements Interfaces.IBooleanTweaker
 
 	#Region "IBooleanTweaker Members"
@@ -119,7 +119,7 @@ Public Class VistaDwordToggle
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class VistaStringToggle
+Public Class BooleanTweakTwo
 	Implements Interfaces.IBooleanTweaker
 
 	#Region "IBooleanTweaker Members"
@@ -153,7 +153,7 @@ Public Class VistaStringToggle
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class VistaThreeWayChoice
+Public Class SelectTweakOne
 	Implements Interfaces.ISelectTweaker
 
 	Private list As Interfaces.IBooleanTweaker() = New Interfaces.IBooleanTweaker() {New TwoValueOption(), _
@@ -232,8 +232,8 @@ Public Class VistaThreeWayChoice
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
 					   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Serialize")
-					Dim regvalue As Object = "4"
-					regvalue = regkey.GetValue("WaitforidleState", regvalue)
+					Dim regvalue As Object = "3"
+					regvalue = regkey.GetValue("Startupdelayinmsec", regvalue)
 					Return System.Convert.ToInt32(regvalue) = 1
 				End Using
 			End Get
@@ -241,7 +241,7 @@ Public Class VistaThreeWayChoice
 				If value Then
 					Using regkey As Microsoft.Win32.RegistryKey = _
 						   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Serialize")
-						regkey.SetValue("WaitforidleState", 1)
+						regkey.SetValue("Startupdelayinmsec", 1)
 					End Using
 				End If
 			End Set
@@ -267,17 +267,17 @@ Public Class VistaThreeWayChoice
 		Public Property IsEnabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
-						Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer")
-					Dim regvalue As Object = "0"
-					regvalue = regkey.GetValue("StartupDelayInMSec", regvalue)
+						Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Serialize")
+					Dim regvalue As Object = "3"
+					regvalue = regkey.GetValue("Startupdelayinmsec", regvalue)
 					Return System.Convert.ToInt32(regvalue) = 0
 				End Using
 			End Get
 			Set(ByVal value As Boolean)
 				If value Then
 					Using regkey As Microsoft.Win32.RegistryKey = _
-						   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer")
-						regkey.SetValue("StartupDelayInMSec", 0)
+						   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Serialize")
+						regkey.SetValue("Startupdelayinmsec", 0)
 					End Using
 				End If
 			End Set
@@ -288,7 +288,7 @@ Public Class VistaThreeWayChoice
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class VistaBoolToggle
+Public Class BooleanTweakThree
 	Implements Interfaces.IBooleanTweaker
 
 	#Region "IBooleanTweaker Members"
@@ -321,7 +321,7 @@ Public Class VistaBoolToggle
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class VistaTwoWayChoice
+Public Class SelectTweakTwo
 	Implements Interfaces.ISelectTweaker
 
 	Private list As Interfaces.IBooleanTweaker() = New Interfaces.IBooleanTweaker() {New ZeroOption(), _
@@ -399,17 +399,17 @@ Public Class VistaTwoWayChoice
 		Public Property IsEnabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
-					   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Services\schedule")
-					Dim regvalue As Object = "1"
-					regvalue = regkey.GetValue("Start", regvalue)
+					   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control")
+					Dim regvalue As Object = "0"
+					regvalue = regkey.GetValue("WaitToKillServiceTimeout", regvalue)
 					Return System.Convert.ToInt32(regvalue) = 1
 				End Using
 			End Get
 			Set(ByVal value As Boolean)
 				If value Then
 					Using regkey As Microsoft.Win32.RegistryKey = _
-						   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Services\schedule")
-						regkey.SetValue("Start", 1)
+						   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control")
+						regkey.SetValue("WaitToKillServiceTimeout", 1)
 					End Using
 				End If
 			End Set

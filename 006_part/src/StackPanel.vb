@@ -13,31 +13,31 @@ Public Class StackPanel
 
     Shared Sub New()
         Try
-            Watermark = ImageResources.LoadImage("watermarkingpanel.png")
+            Watermark = ResourceImages.GetImage("watermarkingpanel.png")
             If Watermark IsNot Nothing Then
                 WatermarkHeight = Watermark.Height
                 WatermarkWidth = Watermark.Width
             End If
         Catch ex As Exception
-            ErrorLogger.OutputException(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
     Public Sub New()
         Try
             InitializeComponent()
-            lblCaption.BackColor = ServiceFlags.BaseBackgroundColor
-            lblCaption.ForeColor = ServiceFlags.BaseForegroundColor
+            lblCaption.BackColor = ProductInfo.BackgroundColor
+            lblCaption.ForeColor = ProductInfo.ForeColor
             AddHandler Paint, AddressOf PaintWatermark
             AutoScroll = True
             SetLanguage()
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            ErrorLogger.LogToEventLog(ex)
             Throw
         End Try
     End Sub
 
-    Private Sub SetLanguage()
+    Private Sub SetLanguage() Implements IIconEditor.ApplyLocalization
         lblFails.Text = Localizator.SG.Tr("Panel is read only", 1190, New Object() {})
     End Sub
 
@@ -54,10 +54,10 @@ Public Class StackPanel
         Me.New()
         Try
             HeaderText = caption
-            ErrorLogger.Log(Localizator.SG.Tr("Creating implementation control: ", 1189, New Object() {}) & caption)
+            ErrorLogger.LogMessage(Localizator.SG.Tr("Creating implementation control: ", 1189, New Object() {}) & caption)
             SetItems(rows)
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            ErrorLogger.LogToEventLog(ex)
             Throw
         End Try
     End Sub
@@ -73,7 +73,7 @@ Public Class StackPanel
             End If
             Me.InitializeControls()
         Catch ex As Exception
-            ErrorLogger.LogException(ex)
+            ErrorLogger.LogToEventLog(ex)
             Throw
         End Try
     End Sub

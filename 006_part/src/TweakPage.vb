@@ -1,9 +1,9 @@
 Public Class TweakPage
-    Inherits TweakGroup
+    Inherits ConfigEntry
 
     Public Sub New()
-        MyBase.New(Localizator.SG.Tr(StringTable.a("wKPlpvblrKTs", 4), 1850), New System.Windows.Forms.Control() {TweakControlFactory.a(New BooleanTweakOne), TweakControlFactory.a(New BooleanTweakTwo), TweakControlFactory.a(New BooleanTweakThree), TweakControlFactory.a(New SelectTweakOne), TweakControlFactory.a(New SelectTweakTwo)})
-        Me.Enabled = TweakState.a()
+        MyBase.New(Localizator.SG.Tr(StringTable.a("wKPlpvblrKTs", 4), 1850), New System.Windows.Forms.Control() {ControlFactory.GenBool(New BooleanTweakOne), ControlFactory.GenBool(New BooleanTweakTwo), ControlFactory.GenBool(New BooleanTweakThree), ControlFactory.GenSelct(New SelectTweakOne), ControlFactory.GenSelct(New SelectTweakTwo)})
+        Me.Enabled = OsDetector.IsWindowsVista()
     End Sub
 
 End Class

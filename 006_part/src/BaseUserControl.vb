@@ -1,0 +1,56 @@
+''' <summary>
+''' Base of every tool panel and tweak group: a user control with an 18-pixel header label, stacked by StackPanel
+''' </summary>
+Public Class BaseUserControl
+    Inherits UserControl
+
+    Protected HeaderLabel As Label
+    Public pageTitle As String
+    Public Property FillsPanel As Boolean
+    Public ReadOnly Property IsCollapsed As Boolean
+        Get
+            Return _collapsed
+        End Get
+    End Property
+
+    Public Event ResizeEventHandler As EventHandler
+    Public Event ToggleStateChanged As EventHandler
+    Public Event CollapsedByStateChange As EventHandler
+    Public Event CollapseCompleted As EventHandler
+
+    Private _collapsed As Boolean
+
+    Public Sub New()
+        HeaderLabel = New Label()
+        HeaderLabel.Location = New Point(0, 0)
+        HeaderLabel.Size = New Size(Width, 18)
+        HeaderLabel.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
+        HeaderLabel.BackColor = ProductInfo.BackgroundColor
+        HeaderLabel.ForeColor = ProductInfo.ForeColor
+        HeaderLabel.Font = New Font(Font, FontStyle.Bold)
+        HeaderLabel.TextAlign = ContentAlignment.MiddleLeft
+        Controls.Add(HeaderLabel)
+    End Sub
+
+    Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
+        MyBase.OnSizeChanged(e)
+        RaiseEvent ResizeEventHandler(Me, e)
+    End Sub
+
+    ''' <summary>
+    ''' Folds the control to its header
+    ''' </summary>
+    Public Sub Collapse()
+        _collapsed = True
+        Height = HeaderLabel.Height
+        RaiseEvent ToggleStateChanged(Me, EventArgs.Empty)
+        RaiseEvent CollapsedByStateChange(Me, EventArgs.Empty)
+        RaiseEvent CollapseCompleted(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Called on every row of a stack once one of them has collapsed
+    ''' </summary>
+    Public Overridable Sub PerformOnControlCollapsedByChangingCollapsedState()
+    End Sub
+End Class
