@@ -2,7 +2,7 @@ using System.Drawing;
 using System.Windows.Forms;
 using System.ComponentModel;
 
-public class MainForm : Form
+public class DialogBase : Form
 {
 	#region Components
 	private System.ComponentModel.IContainer components = null;
@@ -10,9 +10,10 @@ public class MainForm : Form
 
 	#region UI
 	protected Panel ContentPanel;
+	protected Panel b { get { return ContentPanel; } }
 	#endregion
 
-	public MainForm()
+	public DialogBase()
 	{
 		InitializeComponent();
 		this.BackColor = ProductInfo.BackgroundColor;
@@ -30,7 +31,7 @@ public class MainForm : Form
 
 	private void InitializeComponent()
 	{
-		System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(MainForm));
+		System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(DialogBase));
 		this.ContentPanel = new System.Windows.Forms.Panel();
 		this.SuspendLayout();
 		// 

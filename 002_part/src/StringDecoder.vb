@@ -24,4 +24,8 @@ Friend Class StringDecoder
     Friend Shared Function GetString(ByVal value As String, ByVal key As Integer) As String
         Return Decode(value, key)
     End Function
+
+    Friend Shared Function [Get](ByVal value As String, ByVal key As Integer) As String
+        Return Decode(value, key)
+    End Function
 End Class
