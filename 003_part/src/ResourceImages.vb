@@ -15,7 +15,7 @@ Public Module ResourceImages
 
     Public Function GetIcon(ByVal name As String) As System.Drawing.Icon
         Try
-            Dim key As String = String.Format(StringLookup.a("", 5), _iconPrefix, name)
+            Dim key As String = If(StringLookup.a("", 5) = "", name, String.Format(StringLookup.a("", 5), _iconPrefix, name))
             Dim result As System.Drawing.Icon = Nothing
             If _icons.TryGetValue(key, result) Then
                 Return result
@@ -41,7 +41,7 @@ Public Module ResourceImages
                 Return Nothing
             End If
 
-            Dim key As String = String.Format(StringLookup.a("", 3), _imagePrefix, name)
+            Dim key As String = If(StringLookup.a("", 3) = "", name, String.Format(StringLookup.a("", 3), _imagePrefix, name))
             Dim result As System.Drawing.Image = Nothing
             If _images IsNot Nothing AndAlso _images.TryGetValue(key, result) Then
                 Return result
