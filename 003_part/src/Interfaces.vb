@@ -74,3 +74,15 @@ Namespace Interfaces
         Inherits Attribute
     End Class
 End Namespace
+
+Namespace Interfaces
+    ''' <summary>
+    ''' A tool that runs a task in the background and tells when it starts and stops
+    ''' </summary>
+    Public Interface IRunable
+        Event Started As EventHandler
+        Event Stopped As EventHandler
+        ReadOnly Property RunableName As String
+        Sub StartRun()
+    End Interface
+End Namespace

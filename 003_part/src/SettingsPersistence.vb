@@ -43,6 +43,13 @@ Public Module SettingsPersistence
     End Sub
 
     ''' <summary>
+    ''' Forgets the registered objects whose changes could be undone
+    ''' </summary>
+    Public Sub Clear()
+        _restorables.Clear()
+    End Sub
+
+    ''' <summary>
     ''' Returns True if any registered object is modified
     ''' </summary>
     Public Function HasModifications() As Boolean
