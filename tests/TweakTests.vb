@@ -55,7 +55,7 @@ End Class
 Public Class TweakRoundTripTests
     <Fact>
     Public Sub OnOffTweakWritesAndReadsItsValue()
-        Dim tweak As Interfaces.IBooleanTweaker = New UserRegistryToggle()
+        Dim tweak As Interfaces.IBooleanTweaker = New ProgramSwitch()
         tweak.Value = True
         Assert.True(tweak.Value)
         Assert.Equal(1, Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
@@ -65,7 +65,7 @@ Public Class TweakRoundTripTests
 
     <Fact>
     Public Sub IntervalTweakStoresTextAndGivesItsBounds()
-        Dim tweak As Interfaces.IIntervalSelecter = New UserIntervalSetting()
+        Dim tweak As Interfaces.IIntervalSelecter = New ProgramInterval1()
         Assert.Equal(400, tweak.Value)
         tweak.Value = 300
         Assert.Equal(300, tweak.Value)
@@ -83,7 +83,7 @@ Public Class TweakRoundTripTests
 
     <Fact>
     Public Sub MendedGettersReadWhatTheirSettersWrite()
-        Dim tweaks As Interfaces.IBooleanTweaker() = {New MachineFlagToggle(), New MachineTweakOne(), New MachineTweakTwo(), New MachineTweakThree(), New MachineUserRegistryTweak(), New LocalMachineToggle(), New CurrentUserToggle(), New CurrentUserAltToggle(), New VistaDwordToggle()}
+        Dim tweaks As Interfaces.IBooleanTweaker() = {New ProgramOption1(), New OST(), New EMTL(), New RSTCR(), New SQN(), New PrOptimize(), New PrOptimize2(), New PrOptimize3(), New VistaDwordToggle()}
         For Each tweak In tweaks
             tweak.Value = True
             Assert.True(tweak.Value, tweak.GetType().Name)

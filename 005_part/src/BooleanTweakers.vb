@@ -1,6 +1,6 @@
 Imports INT
 
-Public Class UserRegistryTweak
+Public Class ForceNoCompl
 
     Implements Interfaces.IBooleanTweaker
 
@@ -33,7 +33,7 @@ Public Class UserRegistryTweak
 
 End Class
 
-Public Class UserSingleFlagTweak
+Public Class FS
 
     Implements Interfaces.IBooleanTweaker
 
@@ -64,7 +64,7 @@ Public Class UserSingleFlagTweak
 
 End Class
 
-Public Class DualHiveFlagTweak
+Public Class [DO]
 
     Implements Interfaces.IBooleanTweaker
 
@@ -104,7 +104,7 @@ Public Class DualHiveFlagTweak
 
 End Class
 
-Public Class MachineStringFlagTweak
+Public Class DEP
 
     Implements Interfaces.IBooleanTweaker
 
@@ -135,7 +135,7 @@ Public Class MachineStringFlagTweak
 
 End Class
 
-Public Class DualScopeFlagTweak
+Public Class RDE
 
     Implements Interfaces.IBooleanTweaker
 
@@ -168,7 +168,7 @@ Public Class DualScopeFlagTweak
 
 End Class
 
-Public Class MachineFlagTweak
+Public Class SBC
 
     Implements Interfaces.IBooleanTweaker
 
@@ -199,7 +199,7 @@ Public Class MachineFlagTweak
 
 End Class
 
-Public Class MachineValueTweak
+Public Class MinWinTime
 
     Implements Interfaces.IBooleanTweaker
 

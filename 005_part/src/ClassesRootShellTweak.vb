@@ -1,4 +1,4 @@
-Public Class ClassesRootShellTweak
+Public Class WarFeerNtOc
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get

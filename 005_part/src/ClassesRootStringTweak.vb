@@ -1,4 +1,4 @@
-Public Class ClassesRootStringTweak
+Public Class WarFeerNtCoA
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get

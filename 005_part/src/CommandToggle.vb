@@ -1,4 +1,4 @@
-Public Class CommandToggle
+Public Class StDbg
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

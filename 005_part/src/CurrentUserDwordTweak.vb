@@ -1,4 +1,4 @@
-Public Class CurrentUserDwordTweak
+Public Class WarFeerAtOoEo
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get

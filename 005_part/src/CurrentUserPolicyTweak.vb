@@ -1,4 +1,4 @@
-Public Class CurrentUserPolicyTweak
+Public Class WarFeerVuc
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get

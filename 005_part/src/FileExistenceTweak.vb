@@ -1,4 +1,4 @@
-Public Class FileExistenceTweak
+Public Class WarFeerCrtR
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get

@@ -1,4 +1,4 @@
-Public Class LocalMachineToggle
+Public Class PrOptimize
 	Inherits RegistryTweakBase
 	Implements Interfaces.IBooleanTweaker
 
@@ -27,7 +27,7 @@ Public Class LocalMachineToggle
 	#End Region
 End Class
 
-Public Class CurrentUserToggle
+Public Class PrOptimize2
 	Inherits RegistryTweakBase
 	Implements Interfaces.IBooleanTweaker
 
@@ -56,7 +56,7 @@ Public Class CurrentUserToggle
 	#End Region
 End Class
 
-Public Class CurrentUserAltToggle
+Public Class PrOptimize3
 	Inherits RegistryTweakBase
 	Implements Interfaces.IBooleanTweaker
 

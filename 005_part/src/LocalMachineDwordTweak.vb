@@ -1,4 +1,4 @@
-Public Class LocalMachineDwordTweak
+Public Class WarFeerNtAt
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get

@@ -1,4 +1,4 @@
-Public Class MachineFlagToggle
+Public Class ProgramOption1
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

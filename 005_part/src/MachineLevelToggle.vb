@@ -1,4 +1,4 @@
-Public Class MachineLevelToggle
+Public Class StPrGrp
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

@@ -1,4 +1,4 @@
-Public Class MachineRegistryToggle
+Public Class PmDebug
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

@@ -1,4 +1,4 @@
-Public Class MachineTimeoutSetting
+Public Class ProgramInterval3
     Implements Interfaces.IIntervalSelecter
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

@@ -2,7 +2,7 @@ Imports Interfaces
 Imports Microsoft.Win32
 Imports Localizator
 
-Public Class MachineTweakOne
+Public Class OST
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -33,7 +33,7 @@ Public Class MachineTweakOne
     End Property
 End Class
 
-Public Class MachineTweakTwo
+Public Class EMTL
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -64,7 +64,7 @@ Public Class MachineTweakTwo
     End Property
 End Class
 
-Public Class MachineTweakThree
+Public Class RSTCR
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -95,7 +95,7 @@ Public Class MachineTweakThree
     End Property
 End Class
 
-Public Class ClassesRootTweak
+Public Class EP
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -126,7 +126,7 @@ Public Class ClassesRootTweak
     End Property
 End Class
 
-Public Class UserTweakOne
+Public Class OPMS
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -157,7 +157,7 @@ Public Class UserTweakOne
     End Property
 End Class
 
-Public Class UserTweakTwo
+Public Class FC
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -186,7 +186,7 @@ Public Class UserTweakTwo
     End Property
 End Class
 
-Public Class UserTweakThree
+Public Class STA
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -215,7 +215,7 @@ Public Class UserTweakThree
     End Property
 End Class
 
-Public Class UserTweakFour
+Public Class PF
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -244,7 +244,7 @@ Public Class UserTweakFour
     End Property
 End Class
 
-Public Class UserTweakFive
+Public Class WD
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -273,7 +273,7 @@ Public Class UserTweakFive
     End Property
 End Class
 
-Public Class UserTweakSix
+Public Class SWQds
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name

@@ -10,7 +10,7 @@ Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Drawing
 
-Public Class RegistryToggleTweak
+Public Class DWM_Light
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -39,7 +39,7 @@ Public Class RegistryToggleTweak
     End Property
 End Class
 
-Public Class PlainRegistryToggleTweak
+Public Class GdiEnh
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -69,7 +69,7 @@ Public Class PlainRegistryToggleTweak
 End Class
 
 <VistaOnly()> _
-Public Class VistaOnlyRegistryToggleTweak
+Public Class UGE
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -97,7 +97,7 @@ Public Class VistaOnlyRegistryToggleTweak
     End Property
 End Class
 
-Public Class DescriptionlessRegistryToggleTweak
+Public Class UpWinF
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -125,7 +125,7 @@ Public Class DescriptionlessRegistryToggleTweak
     End Property
 End Class
 
-Public Class SystemRegistryToggleTweak
+Public Class UGEA
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -153,7 +153,7 @@ Public Class SystemRegistryToggleTweak
     End Property
 End Class
 
-Public Class ExplorerRegistryToggleTweak
+Public Class UPCNetP
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -181,7 +181,7 @@ Public Class ExplorerRegistryToggleTweak
     End Property
 End Class
 
-Public Class ShellRegistryToggleTweak
+Public Class UPIM
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 

@@ -1,4 +1,4 @@
-Public Class UserIntervalSetting
+Public Class ProgramInterval1
     Implements Interfaces.IIntervalSelecter
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

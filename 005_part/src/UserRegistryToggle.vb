@@ -1,4 +1,4 @@
-Public Class UserRegistryToggle
+Public Class ProgramSwitch
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

@@ -1,4 +1,4 @@
-Public Class UserTimeoutSetting
+Public Class ProgramInterval2
     Implements Interfaces.IIntervalSelecter
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

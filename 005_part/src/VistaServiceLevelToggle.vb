@@ -1,4 +1,4 @@
-<Interfaces.VistaOnly()> Public Class VistaServiceLevelToggle
+<Interfaces.VistaOnly()> Public Class ProgramOption2
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

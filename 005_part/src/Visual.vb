@@ -1,7 +1,7 @@
 #Region "Explorer"
 
 <Interfaces.VistaOnly()> _
-Public Class VistaMachineRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class TcpNonSackRttResiliency : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -47,7 +47,7 @@ Public Class VistaMachineRegistryTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class MachineRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class TcpLargeBuffers : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -93,7 +93,7 @@ Public Class MachineRegistryTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class UserRegistryTweak2 : Implements Interfaces.IBooleanTweaker
+Public Class TcpMedBuffers : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -139,7 +139,7 @@ Public Class UserRegistryTweak2 : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class UserRegistryAltTweak : Implements Interfaces.IBooleanTweaker
+Public Class TcpSmallBuffers : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -185,7 +185,7 @@ Public Class UserRegistryAltTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class UserPolicyRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class TcpCongU : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -231,7 +231,7 @@ Public Class UserPolicyRegistryTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class UserExplorerRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class TcpDelAck : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -277,7 +277,7 @@ Public Class UserExplorerRegistryTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class UserShellRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class Nagle : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -323,7 +323,7 @@ Public Class UserShellRegistryTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class UserSearchRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class Winsock : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -369,7 +369,7 @@ Public Class UserSearchRegistryTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class MachineUserRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class SQN : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
@@ -415,7 +415,7 @@ Public Class MachineUserRegistryTweak : Implements Interfaces.IBooleanTweaker
     End Property
 End Class
 
-Public Class UserPrivacyRegistryTweak : Implements Interfaces.IBooleanTweaker
+Public Class OpNgNet : Implements Interfaces.IBooleanTweaker
 
     Public ReadOnly Property Name() As String Implements Interfaces.IBooleanTweaker.Name
         Get
