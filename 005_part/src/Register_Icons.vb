@@ -63,7 +63,7 @@ Public Class GdiEnh
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("IconsOnly", "", value)
+            _RegKey.SetValue("IconsOnly", "", Not value)
         End Set
     End Property
 End Class
@@ -88,7 +88,7 @@ Public Class UGE
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("ShowRTPreviewPane", "")
+            Return _RegKey.GetValue("ShowRTPreviewPane", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
