@@ -1,10 +1,10 @@
 Public Class TweakControlTests
     <Fact>
     Public Sub OnOffControlWritesThroughTheTweakAndAFreshControlReadsIt()
-        Dim box As OptionCheckEdit = CType(ControlFactory.GenBool(New UserRegistryToggle()), OptionCheckEdit)
+        Dim box As OptionCheckEdit = CType(ControlFactory.GenBool(New ProgramSwitch()), OptionCheckEdit)
         box.Checked = True
         Assert.Equal(1, Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
-        Assert.True(CType(ControlFactory.GenBool(New UserRegistryToggle()), OptionCheckEdit).Checked)
+        Assert.True(CType(ControlFactory.GenBool(New ProgramSwitch()), OptionCheckEdit).Checked)
         Assert.True(box.IsModified())
         box.Restore()
         box.RefreshValue()
@@ -13,10 +13,10 @@ Public Class TweakControlTests
 
     <Fact>
     Public Sub IntervalControlKeepsToTheTweakBounds()
-        Dim editor As ControlFactory.IntervalEditor = CType(ControlFactory.GenByCustomWidth(New UserIntervalSetting(), 155), ControlFactory.IntervalEditor)
+        Dim editor As ControlFactory.IntervalEditor = CType(ControlFactory.GenByCustomWidth(New ProgramInterval1(), 155), ControlFactory.IntervalEditor)
         Assert.Equal(155, editor.Number.Width)
         editor.Number.Value = 600
-        Assert.Equal(600, New UserIntervalSetting().Value)
+        Assert.Equal(600, New ProgramInterval1().Value)
         RegistryHelper.SetValue(Registry.CurrentUser, "Control Panel\Desktop", "MenuShowDelay", 5000, RegistryValueKind.String)
         editor.RefreshValue()
         Assert.Equal(1000D, editor.Number.Value)

@@ -10,7 +10,7 @@ Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Drawing
 
-Public Class RegistryToggleTweak
+Public Class DWM_Light
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -39,7 +39,7 @@ Public Class RegistryToggleTweak
     End Property
 End Class
 
-Public Class PlainRegistryToggleTweak
+Public Class GdiEnh
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -63,13 +63,13 @@ Public Class PlainRegistryToggleTweak
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("IconsOnly", "", value)
+            _RegKey.SetValue("IconsOnly", "", Not value)
         End Set
     End Property
 End Class
 
 <VistaOnly()> _
-Public Class VistaOnlyRegistryToggleTweak
+Public Class UGE
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -88,7 +88,7 @@ Public Class VistaOnlyRegistryToggleTweak
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("ShowRTPreviewPane", "")
+            Return _RegKey.GetValue("ShowRTPreviewPane", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
@@ -97,7 +97,7 @@ Public Class VistaOnlyRegistryToggleTweak
     End Property
 End Class
 
-Public Class DescriptionlessRegistryToggleTweak
+Public Class UpWinF
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -125,7 +125,7 @@ Public Class DescriptionlessRegistryToggleTweak
     End Property
 End Class
 
-Public Class SystemRegistryToggleTweak
+Public Class UGEA
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -153,7 +153,7 @@ Public Class SystemRegistryToggleTweak
     End Property
 End Class
 
-Public Class ExplorerRegistryToggleTweak
+Public Class UPCNetP
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -181,7 +181,7 @@ Public Class ExplorerRegistryToggleTweak
     End Property
 End Class
 
-Public Class ShellRegistryToggleTweak
+Public Class UPIM
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
