@@ -17,11 +17,11 @@ Partial Friend NotInheritable Class MainForm
     Private mIShowed As ToolEntry
     Private mSMRTS As SmartReaderSource
     Private mSmartRefreshCounter As Integer
-    Private mPartitions As DiskPanelItem()
-    Private mUsage As SummaryItem
-    Private mVolume As SensorItem()
-    Private mPhisicalDisk As HealthItem
-    Private mMonitorControl As ReportItem
+    Private mPartitions As ReportDetailView()
+    Private mUsage As ItemDetailsPanel
+    Private mVolume As DetailsForm()
+    Private ReadOnly mPhisicalDisk As New List(Of EntryEditor)
+    Private mMonitorControl As SingleItemPanel
     Private mNeedRefreshSMART As Boolean
 #End Region
 
@@ -191,15 +191,15 @@ Partial Friend NotInheritable Class MainForm
         Me.Invoke(New MethodInvoker(
             Sub()
                 Try
-                    mPartitions = New DiskPanelItem(data.GetDisks().Length - 1) {}
-                    For i = 0 To data.GetDisks().Length - 1
+                    mPartitions = New ReportDetailView(data.Hdds().Length - 1) {}
+                    For i = 0 To data.Hdds().Length - 1
                         Dim index = i
-                        Dim panel = New DiskPanelItem(data, index)
+                        Dim panel = New ReportDetailView(data, index)
                         mPartitions(i) = panel
                         Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {panel}),
                                                   StringDecoder.Decode("", 6),
                                                   String.Format(SG.Tr(StringDecoder.Decode("", 4), 1036),
-                                                                If(data.GetDisks().Length > 1, String.Concat(StringDecoder.Decode("", 1), index, 1), "")),
+                                                                If(data.Hdds().Length > 1, String.Concat(StringDecoder.Decode("", 1), index + 1), "")),
                                                   SG.Tr(StringDecoder.Decode("", 6), 1037),
                                                   False)
                         Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
@@ -216,7 +216,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Invoke(New MethodInvoker(
             Sub()
                 Try
-                    mUsage = New SummaryItem(data)
+                    mUsage = New ItemDetailsPanel(data)
                     Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {mUsage}),
                                               StringDecoder.Decode("", 7),
                                               SG.Tr(StringDecoder.Decode("", 5), 1038),
@@ -235,11 +235,11 @@ Partial Friend NotInheritable Class MainForm
         Me.Invoke(New MethodInvoker(
             Sub()
                 Try
-                    If data.GetSensors().Length > 0 Then
-                        Dim items = New ConfigItem(data.GetSensors().Length - 1) {}
-                        mVolume = New SensorItem(data.GetSensors().Length - 1) {}
-                        For i = 0 To data.GetSensors().Length - 1
-                            Dim sensor = New SensorItem(data, i)
+                    If data.DiskInformations().Length > 0 Then
+                        Dim items = New ConfigItem(data.DiskInformations().Length - 1) {}
+                        mVolume = New DetailsForm(data.DiskInformations().Length - 1) {}
+                        For i = 0 To data.DiskInformations().Length - 1
+                            Dim sensor = New DetailsForm(data, i)
                             mVolume(i) = sensor
                             items(i) = sensor
                         Next
@@ -262,13 +262,13 @@ Partial Friend NotInheritable Class MainForm
         Me.Invoke(New MethodInvoker(
             Sub()
                 Try
-                    If data.GetDrives().Length > 0 Then
-                        For i = 0 To data.GetDrives().Length - 1
-                            mPhisicalDisk = New HealthItem(data, i)
-                            Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {mPhisicalDisk}),
+                    If data.GetEntries().Length > 0 Then
+                        For i = 0 To data.GetEntries().Length - 1
+                            mPhisicalDisk.Add(New EntryEditor(data, i))
+                            Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {mPhisicalDisk(i)}),
                                                       StringDecoder.Decode("", 4),
                                                       String.Format(SG.Tr(StringDecoder.Decode("", 2), 1041),
-                                                                    If(data.GetDisks().Length > 1, String.Concat(StringDecoder.Decode("", 0), i, 1), "")),
+                                                                    If(data.Hdds().Length > 1, String.Concat(StringDecoder.Decode("", 0), i + 1), "")),
                                                       SG.Tr(StringDecoder.Decode("", 6), 1042),
                                                       False)
                             Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
@@ -287,7 +287,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Invoke(New MethodInvoker(
             Sub()
                 Try
-                    mMonitorControl = New ReportItem(data)
+                    mMonitorControl = New SingleItemPanel(data)
                     Dim entry = New ToolEntry(CType(mMonitorControl, IToolSource),
                                               StringDecoder.Decode("", 8),
                                               SG.Tr(StringDecoder.Decode("", 7), 1043),
@@ -335,12 +335,14 @@ Partial Friend NotInheritable Class MainForm
             If Not mNeedRefreshSMART Then Return
             Dim disks = Me.mSMRTS.GetSnapshot()
             For Each v In mPartitions
-                v.Update(disks)
+                v.RefreshFromSource(disks)
             Next
 
-            mUsage.Update(disks)
-            mPhisicalDisk.Update(disks.GetDrives())
-            mMonitorControl.Update(disks)
+            mUsage.LoadRecord(disks)
+            For Each h In mPhisicalDisk
+                h.ShowEntry(disks.GetEntries())
+            Next
+            mMonitorControl.SetItemData(disks)
         Catch ex As Exception
             RefreshTimer.Enabled = False
             ErrorLog.Report(ex)

@@ -22,7 +22,7 @@ Public Class ChartControl
     Private Sub ChartControl_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
         If DesignMode Then Return
         If thermometerImage Is Nothing Then
-            thermometerImage = ImageResources.b("AlarmInform.ico")
+            thermometerImage = ResourceImages.GetImage("AlarmInform.ico")
             imageWidth = thermometerImage.Width
             imageHeight = thermometerImage.Height
         End If
@@ -31,7 +31,7 @@ Public Class ChartControl
 
         Dim smallFont As Font = New Font(FontFamily.GenericSansSerif, 7)
         Dim gr As Graphics = e.Graphics
-        Dim useFahrenheit As Boolean = SettingsStore.a(Of Boolean)("configF", False)
+        Dim useFahrenheit As Boolean = RegistrySettings.Read(Of Boolean)("configF", False)
         Dim index As Integer = 0
         While index < source.q().Length
             Dim origin As Point = New Point(30 + SensorSpacing * index, 40)
@@ -46,13 +46,13 @@ Public Class ChartControl
             Dim rightScaleBrush As Brush = New Global.System.Drawing.SolidBrush(Color.Gray)
             Dim boldFont As Font = New Global.System.Drawing.Font(Font, FontStyle.Bold)
             gr.DrawString(Localizator.SG.Tr("Sensor", 1385) & "" & (index + 1), boldFont, textBrush, origin.X, origin.Y - 35)
-            Dim label As String = reading & ""
+            Dim label As String = If(useFahrenheit, ToFahrenheit(reading), reading) & ""
             Dim alarmText As String
             If Not (source.q()(index).d() Is Nothing) Then
                 alarmText = If(useFahrenheit, ToFahrenheit(source.q()(index).d().e()) & "", CInt(Fix(source.q()(index).d().e())) & "")
                 label &= "(" & alarmText
             End If
-            Dim labelWidth As Integer = TextMeasure.a(smallFont, label)
+            Dim labelWidth As Integer = TextMeasure.MeasureTextWidth(smallFont, label)
             gr.DrawString(label, smallFont, textBrush, origin.X + 20 - labelWidth \ 2, origin.Y - 23)
             Dim stepHeight As Integer = imageHeight \ 5
             For tick As Integer = 0 To 5
@@ -61,7 +61,7 @@ Public Class ChartControl
                 If tick = 0 Then
                     tickText &= Localizator.SG.Tr("°C", 1386)
                 End If
-                Dim tickWidth As Integer = TextMeasure.a(smallFont, tickText)
+                Dim tickWidth As Integer = TextMeasure.MeasureTextWidth(smallFont, tickText)
                 gr.DrawString(tickText, smallFont, scaleBrush, origin.X - tickWidth, imageHeight + origin.Y - stepHeight * tick - 5)
             Next
 

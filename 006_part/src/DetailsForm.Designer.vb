@@ -103,9 +103,9 @@ Partial Class DetailsForm
         CType(Me.TextEdit25.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TextEdit39.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
-        Me.TitleLabel.Location = New System.Drawing.Point(0, 0)
-        Me.TitleLabel.Size = New System.Drawing.Size(815, 18)
-        Me.TitleLabel.Text = ""
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(815, 18)
+        Me.HeaderLabel.Text = ""
         Me.TableLayoutPanel1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TableLayoutPanel1.BackColor = System.Drawing.Color.Transparent
         Me.TableLayoutPanel1.ColumnCount = 8
@@ -706,12 +706,12 @@ Partial Class DetailsForm
         Me.TextEdit39.TabIndex = 76
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.TabText = ""
+        Me.pageTitle = ""
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Name = ""
         Me.Size = New System.Drawing.Size(815, 205)
         Me.Controls.SetChildIndex(Me.TableLayoutPanel1, 0)
-        Me.Controls.SetChildIndex(Me.TitleLabel, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         Me.TableLayoutPanel1.ResumeLayout(False)
         Me.TableLayoutPanel1.PerformLayout()
         CType(Me.TextEdit40.Properties, System.ComponentModel.ISupportInitialize).EndInit()

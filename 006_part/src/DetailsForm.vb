@@ -6,7 +6,7 @@ Public Class DetailsForm
     Public Sub New(ByVal Computer As EntryCatalog, ByVal index As Integer)
         InitializeComponent()
         InitializeLocalization()
-        TabText = String.Format(My.Resources._243, index)
+        pageTitle = String.Format(My.Resources._243, index)
         Dim dv As OrderItem = Computer.DiskInformations()(index)
 
         Me.txt_name.Text = dv.Disk_Name

@@ -435,7 +435,7 @@ Partial Class EntryEditor
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0F, 13.0F)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Caption = StringTable.GetString("", 6)
+        Me.pageTitle = StringTable.GetString("", 6)
         Me.Controls.Add(Me.itemsPanel)
         Me.Controls.Add(Me.usageGroup)
         Me.Controls.Add(Me.countGroup)

@@ -17,7 +17,7 @@ Partial Public Class EntryEditor
 
         Dim entry As Entry = catalog.GetEntries()(index)
 
-        Me.Caption = entry.GetName()
+        Me.pageTitle = entry.GetName()
         Me.nameTextEdit.Text = entry.GetName()
         Me.descriptionTextEdit.Text = entry.GetDescription()
         If entry.GetVersion() Is Nothing Then

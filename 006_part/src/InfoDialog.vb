@@ -2,9 +2,9 @@ Public Class InfoDialog
 
     Public Sub New()
         InitializeComponent()
-        pictureBox.Image = ImageResources.b("AI.jpg")
-        If ServiceFlags.s Then
-            pictureBox.Image = ImageResources.b("AI_old.jpg")
+        pictureBox.Image = ResourceImages.GetImage("AI.jpg")
+        If ProductInfo.IsDemoMode Then
+            pictureBox.Image = ResourceImages.GetImage("AI_old.jpg")
         End If
         optionCheckEdit.b = New NamedBooleanTweaker("configF", False)
         ApplyLocalization()

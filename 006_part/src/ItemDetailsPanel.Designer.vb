@@ -107,9 +107,9 @@ Me.SuspendLayout()
 '
 'lbHeader
 '
-Me.lbHeader.Location = New System.Drawing.Point(0, 0)
-Me.lbHeader.Size = New System.Drawing.Size(914, 18)
-Me.lbHeader.Text = "사용자 정보"
+Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+Me.HeaderLabel.Size = New System.Drawing.Size(914, 18)
+Me.HeaderLabel.Text = "사용자 정보"
 '
 'gb
 '
@@ -737,7 +737,7 @@ Me.lb39.Text = "최소 주파수"
 '
 Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
 Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-Me.Caption = "비디오"
+Me.pageTitle = "비디오"
 Me.Controls.Add(Me.gb)
 Me.Controls.Add(Me.gb1)
 Me.Controls.Add(Me.gb7)
@@ -750,7 +750,7 @@ Me.Controls.SetChildIndex(Me.gb5, 0)
 Me.Controls.SetChildIndex(Me.gb7, 0)
 Me.Controls.SetChildIndex(Me.gb1, 0)
 Me.Controls.SetChildIndex(Me.gb, 0)
-Me.Controls.SetChildIndex(Me.lbHeader, 0)
+Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
 CType(Me.gb, System.ComponentModel.ISupportInitialize).EndInit()
 Me.gb.ResumeLayout(False)
 CType(Me.te1.Properties, System.ComponentModel.ISupportInitialize).EndInit()

@@ -15,7 +15,7 @@ Public Class ItemDetailsPanel
 	'''   Reloads locale.
 	''' </summary>
 	Private Sub ReloadLocale()
-		lbHeader.Text = Localizator.SG.Tr("@사용자 정보", 1412)
+		HeaderLabel.Text = Localizator.SG.Tr("@사용자 정보", 1412)
 
 		Me.gb.Text = Localizator.SG.Tr("@정보", 1412)
 		Me.lb1.Text = Localizator.SG.Tr("@계정", 1413)
@@ -52,7 +52,7 @@ Public Class ItemDetailsPanel
 		Me.lb38.Text = Localizator.SG.Tr("@최고 주파수", 1434)
 		Me.lb39.Text = Localizator.SG.Tr("@최소 주파수", 1435)
 
-		Caption = Localizator.SG.Tr("@비디오", 1412)
+		pageTitle = Localizator.SG.Tr("@비디오", 1412)
 	End Sub
 
 	''' <summary>
@@ -93,7 +93,7 @@ Public Class ItemDetailsPanel
 			te42.Text = String.Format("", info.VideoInfo.DriverName)
 
 		Catch ex As Exception
-			ErrorLogger.LogError(ex)
+			ErrorLogger.LogToEventLog(ex)
 		End Try
 	End Sub
 

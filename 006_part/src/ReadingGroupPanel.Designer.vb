@@ -23,9 +23,9 @@ Partial Class ReadingGroupPanel
         '
         'SMARTPage_HDD
         '
-        Me.MyTitle.Location = New System.Drawing.Point(0, 0)
-        Me.MyTitle.Size = New System.Drawing.Size(577, 18)
-        Me.MyTitle.Text = ""
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(577, 18)
+        Me.HeaderLabel.Text = ""
         '
         'mPanel
         '
@@ -42,12 +42,12 @@ Partial Class ReadingGroupPanel
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Caption = ""
+        Me.pageTitle = ""
         Me.Controls.Add(Me.mPanel)
         Me.Name = "SMARTPage_HDD"
         Me.Size = New System.Drawing.Size(577, 375)
         Me.Controls.SetChildIndex(Me.mPanel, 0)
-        Me.Controls.SetChildIndex(Me.MyTitle, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         Me.ResumeLayout(False)
 
     End Sub

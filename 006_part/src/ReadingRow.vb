@@ -8,9 +8,9 @@ Public Class ReadingRow
         Me.m_deviceIndex = device_index
         Me.m_paramIndex = param_index
         ' Add any initialization after the InitializeComponent() call.
-        edThresh.ForeColor = ServiceFlags.ValueForeColor
-        edWorst.ForeColor = ServiceFlags.ValueForeColor
-        edValue.ForeColor = ServiceFlags.ValueForeColor
+        edThresh.ForeColor = ProductInfo.ForeColor
+        edWorst.ForeColor = ProductInfo.ForeColor
+        edValue.ForeColor = ProductInfo.ForeColor
         lblID.Text = Localizator.SG.Tr(StringTable.Get("", 3), 1397)
         lblValue.Text = Localizator.SG.Tr(StringTable.Get("", 8), 1398)
         lblWorst.Text = Localizator.SG.Tr(StringTable.Get("", 1), 1399)
@@ -92,7 +92,7 @@ Public Class ReadingRow
             Dim _status As String = GetStatus(d)
             Dim _statusTemp As String
             If _status.Length > 0 Then
-                If ServiceFlags.UseFriendlyNames Then
+                If ProductInfo.UseFriendlyNames Then
                     Dim _name As String = d.Name
                     _name = _name.Replace(StringTable.Get("88CFD77AA0156B9535BE18DDC98A9A3142C289835C47010B63DB9D2758B4E95F2D30F0C5A7D74A2BBA24866F34EB52AD", 3), StringTable.Get("88CF2076A7", 6))
                     _name = _name.Replace(StringTable.Get("88CFFA6BA1", 1), StringTable.Get("88C9F07BBB030    e4c9871c7f2ba766f99b069a999b5fd457406b58b8c34386e7128490df1466$87628FC3CD", 4))
@@ -106,7 +106,7 @@ Public Class ReadingRow
                 _statusTemp = d.Name
             End If
             lblID.Text = _statusTemp
-            If ServiceFlags.UseFriendlyNames Then
+            If ProductInfo.UseFriendlyNames Then
                 If lblID.Text = StringTable.Get("88C9AC7CB2", 6) Then
                     lblID.Text = StringTable.Get("88CEBE79B45B115018FF4C94A679B4CC0a1fd9a156eae3223d50266e3560c9fc", 8)
                 End If
@@ -151,7 +151,7 @@ Public Class ReadingRow
             edWorst.Text = _worstFormating
             edThresh.Text = _threshFormating
         Catch ex As Exception
-            ErrorLogger.Log(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 

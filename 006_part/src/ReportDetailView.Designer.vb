@@ -154,9 +154,9 @@ Partial Class ReportDetailView
         '
         'gcMain
         '
-        Me.gcMain.Location = New System.Drawing.Point(0, 0)
-        Me.gcMain.Size = New System.Drawing.Size(914, 18)
-        Me.gcMain.Text = StringTable.Get("", 3)
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(914, 18)
+        Me.HeaderLabel.Text = StringTable.Get("", 3)
         '
         'txtHDDModel
         '
@@ -1200,14 +1200,14 @@ Partial Class ReportDetailView
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Caption = StringTable.Get("", 0)
+        Me.pageTitle = StringTable.Get("", 0)
         Me.Controls.Add(Me.pInfo)
         Me.Controls.Add(Me.extGroupRAMInfo)
         Me.Controls.Add(Me.batteryGroupBox)
         Me.Controls.Add(Me.groupHrdInfo)
         Me.Name = StringTable.Get("", 7)
         Me.Size = New System.Drawing.Size(914, 446)
-        Me.Controls.SetChildIndex(Me.gcMain, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         Me.Controls.SetChildIndex(Me.groupHrdInfo, 0)
         Me.Controls.SetChildIndex(Me.batteryGroupBox, 0)
         Me.Controls.SetChildIndex(Me.extGroupRAMInfo, 0)

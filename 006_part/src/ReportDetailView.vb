@@ -43,12 +43,12 @@ Partial Public Class ReportDetailView
             If sysInfo.Hdds()(numberHardDisk).DeviceIconName() IsNot Nothing Then
                 pictureHDDS.BackgroundImage = _
                     CType(
-                        ImageResources.ReadManifestData(Assembly.GetAssembly(GetType(ResourceAnchor)),
+                        ResourceImages.GetImageFromAssembly(Assembly.GetAssembly(GetType(ReportDetailView)),
                                          "Resources." & sysInfo.Hdds()(numberHardDisk).DeviceIconName().ToLowerInvariant() &
                                          ".ico"), Image)
             End If
         Catch ex As Exception
-            ErrorLogger.ErrorFormat("{0}", ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
 
         If sysInfo.Hdds()(numberHardDisk).VolumeInfo().Length > 0 Then
@@ -66,32 +66,32 @@ Partial Public Class ReportDetailView
 
         InitializeActions()
 
-        extGroupRAMInfo.BackColor = ServiceFlags.FillColor
-        batteryGroupBox.BackColor = ServiceFlags.FillColor
-        groupHrdInfo.BackColor = ServiceFlags.FillColor
+        extGroupRAMInfo.BackColor = ProductInfo.PanelColor
+        batteryGroupBox.BackColor = ProductInfo.PanelColor
+        groupHrdInfo.BackColor = ProductInfo.PanelColor
     End Sub
 
     Private Sub InitializeActions()
-        Dim primaryCommand As ActionItem = New ActionItem(StringTable.Get("", 3), StringTable.Get("", 6), Nothing,
-            Function() SettingsStore.GetValue(Of Boolean)(StringTable.Get("", 7), False))
-        Dim secondaryCommand As ActionItem = New ActionItem(StringTable.Get("", 0), StringTable.Get("", 6), Nothing,
-            Function() Not SettingsStore.GetValue(Of Boolean)(StringTable.Get("", 0), False))
+        Dim primaryCommand As RowInfo = New RowInfo(StringTable.Get("", 3), StringTable.Get("", 6), Nothing,
+            Function() RegistrySettings.Read(Of Boolean)(StringTable.Get("", 7), False))
+        Dim secondaryCommand As RowInfo = New RowInfo(StringTable.Get("", 0), StringTable.Get("", 6), Nothing,
+            Function() Not RegistrySettings.Read(Of Boolean)(StringTable.Get("", 0), False))
         Dim toggle As Action = Sub()
-                                   Dim current As Boolean = SettingsStore.GetValue(Of Boolean)(StringTable.Get("", 1), False)
-                                   SettingsStore.SetValue(Of Boolean)(StringTable.Get("", 6), Not current)
+                                   Dim current As Boolean = RegistrySettings.Read(Of Boolean)(StringTable.Get("", 1), False)
+                                   RegistrySettings.Write(Of Boolean)(StringTable.Get("", 6), Not current)
                                    primaryCommand.UpdateState()
                                    secondaryCommand.UpdateState()
                                End Sub
-        secondaryCommand.ClickAction = toggle
-        primaryCommand.ClickAction = toggle
-        Dim items(2) As ActionItem
+        secondaryCommand.PerformActionButtonAction = toggle
+        primaryCommand.PerformActionButtonAction = toggle
+        Dim items(1) As RowInfo
         items(0) = primaryCommand
         items(1) = secondaryCommand
         MyBase.ActionItems = items
     End Sub
 
     Private Sub InitializeComponentsText()
-        gcMain.Text = Localizator.SG.Tr("General Information", 1443)
+        HeaderLabel.Text = Localizator.SG.Tr("General Information", 1443)
 
         cNameLabel.Text = Localizator.SG.Tr("Hardrive name:", 1251)
         txtHddSerialNumberLabel.Text = Localizator.SG.Tr("Serial Number:", 1402)
@@ -140,7 +140,7 @@ Partial Public Class ReportDetailView
         labVolume2.Text = Localizator.SG.Tr("HDD`s is a mechanical device", 1469)
         labVolume1.Text = Localizator.SG.Tr("HDD`s is a mechanical device", 1469)
 
-        Caption = Localizator.SG.Tr("General Information", 1443)
+        pageTitle = Localizator.SG.Tr("General Information", 1443)
     End Sub
 
     Public Sub RefreshFromSource(sysInfo As EntryCatalog)
@@ -157,7 +157,7 @@ Partial Public Class ReportDetailView
             SmartUpdate(sysInfo)
             pInfo.SetData(sysInfo.Hdds()(hddNumber))
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            ErrorLogger.LogToEventLog(ex)
 
         End Try
     End Sub
@@ -222,6 +222,6 @@ Partial Public Class ReportDetailView
                                          systemInfo.Hdds()(hddNumber).SmartRaw()(attributeNumber).Name())
         worstTextbox.Text =
             String.Format(StringTable.Get("", 3),
-                          systemInfo.Hdds()(hddNumber).SmartRaw()(attributeNumber).WorstValue())
+                          systemInfo.Hdds()(hddNumber).SmartRaw()(attributeNumber).Worst)
     End Sub
 End Class

@@ -4,6 +4,7 @@ Public Class SingleItemPanel
     Private ReadOnly _itemPanel As ReadingGroupPanel
 
     Public Sub New(catalog As EntryCatalog)
+        MyBase.New()
         MyBase.HeaderText = Localizator.SG.Tr("Update", 1043, New Object() {})
         Dim groups(0) As BaseUserControl
         _itemPanel = New ReadingGroupPanel(catalog)
