@@ -1,7 +1,9 @@
 Public Class TweakControlTests
     <Fact>
     Public Sub OnOffControlWritesThroughTheTweakAndAFreshControlReadsIt()
-        Dim box As OptionCheckEdit = CType(ControlFactory.GenBool(New ProgramSwitch()), OptionCheckEdit)
+        Dim tweak As Interfaces.IBooleanTweaker = New ProgramSwitch()
+        tweak.Value = False
+        Dim box As OptionCheckEdit = CType(ControlFactory.GenBool(tweak), OptionCheckEdit)
         box.Checked = True
         Assert.Equal(1, Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
         Assert.True(CType(ControlFactory.GenBool(New ProgramSwitch()), OptionCheckEdit).Checked)
