@@ -52,7 +52,7 @@ Public Class PageLayoutTests
         Inherits BaseUserControl
         Implements IIconEditor, Interfaces.IRefreshable
         Public Loads As Integer, Refreshes As Integer
-        Public Property IsInitialized As Boolean Implements IIconEditor.IsInitialized
+        Public Property Loaded As Boolean Implements IIconEditor.IsInitialized
         Public Sub Init() Implements IIconEditor.Init
             Loads += 1
         End Sub
@@ -72,7 +72,7 @@ Public Class PageLayoutTests
         panel.ActivateItems()
         panel.ActivateItems()
         Assert.Equal(1, first.Loads)
-        Assert.True(second.IsInitialized)
+        Assert.True(second.Loaded)
         panel.RefreshItems()
         Assert.Equal(1, second.Refreshes)
     End Sub
