@@ -9,6 +9,7 @@ public class ProductInfo
 	public static readonly bool EnableTelemetry = false;
 	public static readonly bool AllowOfflineActivation = true;
 	public static readonly bool IsDemoMode = false;
+	public static readonly bool EnumValidate = true;
 	public static readonly bool UseFriendlyNames = false;
 
 	public static readonly Color HeaderTextColor = System.Drawing.SystemColors.ControlText;

@@ -8,27 +8,27 @@ Module TweakPageFactory
         O_o.Happend()
 
         Dim pmA As New ToolRibbonPage(Localizator.SG.Tr(Uac.TabPoweManagement, 1084), {
-             New ToolEntry(New IToolSource({New ActivPlan()}), NStrings.Tweaker.Tx0, Localizator.SG.Tr(NStrings.Tweaker.PowerMGT, 1085), Localizator.SG.Tr(Uac.Tweaker.Tx0Tp, 1086), False)
+             New ToolEntry(New StackPanel({New ActivPlan()}), NStrings.Tweaker.Tx0, Localizator.SG.Tr(NStrings.Tweaker.PowerMGT, 1085), Localizator.SG.Tr(Uac.Tweaker.Tx0Tp, 1086), False)
         })
         pr.Progress = 40
 
         Dim couder As New ToolRibbonPage(Localizator.SG.Tr(Localizator.SG.Tr(Uac.TabCooling, 1081), 1081), {
-                New ToolEntry(New IToolSource({New CoolingMethod()}), Uac.CV0, Localizator.SG.Tr(Uac.Tweaker.CV0Tp, 1087), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1088), False),
-                New ToolEntry(New IToolSource({New ENC()}), Uac.CV1, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.CV1Tp, 1099), 1099), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1089), False),
-                New ToolEntry(New IToolSource({New AMDCool()}), GetType(AMDCool), Uac.TweaksCoolCool, Localizator.SG.Tr(Uac.Tweaker.TweaksCoolCoolToolTip, 1090), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1091), False),
-                New ToolEntry(New IToolSource({New AMDLesHlt()}), GetType(AMDLesHlt), Uac.Tweaker.Legs, Localizator.SG.Tr(Uac.Tweaker.LegsTp, 1092), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1093), True),
-                New ToolEntry(New IToolSource({New AMDDatSby()}), Uac.Tweaker.DatSby, Localizator.SG.Tr(Uac.Tweaker.DatSbyTp, 1094), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1095), False),
-                New ToolEntry(New IToolSource({New ENCPresets()}), GetType(ENCPresets), Uac.Tweaker.ENCp, Localizator.SG.Tr(Uac.Tweaker.ENCpTp, 1096), Localizator.SG.Tr(Uac.Tweaker.ENCpTpDesc, 1097), True)
+                New ToolEntry(New StackPanel({New CoolingMethod()}), Uac.CV0, Localizator.SG.Tr(Uac.Tweaker.CV0Tp, 1087), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1088), False),
+                New ToolEntry(New StackPanel({New ENC()}), Uac.CV1, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.CV1Tp, 1099), 1099), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1089), False),
+                New ToolEntry(New StackPanel({New AMDCool()}), GetType(AMDCool), Uac.TweaksCoolCool, Localizator.SG.Tr(Uac.Tweaker.TweaksCoolCoolToolTip, 1090), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1091), False),
+                New ToolEntry(New StackPanel({New AMDLesHlt()}), GetType(AMDLesHlt), Uac.Tweaker.Legs, Localizator.SG.Tr(Uac.Tweaker.LegsTp, 1092), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1093), True),
+                New ToolEntry(New StackPanel({New AMDDatSby()}), Uac.Tweaker.DatSby, Localizator.SG.Tr(Uac.Tweaker.DatSbyTp, 1094), Localizator.SG.Tr(Uac.Tweaker.CV2Tp, 1095), False),
+                New ToolEntry(New StackPanel({New ENCPresets()}), GetType(ENCPresets), Uac.Tweaker.ENCp, Localizator.SG.Tr(Uac.Tweaker.ENCpTp, 1096), Localizator.SG.Tr(Uac.Tweaker.ENCpTpDesc, 1097), True)
             })
         pr.Progress = 60
-        If AppSettings.EnumValidate Then
+        If ProductInfo.EnumValidate Then
             LicenseManager.Validate(False)
         End If
         pr.Progress = 80
 
 
         Dim optimize As New ToolRibbonPage(Localizator.SG.Tr(NStrings.Tweaker.TabOptimization, 2550), {
-                New ToolEntry(New IToolSource({
+                New ToolEntry(New StackPanel({
                                  New ConfigEntry(Localizator.SG.Tr(NStrings.Tweaker.OfthTyp, 1098), {
                                               ControlFactory.GenBool(New DWM_Light()), ControlFactory.GenBool(New GdiEnh()), ControlFactory.GenBool(New UGE()),
                                               ControlFactory.GenBool(New UpWinF()), ControlFactory.GenBool(New UGEA()), ControlFactory.GenBool(New UPCNetP()),
@@ -45,7 +45,7 @@ Module TweakPageFactory
                             })
                                  }),
                                 "", Localizator.SG.Tr(Uac.T3, 1101), Localizator.SG.Tr(Uac.T11, 1102), True),
-                New ToolEntry(New IToolSource({New ConfigEntry(Localizator.SG.Tr(Uac.T21, 1103), {
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.T21, 1103), {
                                                               ControlFactory.GenBool(New OST()), ControlFactory.GenBool(New EMTL()), ControlFactory.GenBool(New RSTCR()),
                                                               ControlFactory.GenBool(New EP()), ControlFactory.GenBool(New OPMS()), ControlFactory.GenBool(New FC()),
                                                               ControlFactory.GenBool(New STA()), ControlFactory.GenBool(New PF()), ControlFactory.GenBool(New WD()),
@@ -67,7 +67,7 @@ Module TweakPageFactory
                             })
                    }),
                                 Uac.AdvansetTweaks, Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Uac.Advanset, 1107), 1107), 1107), Localizator.SG.Tr("", 1108), True),
-                New ToolEntry(New IToolSource({New ConfigEntry(Localizator.SG.Tr(Localizator.SG.Tr(Uac.Uactl, 1109), 1109), {
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Localizator.SG.Tr(Uac.Uactl, 1109), 1109), {
                                                               ControlFactory.GenBool(New IE2()), ControlFactory.GenBool(New IE1()), ControlFactory.GenBool(New OODVT()),
                                                               ControlFactory.GenBool(New OODAU()), ControlFactory.GenBool(New OODNU()), ControlFactory.GenBool(New OODIO()),
                                                               ControlFactory.GenBool(New CasclOSS()), ControlFactory.GenBool(New Transud()), ControlFactory.GenBool(New UacExtra())
@@ -88,39 +88,39 @@ Module TweakPageFactory
         pr.Progress = 90
 
         Dim exp As New ToolRibbonPage(Localizator.SG.Tr(Uac.TabExplorer, 1113), {
-                New ToolEntry(New IToolSource({New ComboboxTweaker()}), Uac.Tweaker.ExpjanL, Localizator.SG.Tr(Uac.Tweaker.ExpjanLtp, 1125), "", False),
-                New ToolEntry(New IToolSource({New ConfigEntry(Localizator.SG.Tr(Uac.CV2, 1126), ControlFactory.GenBool(SystemTweaks.ExplorerDetailSaver())), New ConfigEntry(Localizator.SG.Tr(Uac.CV3, 1127), ControlFactory.GenBool(SystemTweaks.NoCacheThumbPhoto()))}), Uac.AeroPeek, Localizator.SG.Tr(Uac.AeroPeekTp, 1128), "", False),
-                New ToolEntry(New IToolSource({New ConfigEntry(Localizator.SG.Tr(Uac.SmFasTMneu, 1129), ControlFactory.GenBool(SystemTweaks.FullScreenContMenu_NoHook())),
+                New ToolEntry(New StackPanel({New ComboboxTweaker()}), Uac.Tweaker.ExpjanL, Localizator.SG.Tr(Uac.Tweaker.ExpjanLtp, 1125), "", False),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.CV2, 1126), ControlFactory.GenBool(SystemTweaks.ExplorerDetailSaver())), New ConfigEntry(Localizator.SG.Tr(Uac.CV3, 1127), ControlFactory.GenBool(SystemTweaks.NoCacheThumbPhoto()))}), Uac.AeroPeek, Localizator.SG.Tr(Uac.AeroPeekTp, 1128), "", False),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.SmFasTMneu, 1129), ControlFactory.GenBool(SystemTweaks.FullScreenContMenu_NoHook())),
                                             New ConfigEntry(Localizator.SG.Tr(Uac.CV3, 1109), ControlFactory.GenBool(SystemTweaks.AdblanWidth())),
                                             New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.WinVerEx, 1107), ControlFactory.GenBool(SystemTweaks.WinVerEx()))
                                             }), Uac.ContMenuTw, Localizator.SG.Tr(Uac.Tweaker.ContMenuTwTp, 1130), "", True),
-                New ToolEntry(New IToolSource({New TwtkxchngcExplorerFolder()}), Uac.NewFolder, Localizator.SG.Tr(Uac.NewFolderTp, 1131), Localizator.SG.Tr(Uac.Tweaker.ConBLctlTw, 1132), True)
+                New ToolEntry(New StackPanel({New TwtkxchngcExplorerFolder()}), Uac.NewFolder, Localizator.SG.Tr(Uac.NewFolderTp, 1131), Localizator.SG.Tr(Uac.Tweaker.ConBLctlTw, 1132), True)
             })
         pr.Progress = 95
 
 
         Dim program As New ToolRibbonPage(Localizator.SG.Tr(Uac.Tweaker.TabProgrm, 1133), {
-                New ToolEntry(New IToolSource({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.Binary, 1134), {ControlFactory.GenSelct(New Binary())}),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.Binary, 1134), {ControlFactory.GenSelct(New Binary())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.Binary64, 1135), {ControlFactory.GenSelct(New Binary64())})}), Uac.Tweaker.Binary, Localizator.SG.Tr(Uac.Tweaker.BinaryTP, 1136), "", False),
-                New ToolEntry(New IToolSource({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.prg, 1137), {ControlFactory.GenBool(New PmDebug()), ControlFactory.GenBool(New StDbg()), ControlFactory.GenBool(New StPrGrp()), ControlFactory.GenBool(New DsblNprf()), ControlFactory.GenBool(New ProgramOption1()), ControlFactory.GenBool(New ProgramOption2())}),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.prg, 1137), {ControlFactory.GenBool(New PmDebug()), ControlFactory.GenBool(New StDbg()), ControlFactory.GenBool(New StPrGrp()), ControlFactory.GenBool(New DsblNprf()), ControlFactory.GenBool(New ProgramOption1()), ControlFactory.GenBool(New ProgramOption2())}),
                                                  New ConfigEntry(Localizator.SG.Tr("", 1138), {ControlFactory.GenBool(New ProgramSwitch()), ControlFactory.GenByCustomWidth(New ProgramInterval1(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval2(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval3(), 200)})}), "", Localizator.SG.Tr(Uac.Tweaker.prg, 1139), "", False),
-                New ToolEntry(New IToolSource({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.prg, 1140), 2, {ControlFactory.GenBool(New PrOptimize()), ControlFactory.GenBool(New PrOptimize2()), ControlFactory.GenBool(New PrOptimize3())}),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.prg, 1140), 2, {ControlFactory.GenBool(New PrOptimize()), ControlFactory.GenBool(New PrOptimize2()), ControlFactory.GenBool(New PrOptimize3())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.PrChckSure, 1141), {ControlFactory.GenSelct(New PrChck())})}), Uac.Tweaker.Pr, Localizator.SG.Tr(Uac.Tweaker.prTp, 1142), "", False),
-                New ToolEntry(New IToolSource({New Tw3D()}), Uac.T3, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.Tw3D, 1099), 1099), "", True)
+                New ToolEntry(New StackPanel({New Tw3D()}), Uac.T3, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.Tw3D, 1099), 1099), "", True)
             })
         pr.Progress = 97
 
 
         Dim warfe As New ToolRibbonPage(Localizator.SG.Tr(Uac.TabWar, 1145), {
-                New ToolEntry(New IToolSource({New ConfigEntry(Uac.CV2, {New Noblink(),
+                New ToolEntry(New StackPanel({New ConfigEntry(Uac.CV2, {New Noblink(),
                                                                                         ControlFactory.GenBool(New DisCache())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Localizator.SG.Tr(Uac.T, 1154), 1154), {ControlFactory.GenBool(New WarFeer()), ControlFactory.GenBool(New WarFeerM()), ControlFactory.GenBool(New WarFeerSm()), ControlFactory.GenBool(New WarFeerS()), ControlFactory.GenBool(New WarFeerCockLP()), ControlFactory.GenBool(New WarFeerCockra()), ControlFactory.GenBool(New WarFeerCockrac()), ControlFactory.GenBool(New WarFeerCockrat()), ControlFactory.GenBool(New WarFeerCockPr())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.T2, 1155), {ControlFactory.GenBool(New WarFeerNtCoA()),
                                          ControlFactory.GenBool(New WarFeerAtOoEo()), ControlFactory.GenBool(New WarFeerCrtR()), ControlFactory.GenBool(New _
                         WarFeerVuc()), ControlFactory.GenBool(New WarFeerNtOc()), ControlFactory.GenBool(New WarFeerNtAt())})}),
                         "Pr", Uac.Tweaker.WarFeerTr, "", False),
-                New ToolEntry(New IToolSource({New JastPlgs()}), Uac.Tweaker.Jast, Localizator.SG.Tr(Uac.Tweaker.JastTp, 1169), Localizator.SG.Tr(Uac.Tweaker.prTp, 1170), True),
-                New ToolEntry(New IToolSource({New Menagerie()}), Uac.Menagerie, Localizator.SG.Tr(Uac.Tweaker.Menagerie, 2551), "", True)
+                New ToolEntry(New StackPanel({New JastPlgs()}), Uac.Tweaker.Jast, Localizator.SG.Tr(Uac.Tweaker.JastTp, 1169), Localizator.SG.Tr(Uac.Tweaker.prTp, 1170), True),
+                New ToolEntry(New StackPanel({New Menagerie()}), Uac.Menagerie, Localizator.SG.Tr(Uac.Tweaker.Menagerie, 2551), "", True)
             })
         pr.Progress = 100
 
