@@ -76,7 +76,7 @@ Partial Class MainForm
         'RibbonControl1
         '
         Me.RibbonControl1.ApplicationButtonDropDownControl = Me.RibbonApplicationMenu
-        Me.RibbonControl1.Categories.AddRange(New DevExpress.XtraBars.BarManagerCategory() {New DevExpress.XtraBars.BarManagerCategory(StringDecoder.Decode("", 1), New System.Guid(StringDecoder.Decode("", 6))), New DevExpress.XtraBars.BarManagerCategory(StringDecoder.Decode("", 1), New System.Guid(StringDecoder.Decode("", 7)))})
+        Me.RibbonControl1.Categories.AddRange(New DevExpress.XtraBars.BarManagerCategory() {New DevExpress.XtraBars.BarManagerCategory(StringDecoder.Decode("", 1), If(StringDecoder.Decode("", 6) = "", System.Guid.Empty, New System.Guid(StringDecoder.Decode("", 6)))), New DevExpress.XtraBars.BarManagerCategory(StringDecoder.Decode("", 1), If(StringDecoder.Decode("", 7) = "", System.Guid.Empty, New System.Guid(StringDecoder.Decode("", 7))))})
         Me.RibbonControl1.Controller = Me.RibbonController
         Me.RibbonControl1.ExpandCollapseItem.Id = 0
         Me.RibbonControl1.ExpandCollapseItem.Name = ""

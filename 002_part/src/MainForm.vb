@@ -25,12 +25,12 @@ Partial Friend NotInheritable Class MainForm
     Private mNeedRefreshSMART As Boolean
 #End Region
 
-    Private Shared Property ConfirmExit As Boolean
+    Friend Shared Property ConfirmExit As Boolean
         Get
-            Return SettingsRegistry.GetValue(StringDecoder.Decode("", 1), True)
+            Return RegistrySettings.Read(StringDecoder.Decode("", 1), True)
         End Get
         Set(ByVal value As Boolean)
-            SettingsRegistry.SetValue(StringDecoder.Decode("", 2), value)
+            RegistrySettings.Write(StringDecoder.Decode("", 2), value)
         End Set
     End Property
 
@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class MainForm
             .DockController.LookAndFeel.SkinName = StringDecoder.Decode("", 7)
             .RibbonControl1.ColorScheme = DevExpress.XtraBars.Ribbon.RibbonControlColorScheme.Green
             .RibbonControl1.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonControlStyle.Office2010
-            .RibbonControl1.AutoSaveLayoutToXmlPath = AppSettings.GetDataFolder() & StringDecoder.Decode("", 1)
+            .RibbonControl1.AutoSaveLayoutToXmlPath = ProductInfo.DataFolder & StringDecoder.Decode("", 1)
             .RibbonControl1.AutoSaveLayoutToXml = True
             AddHandler .ActivateButton.ItemClick, AddressOf ShowActivation
             .RefreshTimer.Interval = 500
@@ -60,7 +60,7 @@ Partial Friend NotInheritable Class MainForm
 
 
         Text = StringDecoder.Decode("", 7)
-        SettingsRegistry.SetValue(StringDecoder.Decode("", 0), True)
+        RegistrySettings.Write(StringDecoder.Decode("", 0), True)
     End Sub
 
 #End Region
@@ -69,11 +69,12 @@ Partial Friend NotInheritable Class MainForm
     Private _issaving As Boolean = True
     Private _isamimating As Boolean = True
     Private ReadOnly mRunnings As New List(Of IRunable)
+    Private mCloseWithoutQuestions As Boolean
 #End Region
 
 #Region "ISaveable implementation"
     Public Sub Save() Implements Interfaces.ISaveable.Save
-        LogControl1.Save(AppSettings.GetLogFolder())
+        LogControl1.Save(ProductInfo.SecondaryDataFolder)
     End Sub
 #End Region
 
@@ -98,8 +99,8 @@ Partial Friend NotInheritable Class MainForm
         With Me
             .RibbonController.LookAndFeel.SkinName = StringDecoder.Decode("", 7)
             .LogControl1.AddOverviewUpdatedHandler(New System.EventHandler(AddressOf OnLogOverviewUpdated))
-            .LogControl1.Load(AppSettings.GetLogFolder())
-            MessageBus.Register(CType(.LogControl1, IPanelHost))
+            .LogControl1.Load(ProductInfo.SecondaryDataFolder)
+            NoticeDispatcher.AddListener(CType(.LogControl1, INoticeListener))
 
             .LogDockPanel.HideImmediately()
 
@@ -107,7 +108,7 @@ Partial Friend NotInheritable Class MainForm
             .Text = String.Format(StringDecoder.Decode("", 5),
                             StringDecoder.Decode("", 5), StringDecoder.Decode("", 7), StringDecoder.Decode("", 5))
 
-            LayoutStore.Load(AppSettings.GetDataFolder())
+            LayoutStore.Load(ProductInfo.DataFolder)
 
             LicenseManager.AddStatusChangedHandler(New System.EventHandler(AddressOf OnLicenseStatusChanged))
 
@@ -127,7 +128,7 @@ Partial Friend NotInheritable Class MainForm
             'Регистрируем документы
             For Each docpages As ToolRibbonPage In .mGroups
                 For Each entry As ToolEntry In docpages.Entries
-                    For Each doc As ConfigItem In entry.Provider.GetItems()
+                    For Each doc As BaseUserControl In entry.Provider.Items
                         Dim runable = TryCast(doc, Interfaces.IRunable)
                         If runable Is Nothing Then Continue For
                         RegisterRunable(runable)
@@ -142,7 +143,7 @@ Partial Friend NotInheritable Class MainForm
                 page.RaiseItemSelected(gr)
             End If
 
-            .ContentPanel.BackColor = AppSettings.PanelColor
+            .ContentPanel.BackColor = ProductInfo.PanelColor
 
             AddHandler .Shown, AddressOf OnFormShown
             AddHandler .FormClosed, AddressOf OnFormClosed
@@ -164,9 +165,9 @@ Partial Friend NotInheritable Class MainForm
             Sub(sender As Object, e As System.EventArgs)
                 Try
                     mRunnings.Add(runable)
-                    TaskbarNotifier.SetState(Me.Handle, NotifyMode.Busy)
+                    TaskbarProgress.SetProgressState(Me.Handle, ProgressState.Indeterminate)
                 Catch ex As Exception
-                    ErrorLog.Trace(ex)
+                    ErrorLogger.IgnoreError(ex)
                 End Try
             End Sub
         AddHandler runable.Stopped,
@@ -175,10 +176,10 @@ Partial Friend NotInheritable Class MainForm
                     If Me.Disposing OrElse Me.IsDisposed Then Return
                     mRunnings.Remove(runable)
                     If mRunnings.Count = 0 Then
-                        TaskbarNotifier.SetState(Me.Handle, NotifyMode.Normal)
+                        TaskbarProgress.SetProgressState(Me.Handle, ProgressState.NoProgress)
                     End If
                 Catch ex As Exception
-                    ErrorLog.Trace(ex)
+                    ErrorLogger.IgnoreError(ex)
                 End Try
             End Sub
     End Sub
@@ -196,7 +197,7 @@ Partial Friend NotInheritable Class MainForm
                         Dim index = i
                         Dim panel = New ReportDetailView(data, index)
                         mPartitions(i) = panel
-                        Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {panel}),
+                        Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {panel}),
                                                   StringDecoder.Decode("", 6),
                                                   String.Format(SG.Tr(StringDecoder.Decode("", 4), 1036),
                                                                 If(data.Hdds().Length > 1, String.Concat(StringDecoder.Decode("", 1), index + 1), "")),
@@ -207,7 +208,7 @@ Partial Friend NotInheritable Class MainForm
                         RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
                     Next
                 Catch ex As Exception
-                    ErrorLog.Warn(ex)
+                    ErrorLogger.LogToEventLog(ex)
                 End Try
             End Sub))
         System.Threading.Thread.Sleep(50)
@@ -217,7 +218,7 @@ Partial Friend NotInheritable Class MainForm
             Sub()
                 Try
                     mUsage = New ItemDetailsPanel(data)
-                    Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {mUsage}),
+                    Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {mUsage}),
                                               StringDecoder.Decode("", 7),
                                               SG.Tr(StringDecoder.Decode("", 5), 1038),
                                               SG.Tr(StringDecoder.Decode("", 6), 1039),
@@ -226,7 +227,7 @@ Partial Friend NotInheritable Class MainForm
                     page.AddEntry(entry)
                     RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
                 Catch ex As Exception
-                    ErrorLog.Warn(ex)
+                    ErrorLogger.LogToEventLog(ex)
                 End Try
             End Sub))
         System.Threading.Thread.Sleep(50)
@@ -236,14 +237,14 @@ Partial Friend NotInheritable Class MainForm
             Sub()
                 Try
                     If data.DiskInformations().Length > 0 Then
-                        Dim items = New ConfigItem(data.DiskInformations().Length - 1) {}
+                        Dim items = New BaseUserControl(data.DiskInformations().Length - 1) {}
                         mVolume = New DetailsForm(data.DiskInformations().Length - 1) {}
                         For i = 0 To data.DiskInformations().Length - 1
                             Dim sensor = New DetailsForm(data, i)
                             mVolume(i) = sensor
                             items(i) = sensor
                         Next
-                        Dim entry = New ToolEntry(New IToolSource(items),
+                        Dim entry = New ToolEntry(New StackPanel(items),
                                                   StringDecoder.Decode("", 2),
                                                   StringDecoder.Decode("", 5),
                                                   SG.Tr(StringDecoder.Decode("", 7), 1040),
@@ -253,7 +254,7 @@ Partial Friend NotInheritable Class MainForm
                         RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
                     End If
                 Catch ex As Exception
-                    ErrorLog.Warn(ex)
+                    ErrorLogger.LogToEventLog(ex)
                 End Try
             End Sub))
         System.Threading.Thread.Sleep(50)
@@ -265,7 +266,7 @@ Partial Friend NotInheritable Class MainForm
                     If data.GetEntries().Length > 0 Then
                         For i = 0 To data.GetEntries().Length - 1
                             mPhisicalDisk.Add(New EntryEditor(data, i))
-                            Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {mPhisicalDisk(i)}),
+                            Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {mPhisicalDisk(i)}),
                                                       StringDecoder.Decode("", 4),
                                                       String.Format(SG.Tr(StringDecoder.Decode("", 2), 1041),
                                                                     If(data.Hdds().Length > 1, String.Concat(StringDecoder.Decode("", 0), i + 1), "")),
@@ -277,7 +278,7 @@ Partial Friend NotInheritable Class MainForm
                         Next
                     End If
                 Catch ex As Exception
-                    ErrorLog.Warn(ex)
+                    ErrorLogger.LogToEventLog(ex)
                 End Try
             End Sub))
         System.Threading.Thread.Sleep(50)
@@ -288,7 +289,7 @@ Partial Friend NotInheritable Class MainForm
             Sub()
                 Try
                     mMonitorControl = New SingleItemPanel(data)
-                    Dim entry = New ToolEntry(CType(mMonitorControl, IToolSource),
+                    Dim entry = New ToolEntry(mMonitorControl,
                                               StringDecoder.Decode("", 8),
                                               SG.Tr(StringDecoder.Decode("", 7), 1043),
                                               SG.Tr(StringDecoder.Decode("", 2), 1044),
@@ -297,7 +298,7 @@ Partial Friend NotInheritable Class MainForm
                     page.AddEntry(entry)
                     RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
                 Catch ex As Exception
-                    ErrorLog.Warn(ex)
+                    ErrorLogger.LogToEventLog(ex)
                 End Try
             End Sub))
         If Me.Disposing OrElse Me.IsDisposed Then Return
@@ -314,7 +315,7 @@ Partial Friend NotInheritable Class MainForm
                 Dim index = i
                 reader.Refresh(i)
                 If reader.IsSmartCorrect Then
-                    Dim entry = New ToolEntry(New IToolSource(New ConfigItem() {New DiskItem(reader, index)}),
+                    Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {New DiskItem(reader, index)}),
                                               StringDecoder.Decode("", 7),
                                               String.Format(SG.Tr(StringDecoder.Decode("", 5), 1045), number),
                                               SG.Tr(StringDecoder.Decode("", 4), 1046),
@@ -326,7 +327,7 @@ Partial Friend NotInheritable Class MainForm
                 End If
             Next
         Catch ex As Exception
-            ErrorLog.Warn(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -345,7 +346,7 @@ Partial Friend NotInheritable Class MainForm
             mMonitorControl.SetItemData(disks)
         Catch ex As Exception
             RefreshTimer.Enabled = False
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
     End Sub
     Private Sub OnLogOverviewUpdated(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -371,7 +372,7 @@ Partial Friend NotInheritable Class MainForm
                 If dc.ViewType Is gr Then
                     If ShowEntry(dc) Then
                         Application.DoEvents()
-                        runable = TryCast(dc.Provider.GetItems()(0), Interfaces.IRunable)
+                        runable = TryCast(dc.Provider.Items(0), Interfaces.IRunable)
                         If runable IsNot Nothing AndAlso DirectCast(dc.Provider, Control).Enabled Then
                             runable.StartRun()
                         End If
@@ -389,11 +390,11 @@ Partial Friend NotInheritable Class MainForm
     'Восстанавливаем последний размер и полжение панели
     Private Sub RestoreDockPanelSize()
         Try
-            Dim sw = SettingsRegistry.GetValue(StringDecoder.Decode("", 6), 930)
-            Dim sh = SettingsRegistry.GetValue(StringDecoder.Decode("", 6), 170)
+            Dim sw = RegistrySettings.Read(StringDecoder.Decode("", 6), 930)
+            Dim sh = RegistrySettings.Read(StringDecoder.Decode("", 6), 170)
             LogDockPanel.Size = New Size(sw, sh)
         Catch ex As Exception
-            ErrorLog.Warn(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -402,7 +403,7 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub UpdateLicenseButtons()
-        If AppSettings.IsLimitedEdition Then
+        If ProductInfo.IsDemoMode Then
             ActivateButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
             LicenseStatusButton.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
 
@@ -432,11 +433,11 @@ Partial Friend NotInheritable Class MainForm
                 Me.LogControl1.EnsureHandle()
             End If
 
-            mAdmin = SettingsRegistry.GetValue(StringDecoder.Decode("", 4), False)
+            mAdmin = RegistrySettings.Read(StringDecoder.Decode("", 4), False)
             If Not mAdmin Then
-                Messages.ShowNotice(SG.Tr(StringDecoder.Decode("", 2), 1052))
+                MessageBoxHelper.ShowInfo(SG.Tr(StringDecoder.Decode("", 2), 1052))
                 ShowWelcome()
-                SettingsRegistry.SetValue(StringDecoder.Decode("", 1), True)
+                RegistrySettings.Write(StringDecoder.Decode("", 1), True)
             End If
 
 
@@ -447,16 +448,16 @@ Partial Friend NotInheritable Class MainForm
                 If dpi > 96 Then
 
 
-                    If Not SettingsRegistry.GetValue(StringDecoder.Decode("", 7), False) Then
+                    If Not RegistrySettings.Read(StringDecoder.Decode("", 7), False) Then
 
-                        If Messages.AskYesNo(String.Format(SG.Tr(StringDecoder.Decode("", 7), 2580), StringDecoder.Decode("", 8))) = DialogResult.Yes Then
+                        If MessageBoxHelper.ShowQuestion(String.Format(SG.Tr(StringDecoder.Decode("", 7), 2580), StringDecoder.Decode("", 8))) = DialogResult.Yes Then
                             Dim info = New ProcessStartInfo(StringDecoder.Decode("", 7), StringDecoder.Decode("", 5))
                             info.UseShellExecute = True
 
                             Process.Start(info)
                         End If
 
-                        SettingsRegistry.SetValue(StringDecoder.Decode("", 1), True)
+                        RegistrySettings.Write(StringDecoder.Decode("", 1), True)
 
                     End If
                 End If
@@ -465,8 +466,8 @@ Partial Friend NotInheritable Class MainForm
 
 
             If Environment.MachineName.ToLower = StringDecoder.Decode("", 4) Then
-                MessageBus.Publish(New Notification("Activated",
-                                                    NotificationLevel.Information,
+                NoticeDispatcher.Notify(New Notice("Activated",
+                                                    Severity.Information,
                                                     StringDecoder.Decode("", 5),
                                                     String.Format(StringDecoder.Decode("", 3), (Now - Startup.StartTime).TotalMilliseconds)))
             End If
@@ -474,7 +475,7 @@ Partial Friend NotInheritable Class MainForm
             Me.Activate()
             Return
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
     End Sub
 
@@ -484,13 +485,13 @@ Partial Friend NotInheritable Class MainForm
         Try
             LoadStartupPanels()
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
 
         Try
             LoadSmartDisks()
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
     End Sub
 
@@ -504,14 +505,14 @@ Partial Friend NotInheritable Class MainForm
 
             AppState.RunWithMessage(Nothing, s, AddressOf LaunchWelcome)
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
     End Sub
 
     Private Shared Function AskForActivation() As Boolean
         If Not LicenseManager.IsActivated() AndAlso LicenseManager.TrialDaysLeft() <= 0 AndAlso
-           Messages.AskYesNo(SG.Tr(StringDecoder.Decode("", 6), 1056)) = System.Windows.Forms.DialogResult.Yes AndAlso
-           ActivationForm.ShowActivation() = DialogResult.OK Then
+           MessageBoxHelper.ShowQuestion(SG.Tr(StringDecoder.Decode("", 6), 1056)) = System.Windows.Forms.DialogResult.Yes AndAlso
+           HelpDialog.ShowModal() = DialogResult.OK Then
             Return True
         End If
         Return False
@@ -526,28 +527,28 @@ Partial Friend NotInheritable Class MainForm
         Microsoft.Win32.Registry.CurrentConfig.Close()
 
         'Сохраняем 
-        Me.LogControl1.Save(AppSettings.GetLogFolder())
-        Scaners.Base.UnselectedItems.GetDefault(AppSettings.GetDataFolder()).Save()
-        LayoutStore.Save(AppSettings.GetDataFolder())
+        Me.LogControl1.Save(ProductInfo.SecondaryDataFolder)
+        Scaners.Base.UnselectedItems.GetDefault(ProductInfo.DataFolder).Save()
+        LayoutStore.Save(ProductInfo.DataFolder)
     End Sub
 
     Private Sub OnItemSelected(ByVal sender As Object, ByVal e As ItemSelectedEventArgs)
         Try
-            If e.Entry.Provider.RequiresConfirmation() Then
-                If Not e.Entry.IsHighlighted OrElse Not AppSettings.IsLimitedEdition Then
+            If Not e.Entry.Provider.IsActivated Then
+                If Not e.Entry.IsHighlighted OrElse Not ProductInfo.IsDemoMode Then
                     AppState.RunWithMessage(Me, SG.Tr(StringDecoder.Decode("", 4), 1057), Sub() ShowEntry(e.Entry))
                     Return
                 End If
             End If
             ShowEntry(e.Entry)
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
     End Sub
 
     Private Function ShowEntry(ByVal entry As ToolEntry) As Boolean
         Try
-            If entry.IsHighlighted AndAlso AppSettings.IsLimitedEdition Then
+            If entry.IsHighlighted AndAlso ProductInfo.IsDemoMode Then
                 Dim about As New AboutForm(entry.Caption)
                 about.ShowDialog()
                 UpdateButtonStates()
@@ -557,7 +558,7 @@ Partial Friend NotInheritable Class MainForm
             End If
 
             Me.mIShowed = entry
-            entry.Provider.SetTitle(entry.Caption & entry.Description)
+            entry.Provider.HeaderText = entry.Caption & entry.Description
             UpdateButtonStates()
             System.Windows.Forms.Application.DoEvents()
             ContentPanel.Controls.Clear()
@@ -566,10 +567,10 @@ Partial Friend NotInheritable Class MainForm
             DirectCast(entry.Provider, Control).Dock = DockStyle.Fill
             ContentPanel.Controls.Add(DirectCast(entry.Provider, Control))
             System.Windows.Forms.Application.DoEvents()
-            entry.Provider.Initialize()
-            entry.Provider.ShowContent()
+            entry.Provider.ActivateItems()
+            entry.Provider.RefreshItems()
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
             Return False
         End Try
 
@@ -583,9 +584,7 @@ Partial Friend NotInheritable Class MainForm
     End Sub
     Private Sub OnFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
 
-        LogService.Stop()
-
-        If ConfirmExit Then
+        If ConfirmExit AndAlso Not mCloseWithoutQuestions Then
 
 
             Dim actives = mRunnings.ToArray
@@ -603,28 +602,28 @@ Partial Friend NotInheritable Class MainForm
                     warnings = String.Concat(attachment, StringDecoder.Decode("", 2))
                 End If
 
-                If Messages.AskYesNo(warnings) <> System.Windows.Forms.DialogResult.Yes Then
+                If MessageBoxHelper.ShowQuestion(warnings) <> System.Windows.Forms.DialogResult.Yes Then
                     e.Cancel = True
                     Return
                 End If
             End If
 
 
-            If ChangeJournal.HasChanges() Then
-                Dim result = Messages.Ask(SG.Tr(StringDecoder.Decode("", 3), 1059), MessageBoxButtons.YesNoCancel)
+            If SettingsPersistence.HasModifications() Then
+                Dim result = MessageBoxHelper.ShowWithButtons(SG.Tr(StringDecoder.Decode("", 3), 1059), MessageBoxButtons.YesNoCancel)
                 If result = DialogResult.Cancel Then
                     e.Cancel = True
                     Return
                 End If
                 If result = DialogResult.No Then
-                    ChangeJournal.RollBack()
-                    ChangeJournal.Clear()
+                    SettingsPersistence.RestoreAll()
+                    SettingsPersistence.Clear()
                 End If
             End If
 
 
             Dim noPotion = Not mAdmin
-            If Not noPotion AndAlso Not LicenseManager.IsActivated() AndAlso Not AppSettings.IsLimitedEdition Then
+            If Not noPotion AndAlso Not LicenseManager.IsActivated() AndAlso Not ProductInfo.IsDemoMode Then
                 Dim notifiy = String.Format(SG.Tr(StringDecoder.Decode("", 5), 1058),
                                             LicenseManager.TrialDaysLeft())
 
@@ -632,6 +631,7 @@ Partial Friend NotInheritable Class MainForm
                 trial.ShowDialog()
             End If
         End If
+        LogService.Stop()
         _issaving = False
         SaveSizeAndLocation()
 
@@ -639,33 +639,33 @@ Partial Friend NotInheritable Class MainForm
     End Sub
     Private Sub SaveSizeAndLocation()
         If Me.WindowState = FormWindowState.Normal Then
-            SettingsRegistry.SetValue(StringDecoder.Decode("", 3), Me.Location.X)
-            SettingsRegistry.SetValue(StringDecoder.Decode("", 1), Me.Location.Y)
-            SettingsRegistry.SetValue(StringDecoder.Decode("", 3), Me.Width)
-            SettingsRegistry.SetValue(StringDecoder.Decode("", 2), Me.Height)
+            RegistrySettings.Write(StringDecoder.Decode("", 3), Me.Location.X)
+            RegistrySettings.Write(StringDecoder.Decode("", 1), Me.Location.Y)
+            RegistrySettings.Write(StringDecoder.Decode("", 3), Me.Width)
+            RegistrySettings.Write(StringDecoder.Decode("", 2), Me.Height)
         End If
 
         If Me.WindowState <> FormWindowState.Minimized Then
-            SettingsRegistry.SetValue(StringDecoder.Decode("", 5), Me.WindowState)
+            RegistrySettings.Write(StringDecoder.Decode("", 5), Me.WindowState)
         End If
 
-        SettingsRegistry.SetValue(StringDecoder.Decode("", 7), LogDockPanel.Visibility)
-        SettingsRegistry.SetValue(StringDecoder.Decode("", 4), LogDockPanel.Size.Width)
-        SettingsRegistry.SetValue(StringDecoder.Decode("", 3), LogDockPanel.Size.Height)
-        SettingsRegistry.Flush()
+        RegistrySettings.Write(StringDecoder.Decode("", 7), LogDockPanel.Visibility)
+        RegistrySettings.Write(StringDecoder.Decode("", 4), LogDockPanel.Size.Width)
+        RegistrySettings.Write(StringDecoder.Decode("", 3), LogDockPanel.Size.Height)
+        RegistrySettings.FlushAll()
     End Sub
 
     Private Sub LoadSizeAndLocation()
         Try
-            Me.WindowState = SettingsRegistry.GetValue(StringDecoder.Decode("", 7), FormWindowState.Normal)
+            Me.WindowState = RegistrySettings.Read(StringDecoder.Decode("", 7), FormWindowState.Normal)
             If Me.WindowState = FormWindowState.Normal Then
-                Me.Width = SettingsRegistry.GetValue(StringDecoder.Decode("", 3), 938)
-                Me.Height = SettingsRegistry.GetValue(StringDecoder.Decode("", 8), 663)
-                Me.Location = New Point(SettingsRegistry.GetValue(StringDecoder.Decode("", 8), 50),
-                                        SettingsRegistry.GetValue(StringDecoder.Decode("", 2), 50))
+                Me.Width = RegistrySettings.Read(StringDecoder.Decode("", 3), 938)
+                Me.Height = RegistrySettings.Read(StringDecoder.Decode("", 8), 663)
+                Me.Location = New Point(RegistrySettings.Read(StringDecoder.Decode("", 8), 50),
+                                        RegistrySettings.Read(StringDecoder.Decode("", 2), 50))
             End If
         Catch ex As Exception
-            ErrorLog.Warn(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -674,47 +674,51 @@ Partial Friend NotInheritable Class MainForm
         settings.ShowDialog()
     End Sub
     Private Sub OnRestorePointClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        If Messages.AskYesNo(SG.Tr(StringDecoder.Decode("", 5), 1061)) = System.Windows.Forms.DialogResult.Yes Then
+        If MessageBoxHelper.ShowQuestion(SG.Tr(StringDecoder.Decode("", 5), 1061)) = System.Windows.Forms.DialogResult.Yes Then
             Dim s = StringDecoder.Decode("", 8)
 
-            AppState.RunWithMessage(Nothing, s, AddressOf LaunchRestore)
-            Messages.ShowInfo(SG.Tr(StringDecoder.Decode("", 1), 1062))
+            Try
+                AppState.RunWithMessage(Nothing, s, AddressOf LaunchRestore)
+                MessageBoxHelper.ShowInfo(SG.Tr(StringDecoder.Decode("", 1), 1062))
+            Catch ex As Exception
+                ErrorLogger.ReportError(ex)
+            End Try
         End If
     End Sub
     Private Sub OnUndoClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        If Messages.AskYesNo(SG.Tr(StringDecoder.Decode("", 0), 1063)) = System.Windows.Forms.DialogResult.Yes Then
-            ChangeJournal.RollBack()
+        If MessageBoxHelper.ShowQuestion(SG.Tr(StringDecoder.Decode("", 0), 1063)) = System.Windows.Forms.DialogResult.Yes Then
+            SettingsPersistence.RestoreAll()
         End If
     End Sub
 
     Private Sub OnExitClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        ConfirmExit = False
+        mCloseWithoutQuestions = True
 
         Me.Close()
     End Sub
     Private Sub OnExitRestartExplorerClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        ConfirmExit = False
+        mCloseWithoutQuestions = True
         ExitService.SetMode(ExitMode.RestartExplorer)
 
         Me.Close()
     End Sub
     Private Sub OnExitLogOffClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        ConfirmExit = False
+        mCloseWithoutQuestions = True
         ExitService.SetMode(ExitMode.LogOff)
         Me.Close()
     End Sub
     Private Sub OnExitRestartClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        ConfirmExit = False
+        mCloseWithoutQuestions = True
         ExitService.SetMode(ExitMode.Restart)
         Me.Close()
     End Sub
 
     Private Shared Sub ShowActivation()
-        If AppSettings.IsLimitedEdition Then
+        If ProductInfo.IsDemoMode Then
             ContactSupport()
             Return
         End If
-        ActivationForm.ShowActivation()
+        HelpDialog.ShowModal()
     End Sub
 
     Private Shared Sub ContactSupport()
@@ -724,7 +728,7 @@ Partial Friend NotInheritable Class MainForm
             Try
                 Process.Start("explorer.exe", "https://www.contact.example/index.php?mo=contacts&ac=index")
             Catch
-                Messages.ShowInfo(String.Format(SG.Tr(StringDecoder.Decode("", 4), 1064),
+                MessageBoxHelper.ShowInfo(String.Format(SG.Tr(StringDecoder.Decode("", 4), 1064),
                                                 "https://www.contact.example/index.php?mo=contacts&ac=index"))
             End Try
         End Try
@@ -734,7 +738,7 @@ Partial Friend NotInheritable Class MainForm
         ApplySMARTData()
         mSmartRefreshCounter += 1
 
-        If Not AppSettings.IsLimitedEdition AndAlso LicenseManager.IsActivated() Then
+        If Not ProductInfo.IsDemoMode AndAlso LicenseManager.IsActivated() Then
             LicenseStatusButton.Glyph = Nothing
             LicenseStatusButton.Caption = Nothing
             Return
@@ -743,10 +747,10 @@ Partial Friend NotInheritable Class MainForm
         If mSmartRefreshCounter <= 11 Then
             If _isamimating Then
                 LicenseStatusButton.Caption = Nothing
-                LicenseStatusButton.Glyph = Images.GetImage("Pics/Guaranty.png")
+                LicenseStatusButton.Glyph = ResourceImages.GetImage("Pics/Guaranty.png")
             Else
-                LicenseStatusButton.Glyph = Images.GetImage("Pics/Warning.png")
-                LicenseStatusButton.Caption = If(AppSettings.IsLimitedEdition, SG.Tr(StringDecoder.Decode("", 8), 1065),
+                LicenseStatusButton.Glyph = ResourceImages.GetImage("Pics/Warning.png")
+                LicenseStatusButton.Caption = If(ProductInfo.IsDemoMode, SG.Tr(StringDecoder.Decode("", 8), 1065),
                                 String.Format(SG.Tr(StringDecoder.Decode("", 2), 1066), LicenseManager.TrialDaysLeft()))
             End If
             _isamimating = Not _isamimating
@@ -764,7 +768,7 @@ Partial Friend NotInheritable Class MainForm
             Dim attributs As String = String.Format(StringDecoder.Decode("", 6), startup_directory)
             Process.Start("hh.exe", attributs)
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
     End Sub
     Private Sub OnOpenFolderClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
@@ -774,7 +778,7 @@ Partial Friend NotInheritable Class MainForm
             Dim parameters As String = String.Format(StringDecoder.Decode("", 3), StartupDirectory)
             Process.Start("Explorer.exe", parameters)
         Catch ex As Exception
-            ErrorLog.Report(ex)
+            ErrorLogger.ReportError(ex)
         End Try
     End Sub
 
@@ -795,12 +799,12 @@ Partial Friend NotInheritable Class MainForm
 #Region "Link processing"
     Private Shared Sub LaunchWelcome()
         Application.DoEvents()
-        Dim f = New Launcher(String.Format(StringDecoder.Decode("", 1), StringDecoder.Decode("", 5), StringDecoder.Decode("", 2)))
-        f.Launch()
+        Dim f = New ShellLauncher() With {.Operation = ShellLauncher.Open, .File = String.Format(StringDecoder.Decode("", 1), StringDecoder.Decode("", 5), StringDecoder.Decode("", 2))}
+        f.Start()
     End Sub
 
     Private Shared Sub LaunchRestore()
-        Dim f = New Launcher(String.Format(StringDecoder.Decode("", 1), StringDecoder.Decode("", 5), StringDecoder.Decode("", 5)))
+        Dim f = New RestorePointCreator(String.Format(StringDecoder.Decode("", 1), StringDecoder.Decode("", 5), StringDecoder.Decode("", 5)))
         f.Launch()
     End Sub
 #End Region

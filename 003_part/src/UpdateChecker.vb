@@ -56,7 +56,7 @@ Public Class UpdateChecker
 
                     doc.LoadXml(result)
 
-                    For Each node As XmlNode In doc.ChildNodes(0)
+                    For Each node As XmlNode In doc.DocumentElement
                         If node.NodeType <> XmlNodeType.Comment Then
                             Dim title As String = node(StringLookup.a("", 8)).InnerText
                             Dim dateString As String = node(StringLookup.a("", 7)).InnerText
