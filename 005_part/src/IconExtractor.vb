@@ -220,6 +220,34 @@ Public Module IconExtractor
         Return IconEntry
     End Function
 
+    ''' <summary>
+    ''' The shell's icon picker (PickIconDlg): forwards to ReadIconPath
+    ''' </summary>
+    Public Function PickIconDlg(ByVal hWnd As IntPtr, ByVal iconPath As StringBuilder, ByVal bufferSize As Integer, ByRef iconIndex As Integer) As Integer
+        Return ReadIconPath(hWnd, iconPath, bufferSize, iconIndex)
+    End Function
+
+    ''' <summary>
+    ''' Icon number i of a file: forwards to LoadIcon
+    ''' </summary>
+    Public Function GetIcon(ByVal Path As String, ByVal i As Integer) As Icon
+        Return LoadIcon(Path, i)
+    End Function
+
+    ''' <summary>
+    ''' The icon the shell shows for a file: forwards to GetFileIcon
+    ''' </summary>
+    Public Function ExtractIcon(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
+        Return GetFileIcon(file, size, saveTo)
+    End Function
+
+    ''' <summary>
+    ''' The icon the shell shows for a file: forwards to GetFileIcon
+    ''' </summary>
+    Public Function GetIconForFile(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
+        Return GetFileIcon(file, size, saveTo)
+    End Function
+
     Private ReadOnly IconStash As New List(Of Icon)
 
 End Module
