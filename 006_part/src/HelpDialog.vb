@@ -27,13 +27,13 @@ Partial Public Class HelpDialog
     Private Sub viewPasswB_Click(sender As Object, e As EventArgs)
 
         Try
-            If ServiceFlags.s Then
-                Notifier.c(Localizator.SG.Tr("", 907))
+            If ProductInfo.IsDemoMode Then
+                MessageBoxHelper.ShowInfo(Localizator.SG.Tr("", 907))
                 Return
             End If
             Process.Start("", "")
         Catch
-            Notifier.d(String.Format(Localizator.SG.Tr("", 1191), ""))
+            MessageBoxHelper.ShowWarning(String.Format(Localizator.SG.Tr("", 1191), ""))
         End Try
     End Sub
 
@@ -43,12 +43,12 @@ Partial Public Class HelpDialog
 
     Private Sub acceptBtn_Click(sender As Object, e As EventArgs)
         If Me.currPasswTB.Text.Trim().Length = 0 Then
-            Notifier.d(Localizator.SG.Tr("", 1192))
+            MessageBoxHelper.ShowWarning(Localizator.SG.Tr("", 1192))
             Return
         End If
 
         If Me.newPasswTB.Text.Trim().Length = 0 Then
-            Notifier.d(Localizator.SG.Tr("", 1193))
+            MessageBoxHelper.ShowWarning(Localizator.SG.Tr("", 1193))
             Return
         End If
 
@@ -56,14 +56,14 @@ Partial Public Class HelpDialog
             If LoginValidator.a(Me.currPasswTB.Text, Me.newPasswTB.Text) Then
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
-                Notifier.c(String.Format("", Localizator.SG.Tr("", 1194), ""))
+                MessageBoxHelper.ShowInfo(String.Format("", Localizator.SG.Tr("", 1194), ""))
                 LoginValidator.b = True
             Else
                 Dim errMessage As String = String.Format(Localizator.SG.Tr("", 1195), "", "")
-                Notifier.d(Localizator.SG.Tr("", 1196) + errMessage)
+                MessageBoxHelper.ShowWarning(Localizator.SG.Tr("", 1196) + errMessage)
             End If
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -98,7 +98,7 @@ Partial Public Class HelpDialog
                 Threading.Thread.Sleep(500)
             Next
         Catch ex As Exception
-            ErrorLogger.c(ex)
+            ErrorLogger.IgnoreError(ex)
         End Try
     End Sub
 

@@ -14,7 +14,7 @@ Public Class TransferForm
     Public Sub New()
 
         InitializeComponent()
-        PictureEdit1.Image = ImageResources.b("key-add-48.ico")
+        PictureEdit1.Image = ResourceImages.GetImage("key-add-48.ico")
         If _listHost.wm.SelectedItems.Count <> 0 Then
             Lb_SourceValue.Text = _listHost.wm.SelectedItems(0).Text
             Lb_SourceArg.Text = _listHost.wm.SelectedItems(0).SubItems(1).Text
@@ -87,9 +87,9 @@ Public Class TransferForm
                 Application.DoEvents()
                 _listHost.wm.Items.Clear()
                 PopulateList(_listHost.wm)
-                ShellRefresher.d()
+                ShellNotifier.NotifyAssociationChanged()
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
             Me.Close()
         End If
@@ -101,7 +101,7 @@ Public Class TransferForm
 
     ' Переменные уровня класса
     Private Shared Reg_Value As String ' Локальная переменная, для имени значения в реестре
-    Public Shared _listHost As ItemListHost ' Владелец списка переменных
+    Public Shared _listHost As New ItemListHost ' Владелец списка переменных
     Private Shared FirstReg As ListViewItem ' Локальная переменная, для добавления элементов списка
     Private Shared Reg_Key As RegistryKey ' Локальная переменная, указывающая на обрабатываемый раздел реестра
 
@@ -125,7 +125,7 @@ Public Class TransferForm
             End If
             item_Reg.Items.Add(FirstReg)
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
 
         ' Проверка наличия в пользовательских переменных
@@ -148,7 +148,7 @@ Public Class TransferForm
                 item_Reg.Items.Add(FirstReg)
             Next
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -159,19 +159,19 @@ Public Class TransferForm
     Public Sub ExecuteTransfer(ByVal Reg_Root As String, ByVal Reg_Key As String, ByVal Reg_Value As String, ByVal Reg_Sector As String, ByVal Reg_Destination As String)
         Try
             If Reg_Sector <> "" AndAlso Reg_Destination <> "" Then
-                If Reg_Root = "" Then
+                If Reg_Root <> "" Then
                     StartMove(Reg_Sector, Reg_Destination, True)
-                ElseIf Reg_Root = "" Then
+                Else
                     StartCopy(Reg_Sector, Reg_Destination, True)
                 End If
             End If
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
         If Reg_Key = "HKEY_CURRENT_USER" Then
-            Registry.CurrentUser.CreateSubKey("Environment").SetValue(Reg_Value, Reg_Destination, RegistryValueKind.ExpandString)
+            WriteVariable(Registry.CurrentUser.CreateSubKey("Environment"), Reg_Value, Reg_Destination)
         ElseIf Reg_Key = "HKEY_LOCAL_MACHINE" Then
-            Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\").SetValue(Reg_Value, Reg_Destination, RegistryValueKind.ExpandString)
+            WriteVariable(Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\"), Reg_Value, Reg_Destination)
         End If
     End Sub
 
@@ -276,7 +276,7 @@ Public Class TransferForm
     Public Function IsDefaultLocation(ByVal Reg_Value As String, ByVal Reg_Path As String) As Boolean
         Dim Result As Boolean = False
         Dim Reg_Sector_In As String = "" ' Временная переменная для пути по умолчанию
-        Dim Reg_User_Name As String = Path.GetPathRoot(Environment.SystemDirectory) + "Users\" + Environment.UserName ' Определяем путь к профилю текущего пользователя
+        Dim Reg_User_Name As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) ' Определяем путь к профилю текущего пользователя
         Reg_Value = Reg_Value.ToLower() ' Приводим все символы строки к нижнему регистру
         ' Определяем путь по умолчанию
         Select Case Reg_Value
@@ -336,7 +336,7 @@ Public Class TransferForm
                 End If
                 Result = False
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
         End If
         Return Result
@@ -388,7 +388,7 @@ Public Class TransferForm
             Move_CopyFiles(Source_Key_Value, Move_Destination_Key_Value)
             Move_Key_Value_Local(Source_Key_Value)
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -397,7 +397,7 @@ Public Class TransferForm
             Count_Files_Del(Source_Key_Value)
             Delete_Key_Value(Source_Key_Value)
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -408,7 +408,7 @@ Public Class TransferForm
                 Count_Files_Del(Dir_Info_Del)
                 Delete_Key_Value(Dir_Info_Del) ' Рекурсивный вызов функции с обработкой текущего каталога
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
         Next
     End Sub
@@ -431,7 +431,7 @@ Public Class TransferForm
                 Move_CopyFiles(Dir_Info, ShadowDir)
                 Move_Key_Value_Local(Dir_Info) ' Рекурсивный вызов функции с обработкой текущего каталога
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
             Application.DoEvents()
         Next
@@ -442,7 +442,7 @@ Public Class TransferForm
             Try
                 File.Copy(Dir_Info_Files, KeyValue_Destination_Key_Value + "\" + Path.GetFileName(Dir_Info_Files), True)
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
             Application.DoEvents()
         Next
@@ -470,9 +470,9 @@ Public Class TransferForm
                 End If
                 _listHost.wm.Items.Clear()
                 PopulateList(_listHost.wm)
-                ShellRefresher.d()
+                ShellNotifier.NotifyAssociationChanged()
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
             Me.Close()
         End If
@@ -485,7 +485,7 @@ Public Class TransferForm
     Public Sub SaveRegistryEntry(ByVal Reg_Root As String, ByVal Reg_Key As String, ByVal Reg_Value As String, ByVal Reg_Sector As String)
         Dim KeyValue As String = "" ' Временная переменная для записываемого значения
         Dim Reg_Sector_Out As String = "" ' Временная переменная для целевого каталога
-        Dim Reg_User_Name As String = Path.GetPathRoot(Environment.SystemDirectory) + "Users\" + Environment.UserName ' Определяем путь к профилю текущего пользователя
+        Dim Reg_User_Name As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) ' Определяем путь к профилю текущего пользователя
         Reg_Value = Reg_Value.ToLower() ' Приводим все символы строки к нижнему регистру
         ' Определяем пути для перемещения
         If Reg_Key = "HKEY_CURRENT_USER" Then
@@ -561,18 +561,32 @@ Public Class TransferForm
             KeyValue = "BootDir"
             Reg_Sector_Out = Directory.GetParent(Environment.SystemDirectory).FullName + "\Windows"
         End If
-        If Reg_Root = "" Then
+        If Reg_Root <> "" AndAlso Reg_Sector <> "" AndAlso Reg_Sector_Out <> "" Then
             StartMove(Reg_Sector, Reg_Sector_Out, True)
-        ElseIf Reg_Root = "" Then
+        ElseIf Reg_Sector <> "" AndAlso Reg_Sector_Out <> "" Then
             StartCopy(Reg_Sector, Reg_Sector_Out, True)
         End If
         If Reg_Key = "HKEY_CURRENT_USER" Then
-            Registry.CurrentUser.CreateSubKey("Environment").SetValue(Reg_Value, KeyValue, RegistryValueKind.ExpandString)
+            WriteVariable(Registry.CurrentUser.CreateSubKey("Environment"), Reg_Value, Reg_Sector_Out)
         ElseIf Reg_Key = "HKEY_LOCAL_MACHINE" Then
-            Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\").SetValue(Reg_Value, KeyValue, RegistryValueKind.ExpandString)
+            WriteVariable(Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\"), Reg_Value, Reg_Sector_Out)
         End If
     End Sub
 
 #End Region
+
+    ''' <summary>
+    ''' Writes the variable as the value type chosen in Rg_KeyValueType (REG_SZ, REG_EXPAND_SZ, REG_MULTI_SZ)
+    ''' </summary>
+    Private Sub WriteVariable(ByVal key As RegistryKey, ByVal name As String, ByVal value As String)
+        Select Case Rg_KeyValueType.SelectedIndex
+            Case 0
+                key.SetValue(name, value, RegistryValueKind.String)
+            Case 2
+                key.SetValue(name, New String() {value}, RegistryValueKind.MultiString)
+            Case Else
+                key.SetValue(name, value, RegistryValueKind.ExpandString)
+        End Select
+    End Sub
 
 End Class
