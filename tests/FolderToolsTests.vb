@@ -22,4 +22,36 @@ Public Class FolderToolsTests
             Assert.True(File.Exists(defaultPath & "\sub\a.txt"))
         End Using
     End Sub
+
+    Private Shared Function Field(Of T)(ByVal owner As Object, ByVal name As String) As T
+        Return CType(owner.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner), T)
+    End Function
+
+    <Fact>
+    Public Sub ChangingAnIconStoresTheLocationAndKeepsTheBackup_RevertRestoresIt()
+        Dim folder As String = NewFolder()
+        Using bmp As New Bitmap(16, 16)
+            bmp.Save(Path.Combine(folder, "computer.png"), Imaging.ImageFormat.Png)
+        End Using
+        Dim iconFile As String = folder & "\computer.png"
+        Dim section As String = "CLSID\{20D04FE0-3AEA-1069-A2D8-08002B30309D}\DefaultIcon"
+        Registry.ClassesRoot.CreateSubKey(section).SetValue("", iconFile)
+        Using host As New Form(), page As New ShortcutsPage()
+            host.Controls.Add(page)
+            host.Show()
+            CType(page, IIconEditor).Init()
+            Dim list As ListView = Field(Of ListView)(page, "shortcutsList")
+            Assert.Equal(1, list.Items.Count)
+            Assert.Equal(0, list.Items(0).ImageIndex)
+            list.Items(0).Selected = True
+            Assert.Equal(1, list.SelectedItems.Count)
+            list.ContextMenuStrip.Items(0).PerformClick()
+            Assert.Equal(iconFile & ",0", Registry.ClassesRoot.OpenSubKey(section).GetValue(""))
+            Assert.Equal(iconFile, Registry.ClassesRoot.OpenSubKey(section).GetValue("IconBackup"))
+
+            list.ContextMenuStrip.Items(1).PerformClick()
+            Assert.Equal(iconFile, Registry.ClassesRoot.OpenSubKey(section).GetValue(""))
+            Assert.Null(Registry.ClassesRoot.OpenSubKey(section).GetValue("IconBackup"))
+        End Using
+    End Sub
 End Class

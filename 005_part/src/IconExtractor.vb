@@ -100,7 +100,7 @@ Public Module IconExtractor
             System.Runtime.InteropServices.Marshal.GetHINSTANCE(m)
             Dim hIcon As IntPtr = ExtractIcon(instance, Path, i)
 
-            If hIcon.ToInt32 = 0 OrElse hIcon.ToInt32 = 1 Then
+            If hIcon.ToInt64 = 0 OrElse hIcon.ToInt64 = 1 Then
                 Return Nothing
             End If
             Dim MyIcon As Icon = _

@@ -55,8 +55,8 @@ Partial Class ShortcutsPage
         '
         'Head1
         '
-        Me.Head1.Location = New System.Drawing.Point(0, 0)
-        Me.Head1.Size = New System.Drawing.Size(650, 18)
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(650, 18)
         '
         'barController
         '
@@ -177,7 +177,7 @@ Partial Class ShortcutsPage
         Me.Controls.SetChildIndex(Me.barDockControlRight, 0)
         Me.Controls.SetChildIndex(Me.barDockControlLeft, 0)
         Me.Controls.SetChildIndex(Me.shortcutsList, 0)
-        Me.Controls.SetChildIndex(Me.Head1, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         CType(Me.barController, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.barManager, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

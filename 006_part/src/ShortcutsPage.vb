@@ -8,7 +8,7 @@ Public Class ShortcutsPage
 
     Public Sub New()
         InitializeComponent()
-        barController.LookAndFeel.SkinName = Skin
+        barController.LookAndFeel.SkinName = ProductInfo.TargetSuite
         barManager.AllowQuickCustomization = False
         barManager.AllowCustomization = False
         barManager.ShowFullMenus = False
@@ -33,11 +33,11 @@ Public Class ShortcutsPage
         commandColumn.Text = Localizator.SG.Tr("Команда", 1614)
     End Sub
 
-    Public Sub BuildContextMenuSafely() Implements IIconEditor.BuildContextMenuSafely
-        Localization(Localizator.SG.Tr("Отримання даних...", 1564), AddressOf BuildContextMenu)
+    Public Sub BuildContextMenuSafely() Implements IIconEditor.Init
+        AppState.RunWithMessage(FindForm(), Localizator.SG.Tr("Отримання даних...", 1564), AddressOf BuildContextMenu)
     End Sub
 
-    Property IsModified() As Boolean
+    Property IsModified() As Boolean Implements IIconEditor.IsInitialized
         Get
             Return _isModified
         End Get
@@ -50,12 +50,12 @@ Public Class ShortcutsPage
 
     Private Sub ChangeIconItem_ItemClick( _
                      ByVal sender As Object _
-                     , ByVal e As DevExpress.XtraBars.ItemClickEventArgs _
+                     , ByVal e As System.EventArgs _
                      )
         If shortcutsList.SelectedItems.Count = 0 Then Exit Sub
         If shortcutsList.SelectedItems(0).SubItems(4).Text = "" Then
             If Not ShortcutStore.BackupIcon(shortcutsList.SelectedItems(0).SubItems(3).Text, shortcutsList.SelectedItems(0).SubItems(2).Text) = True Then
-                Notifier.ShowError(Localizator.SG.Tr("Ошибка при восстановлении!", 1609))
+                MessageBoxHelper.ShowError(Localizator.SG.Tr("Ошибка при восстановлении!", 1609))
                 Exit Sub
             Else
                 shortcutsList.SelectedItems(0).SubItems(4).Text = shortcutsList.SelectedItems(0).SubItems(2).Text
@@ -70,7 +70,7 @@ Public Class ShortcutsPage
             fs = buf.ToString()
             If Not (result = 0) Then
                 Dim newIcon As Icon = IconExtractor.GetIcon(fs, iconIndex)
-                shortcutsList.SelectedItems(0).SubItems(2).Text = fs & Skin & iconIndex
+                shortcutsList.SelectedItems(0).SubItems(2).Text = fs & "," & iconIndex
                 iconImages.Images.Add(newIcon)
                 System.Windows.Forms.Application.DoEvents()
                 shortcutsList.SelectedItems(0).ImageIndex = -1
@@ -80,9 +80,9 @@ Public Class ShortcutsPage
             ShortcutStore.SetIcon(shortcutsList.SelectedItems(0).SubItems(3).Text, shortcutsList.SelectedItems(0).SubItems(2).Text)
             shortcutsList.SelectedItems(0).ForeColor = System.Drawing.Color.Red
             ShortcutsList_SelectedIndexChanged(Nothing, Nothing)
-            ListRefresher.Refresh()
+            ShellNotifier.NotifyAssociationChanged()
         Catch ex As Exception
-            ErrorLogger.Log(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -106,13 +106,13 @@ Public Class ShortcutsPage
                 End If
             End If
         Catch ex As Exception
-            ErrorLogger.Log(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
     Private Sub RevertIconItem_ItemClick( _
                      ByVal sender As Object _
-                     , ByVal e As DevExpress.XtraBars.ItemClickEventArgs _
+                     , ByVal e As System.EventArgs _
                      )
         If revertIconItem.Enabled = False Then Return
         Try
@@ -131,9 +131,9 @@ Public Class ShortcutsPage
             shortcutsList.SelectedItems(0).ImageIndex = iconImages.Images.Count - 1
             shortcutsList.SelectedItems(0).ForeColor = System.Drawing.Color.Black
             ShortcutsList_SelectedIndexChanged(Nothing, Nothing)
-            ListRefresher.Refresh()
+            ShellNotifier.NotifyAssociationChanged()
         Catch ex As Exception
-            ErrorLogger.Log(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 

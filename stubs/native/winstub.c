@@ -40,17 +40,28 @@ static char *utf8(const wchar16 *s)
     return r;
 }
 
+/* a Windows path ("dir\\file") names this machine's file with '/' */
+static char *unix_path(const char *p)
+{
+    char *r = strdup(p ? p : "");
+    for (char *c = r; *c; c++) if (*c == '\\') *c = '/';
+    return r;
+}
+
 static int exists(const char *p) { struct stat st; return p && stat(p, &st) == 0; }
 
 /* ---- shell32: opening a path ---- */
-static intptr_t open_path(const char *file)
+static intptr_t open_path(const char *name)
 {
-    if (!file || !*file) return 2;                       /* ERROR_FILE_NOT_FOUND */
-    if (!exists(file) && !strstr(file, "://")) return 2;
-    char *argv[] = { "xdg-open", (char *)file, NULL };
+    if (!name || !*name) return 2;                       /* ERROR_FILE_NOT_FOUND */
+    char *file = strstr(name, "://") ? strdup(name) : unix_path(name);
+    intptr_t r = 42;                                     /* > 32: success */
+    char *argv[] = { "xdg-open", file, NULL };
     pid_t pid;
-    if (posix_spawnp(&pid, "xdg-open", NULL, NULL, argv, environ) != 0) return 31; /* SE_ERR_NOASSOC */
-    return 42;                                           /* > 32: success */
+    if (!exists(file) && !strstr(file, "://")) r = 2;
+    else if (posix_spawnp(&pid, "xdg-open", NULL, NULL, argv, environ) != 0) r = 31; /* SE_ERR_NOASSOC */
+    free(file);
+    return r;
 }
 
 intptr_t ShellExecute(void *hwnd, const wchar16 *op, const wchar16 *file, const wchar16 *args, const wchar16 *dir, int show)
@@ -93,7 +104,16 @@ static void *gdi(const char *name)
     return gdip ? dlsym(gdip, name) : NULL;
 }
 
-static intptr_t icon_from_file(const char *path)
+static intptr_t icon_from_path(const char *path);
+static intptr_t icon_from_file(const char *name)
+{
+    char *path = unix_path(name);
+    intptr_t h = icon_from_path(path);
+    free(path);
+    return h;
+}
+
+static intptr_t icon_from_path(const char *path)
 {
     if (!exists(path)) return 0;
     const char *ext = strrchr(path, '.');
@@ -131,7 +151,10 @@ intptr_t SHGetFileInfo(const char *path, int attrs, struct file_info *info, int 
 {
     if (!info) return 0;
     info->icon = (flags & 0x100) ? icon_from_file(path) : 0;
-    return info->icon != 0 || exists(path);
+    char *p = unix_path(path);
+    intptr_t r = info->icon != 0 || exists(p);
+    free(p);
+    return r;
 }
 intptr_t SHGetFileInfoA(const char *path, int attrs, struct file_info *info, int size, int flags)
 { return SHGetFileInfo(path, attrs, info, size, flags); }
@@ -149,7 +172,9 @@ struct module { unsigned char *data; size_t size; };
 
 void *LoadLibraryA(const char *file)
 {
-    FILE *f = file ? fopen(file, "rb") : NULL;
+    char *p = unix_path(file);
+    FILE *f = fopen(p, "rb");
+    free(p);
     if (!f) return NULL;
     struct module *m = calloc(1, sizeof *m);
     fseek(f, 0, SEEK_END);
