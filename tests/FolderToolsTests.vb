@@ -54,4 +54,28 @@ Public Class FolderToolsTests
             Assert.Null(Registry.ClassesRoot.OpenSubKey(section).GetValue("IconBackup"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TheTempCleanerEmptiesTheFolderTempNames()
+        Dim temp As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(temp, "d"))
+        File.WriteAllText(Path.Combine(temp, "d", "f.tmp"), "x")
+        File.WriteAllText(Path.Combine(temp, "g.tmp"), "x")
+        Environment.SetEnvironmentVariable("TEMP", temp)
+        Call New ShellIntegration().c()
+        Assert.Empty(Directory.GetFiles(temp, "*", SearchOption.AllDirectories))
+    End Sub
+
+    <Fact>
+    Public Sub ASendToShortcutPointsAtTheChosenFolder()
+        Dim chosen As String = NewFolder(), sendTo As String = NewFolder()
+        Dim link As String = sendTo & "\" & Path.GetFileName(chosen) & ".lnk"
+        Using panel As New SettingsPanel()
+            Dim shortcut As IWshRuntimeLibrary.IWshShortcut = CType(panel.CreateShortcut(link), IWshRuntimeLibrary.IWshShortcut)
+            shortcut.TargetPath = chosen
+            shortcut.Save()
+            Assert.True(File.Exists(Path.Combine(sendTo, Path.GetFileName(chosen) & ".lnk")))
+            Assert.Equal(chosen, CType(panel.CreateShortcut(link), IWshRuntimeLibrary.IWshShortcut).TargetPath)
+        End Using
+    End Sub
 End Class

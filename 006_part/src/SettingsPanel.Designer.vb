@@ -138,8 +138,8 @@ Partial Class SettingsPanel
         '
         'fh
         '
-        Me.fh.Location = New System.Drawing.Point(0, 0)
-        Me.fh.Size = New System.Drawing.Size(863, 18)
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(863, 18)
         '
         'BarManager
         '
@@ -760,7 +760,7 @@ Partial Class SettingsPanel
         Me.Controls.SetChildIndex(Me.BarDockControlLeft, 0)
         Me.Controls.SetChildIndex(Me.SmartLauncherApplication, 0)
         Me.Controls.SetChildIndex(Me.SmartLauncherPanelControl, 0)
-        Me.Controls.SetChildIndex(Me.fh, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         CType(Me.BarManager, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SmartLauncherApplication, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BarManagerDefaultBarAndDockingController.Controller, System.ComponentModel.ISupportInitialize).EndInit()

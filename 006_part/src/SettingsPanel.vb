@@ -8,8 +8,9 @@ Public NotInheritable Class SettingsPanel
     Private ReadOnly cms As System.Windows.Forms.ContextMenuStrip
     Private chm As ShellIntegration
 
-    <MethodImpl(MethodImplOptions.InternalCall), DispId(1002)>
+    <DispId(1002)>
     Public Function CreateShortcut(<[In], MarshalAs(UnmanagedType.BStr)> ByVal PathLink As String) As <MarshalAs(UnmanagedType.IDispatch)> Object
+        Return CreateObject("WScript.Shell").CreateShortcut(PathLink)
     End Function
 
 #Region " Init "
@@ -23,8 +24,8 @@ Public NotInheritable Class SettingsPanel
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
 
-        LauncherOptimizeTweaksDeselectAllPictureEdit.Image = ImageResources.b("")
-        SmartLauncherPictureEdit.Image = ImageResources.b("")
+        LauncherOptimizeTweaksDeselectAllPictureEdit.Image = ResourceImages.GetImage("")
+        SmartLauncherPictureEdit.Image = ResourceImages.GetImage("")
 
         'КОНТЕКСТНОЕ (ПРАВОЕ) МЕНЮ С ГЛАВНОГО ЭКРАНА
         cms = New System.Windows.Forms.ContextMenuStrip()
@@ -32,16 +33,16 @@ Public NotInheritable Class SettingsPanel
         'НЕКОТОРЫЕ СВОЙСТВА
         cms.ImageScalingSize = New System.Drawing.Size(24, 24)
         'ДОБАВЛЯЕМ ПУНКТЫ МЕНЮ
-        cms.Items.Add(Localizator.SG.Tr("", 1243), ImageResources.b(""), New System.EventHandler(AddressOf ОткрытьПапкуВыделенногоПриложенияToolStripMenuItem_Click))
-        cms.Items.Add(Localizator.SG.Tr("", 1221), ImageResources.b(""), New System.EventHandler(AddressOf УдалитьToolStripMenuItem_Click))
+        cms.Items.Add(Localizator.SG.Tr("", 1243), ResourceImages.GetImage(""), New System.EventHandler(AddressOf ОткрытьПапкуВыделенногоПриложенияToolStripMenuItem_Click))
+        cms.Items.Add(Localizator.SG.Tr("", 1221), ResourceImages.GetImage(""), New System.EventHandler(AddressOf УдалитьToolStripMenuItem_Click))
         SmartLauncherApplication.ContextMenuStrip = cms
 
         BarManager.AllowQuickCustomization = False
         BarManager.AllowCustomization = False
         BarManager.ShowFullMenus = False
 
-        OpenApplicationFolderBarButtonItem.Glyph = ImageResources.b("")
-        DeleteApplicationBarButtonItem.Glyph = ImageResources.b("")
+        OpenApplicationFolderBarButtonItem.Glyph = ResourceImages.GetImage("")
+        DeleteApplicationBarButtonItem.Glyph = ResourceImages.GetImage("")
 
 
         'ПАНЕЛЬ, НА КОТОРОЙ РАСПОЛОЖЕНЫ ПРОГРАММЫ
@@ -185,7 +186,7 @@ Public NotInheritable Class SettingsPanel
             SmartLauncherApplication.ExpandAll()
             SmartLauncherApplication.EndUpdate()
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
 
     End Sub
@@ -208,13 +209,13 @@ Public NotInheritable Class SettingsPanel
 
                     End Select
 
-                Else : chm.c(SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyName"))
+                Else : chm.c(SmartLauncherApplication.FocusedNode.GetValue("AppPath"))
 
 
                 End If
                 SmartLauncherApplication.Nodes.Remove(SmartLauncherApplication.FocusedNode)
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
         End If
 
@@ -250,7 +251,7 @@ Public NotInheritable Class SettingsPanel
             End If
 
         Catch ex As Exception
-            ErrorLogger.b(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
 
 
@@ -264,7 +265,7 @@ Public NotInheritable Class SettingsPanel
 
                 Dim TestValue As String = Environment.ExpandEnvironmentVariables(SmartLauncherApplication.Nodes.Item(i).Nodes.Item(k).GetValue("AppPath"))
 
-                If TestValue.ToLower = path.ToLower Then
+                If TestValue.ToLower = Environment.ExpandEnvironmentVariables(path).ToLower Then
 
                     Return True
                 End If
@@ -383,7 +384,7 @@ Public NotInheritable Class SettingsPanel
 
                 MessageBox.Show(Localizator.SG.Tr("", 1537), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
-                ErrorLogger.b(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
         End If
 
