@@ -100,7 +100,7 @@ Public Module IconExtractor
             System.Runtime.InteropServices.Marshal.GetHINSTANCE(m)
             Dim hIcon As IntPtr = ExtractIcon(instance, Path, i)
 
-            If hIcon.ToInt32 = 0 OrElse hIcon.ToInt32 = 1 Then
+            If hIcon.ToInt64 = 0 OrElse hIcon.ToInt64 = 1 Then
                 Return Nothing
             End If
             Dim MyIcon As Icon = _
@@ -218,6 +218,34 @@ Public Module IconExtractor
         End If
 
         Return IconEntry
+    End Function
+
+    ''' <summary>
+    ''' The shell's icon picker (PickIconDlg): forwards to ReadIconPath
+    ''' </summary>
+    Public Function PickIconDlg(ByVal hWnd As IntPtr, ByVal iconPath As StringBuilder, ByVal bufferSize As Integer, ByRef iconIndex As Integer) As Integer
+        Return ReadIconPath(hWnd, iconPath, bufferSize, iconIndex)
+    End Function
+
+    ''' <summary>
+    ''' Icon number i of a file: forwards to LoadIcon
+    ''' </summary>
+    Public Function GetIcon(ByVal Path As String, ByVal i As Integer) As Icon
+        Return LoadIcon(Path, i)
+    End Function
+
+    ''' <summary>
+    ''' The icon the shell shows for a file: forwards to GetFileIcon
+    ''' </summary>
+    Public Function ExtractIcon(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
+        Return GetFileIcon(file, size, saveTo)
+    End Function
+
+    ''' <summary>
+    ''' The icon the shell shows for a file: forwards to GetFileIcon
+    ''' </summary>
+    Public Function GetIconForFile(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
+        Return GetFileIcon(file, size, saveTo)
     End Function
 
     Private ReadOnly IconStash As New List(Of Icon)
