@@ -88,13 +88,13 @@ Module TweakPageFactory
         pr.Progress = 90
 
         Dim exp As New ToolRibbonPage(Localizator.SG.Tr(Uac.TabExplorer, 1113), {
-                New ToolEntry(New StackPanel({New ComboboxTweaker()}), Uac.Tweaker.ExpjanL, Localizator.SG.Tr(Uac.Tweaker.ExpjanLtp, 1125), "", False),
+                New ToolEntry(New StackPanel({New ShortcutsPage()}), Uac.Tweaker.ExpjanL, Localizator.SG.Tr(Uac.Tweaker.ExpjanLtp, 1125), "", False),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.CV2, 1126), ControlFactory.GenBool(SystemTweaks.ExplorerDetailSaver())), New ConfigEntry(Localizator.SG.Tr(Uac.CV3, 1127), ControlFactory.GenBool(SystemTweaks.NoCacheThumbPhoto()))}), Uac.AeroPeek, Localizator.SG.Tr(Uac.AeroPeekTp, 1128), "", False),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.SmFasTMneu, 1129), ControlFactory.GenBool(SystemTweaks.FullScreenContMenu_NoHook())),
                                             New ConfigEntry(Localizator.SG.Tr(Uac.CV3, 1109), ControlFactory.GenBool(SystemTweaks.AdblanWidth())),
                                             New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.WinVerEx, 1107), ControlFactory.GenBool(SystemTweaks.WinVerEx()))
                                             }), Uac.ContMenuTw, Localizator.SG.Tr(Uac.Tweaker.ContMenuTwTp, 1130), "", True),
-                New ToolEntry(New StackPanel({New TwtkxchngcExplorerFolder()}), Uac.NewFolder, Localizator.SG.Tr(Uac.NewFolderTp, 1131), Localizator.SG.Tr(Uac.Tweaker.ConBLctlTw, 1132), True)
+                New ToolEntry(New StackPanel({New ItemListHost()}), Uac.NewFolder, Localizator.SG.Tr(Uac.NewFolderTp, 1131), Localizator.SG.Tr(Uac.Tweaker.ConBLctlTw, 1132), True)
             })
         pr.Progress = 95
 
@@ -106,7 +106,7 @@ Module TweakPageFactory
                                                  New ConfigEntry(Localizator.SG.Tr("", 1138), {ControlFactory.GenBool(New ProgramSwitch()), ControlFactory.GenByCustomWidth(New ProgramInterval1(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval2(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval3(), 200)})}), "", Localizator.SG.Tr(Uac.Tweaker.prg, 1139), "", False),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.prg, 1140), 2, {ControlFactory.GenBool(New PrOptimize()), ControlFactory.GenBool(New PrOptimize2()), ControlFactory.GenBool(New PrOptimize3())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.PrChckSure, 1141), {ControlFactory.GenSelct(New PrChck())})}), Uac.Tweaker.Pr, Localizator.SG.Tr(Uac.Tweaker.prTp, 1142), "", False),
-                New ToolEntry(New StackPanel({New Tw3D()}), Uac.T3, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.Tw3D, 1099), 1099), "", True)
+                New ToolEntry(New StackPanel({New TweakPage()}), Uac.T3, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.Tw3D, 1099), 1099), "", True)
             })
         pr.Progress = 97
 

@@ -7,6 +7,7 @@
  *   PickIconDlg (#62)              no dialog host here: the given location comes back as chosen;
  *   LoadLibraryA / LoadStringA     read a string from the string table (RT_STRING) of a PE file;
  *   SHChangeNotify / SendMessage   nothing listens here: no-ops.
+ *   ExitWindowsEx                  there is no Windows session to log off or restart: it says so and succeeds.
  */
 #define _GNU_SOURCE
 #include <stdint.h>
@@ -88,6 +89,12 @@ int ShellExecuteEx(struct exec_info *info)
 int ShellExecuteExW(struct exec_info *info) { return ShellExecuteEx(info); }
 
 void SHChangeNotify(uint32_t event, uint32_t flags, void *item1, void *item2) { }
+
+int ExitWindowsEx(uint32_t flags, uint32_t reason)
+{
+    fprintf(stderr, "ExitWindowsEx(%u): no Windows session here to end\n", flags);
+    return 1;
+}
 
 /* ---- icons: a GpBitmap from libgdiplus is the HICON Mono's System.Drawing works with ---- */
 static void *gdip;
