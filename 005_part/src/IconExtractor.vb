@@ -220,6 +220,20 @@ Public Module IconExtractor
         Return IconEntry
     End Function
 
+    ''' <summary>
+    ''' The icon the shell shows for a file: forwards to GetFileIcon
+    ''' </summary>
+    Public Function ExtractIcon(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
+        Return GetFileIcon(file, size, saveTo)
+    End Function
+
+    ''' <summary>
+    ''' The icon the shell shows for a file: forwards to GetFileIcon
+    ''' </summary>
+    Public Function GetIconForFile(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
+        Return GetFileIcon(file, size, saveTo)
+    End Function
+
     Private ReadOnly IconStash As New List(Of Icon)
 
 End Module

@@ -50,7 +50,9 @@ Partial Public Class AboutForm
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        e.Graphics.DrawImage(Me.logoImage, 10, 10)
+        If Me.logoImage IsNot Nothing Then
+            e.Graphics.DrawImage(Me.logoImage, 10, 10)
+        End If
     End Sub
 
 End Class

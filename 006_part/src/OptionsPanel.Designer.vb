@@ -28,8 +28,8 @@ Partial Class OptionsPanel
         '
         'groupBoxHeader
         '
-        Me.groupBoxHeader.Location = New System.Drawing.Point(0, 0)
-        Me.groupBoxHeader.Size = New System.Drawing.Size(526, 18)
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(526, 18)
         '
         'groupBoxRun
         '
@@ -52,14 +52,14 @@ Partial Class OptionsPanel
         'OptionsPanel
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.Caption = Localizator.SG.Tr("WinStartup", 1562)
+        Me.pageTitle = Localizator.SG.Tr("WinStartup", 1562)
         Me.Controls.Add(Me.groupBoxRun)
         Me.Controls.Add(Me.groupBoxRunOnce)
         Me.Name = "StartupSettingsSubGroup"
         Me.Size = New System.Drawing.Size(524, 397)
         Me.Controls.SetChildIndex(Me.groupBoxRunOnce, 0)
         Me.Controls.SetChildIndex(Me.groupBoxRun, 0)
-        Me.Controls.SetChildIndex(Me.groupBoxHeader, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         Me.ResumeLayout(False)
 
     End Sub

@@ -14,6 +14,6 @@ Partial Public Class OptionsPanel
     End Sub
 
     Private Sub Init()
-        MyBase.Caption = Localizator.SG.Tr("WinStartup", 1562)
+        MyBase.pageTitle = Localizator.SG.Tr("WinStartup", 1562)
     End Sub
 End Class

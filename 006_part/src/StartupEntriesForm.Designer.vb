@@ -91,10 +91,10 @@ Partial Public Class StartupEntriesForm
         '
         'LblHeader
         '
-        Me.GroupBox.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.GroupBox.Location = New System.Drawing.Point(0, 0)
-        Me.GroupBox.Size = New System.Drawing.Size(900, 18)
-        Me.GroupBox.Text = "Autorun Manger"
+        Me.HeaderLabel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(900, 18)
+        Me.HeaderLabel.Text = "Autorun Manger"
         '
         'grid
         '
@@ -122,7 +122,7 @@ Partial Public Class StartupEntriesForm
         Me.gridView.OptionsSelection.EnableAppearanceFocusedCell = False
         Me.gridView.OptionsView.ShowGroupPanel = False
         Me.gridView.ShowButtonMode = DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum.ShowForFocusedRow
-        AddHandler Me.gridView.CellValueChanging, AddressOf Me.gridView_CellValueChanged
+        AddHandler Me.gridView.CellValueChanged, AddressOf Me.gridView_CellValueChanged
         AddHandler Me.gridView.CustomUnboundColumnData, AddressOf Me.gridView_CustomUnboundColumnData
         AddHandler Me.gridView.DoubleClick, AddressOf Me.fileName_DoubleClick
         '
@@ -351,7 +351,7 @@ Partial Public Class StartupEntriesForm
         Me.Controls.SetChildIndex(Me.barDockControl4, 0)
         Me.Controls.SetChildIndex(Me.barDockControl3, 0)
         Me.Controls.SetChildIndex(Me.grid, 0)
-        Me.Controls.SetChildIndex(Me.GroupBox, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         CType(Me.grid, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.gridView, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.repositoryPictureEdit, System.ComponentModel.ISupportInitialize).EndInit()

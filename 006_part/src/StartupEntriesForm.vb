@@ -27,16 +27,16 @@ Partial Public Class StartupEntriesForm
         popUp.AllowCustomization = False
         popUp.ShowFullMenus = False
 
-        btnGoTo.Glyph = ImageResources.GetImage("mainmenu_open24")
-        btnShowProperties.Glyph = ImageResources.GetImage("edit1")
-        btnDelete.Glyph = ImageResources.GetImage("mainmenu_close24")
-        header.Glyph = ImageResources.GetImage("edit1")
+        btnGoTo.Glyph = ResourceImages.GetImage("mainmenu_open24")
+        btnShowProperties.Glyph = ResourceImages.GetImage("edit1")
+        btnDelete.Glyph = ResourceImages.GetImage("mainmenu_close24")
+        header.Glyph = ResourceImages.GetImage("edit1")
 
         ApplyCaptions()
     End Sub
 #End Region
 
-    Public Property IsReady() As Boolean Implements IIconEditor.IsReady
+    Public Property IsReady() As Boolean Implements IIconEditor.IsInitialized
         Get
             Return mIsReady
         End Get
@@ -46,7 +46,7 @@ Partial Public Class StartupEntriesForm
     End Property
 
 #Region "Create Contex Meny"
-    Public Sub BuildColumns()
+    Public Sub BuildColumns() Implements IIconEditor.Init
         Try
             ' Create table
             dt.Columns.Add(Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238), GetType(Integer))
@@ -62,21 +62,21 @@ Partial Public Class StartupEntriesForm
             ' Create the context menu, attach it to the grid
             Dim contextMenu As ContextMenuStrip = New ContextMenuStrip()
             contextMenu.ImageScalingSize = New Size(24, 24)
-            contextMenu.Items.Add(Localizator.SG.Tr("fItemAutorun_delAutorunElementQuestion", 1243), ImageResources.GetImage("mainmenu_close24"), AddressOf GotoAutorunItem_Click)
-            contextMenu.Items.Add(Localizator.SG.Tr("fItemAutorun_showProperties", 1236), ImageResources.GetImage("edit1"), AddressOf ShowProperties_Click)
-            contextMenu.Items.Add(Localizator.SG.Tr("fItemExecute_btnLastTime", 1221), ImageResources.GetImage("mainmenu_close24"), AddressOf DeleteAutorunItem)
-            contextMenu.Items.Add(Localizator.SG.Tr("aPopUp_gotoAutorunItem", 1247), ImageResources.GetImage("autorundirIcon"), AddressOf GoToFile)
+            contextMenu.Items.Add(Localizator.SG.Tr("fItemAutorun_delAutorunElementQuestion", 1243), ResourceImages.GetImage("mainmenu_close24"), AddressOf GotoAutorunItem_Click)
+            contextMenu.Items.Add(Localizator.SG.Tr("fItemAutorun_showProperties", 1236), ResourceImages.GetImage("edit1"), AddressOf ShowProperties_Click)
+            contextMenu.Items.Add(Localizator.SG.Tr("fItemExecute_btnLastTime", 1221), ResourceImages.GetImage("mainmenu_close24"), AddressOf DeleteAutorunItem)
+            contextMenu.Items.Add(Localizator.SG.Tr("aPopUp_gotoAutorunItem", 1247), ResourceImages.GetImage("autorundirIcon"), AddressOf GoToFile)
             grid.ContextMenuStrip = contextMenu
 
         Catch ex As Exception
-            ErrorLogger.Debug(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 #End Region
 
-    Public Sub ApplyCaptions()
+    Public Sub ApplyCaptions() Implements IIconEditor.ApplyLocalization
         ' Set common objects
-        Me.GroupBox.Text = Localizator.SG.Tr("fItemExecute_lblAutorunMngr", 1094)
+        Me.HeaderLabel.Text = Localizator.SG.Tr("fItemExecute_lblAutorunMngr", 1094)
         unId.Caption = Localizator.SG.Tr("№", 1238)
         unId.FieldName = Localizator.SG.Tr("№", 1238)
         unId.Name = Localizator.SG.Tr("№", 1238)
@@ -86,7 +86,7 @@ Partial Public Class StartupEntriesForm
         fileIcon.Name = Localizator.SG.Tr("aPopUp_fileIcon", 1250)
 
         columnName.Caption = Localizator.SG.Tr("fItemExecute_btnName", 1251)
-        columnName.FieldName = Localizator.SG.Tr("fItemExecute_lblName", 1239)
+        columnName.FieldName = Localizator.SG.Tr("fItemExecute_btnPath", 1239)
         columnName.Name = Localizator.SG.Tr("fItemExecute_lblName", 1239)
 
         columnLocation.Caption = Localizator.SG.Tr("fItemExecute_btnLocation", 1240)
@@ -98,14 +98,14 @@ Partial Public Class StartupEntriesForm
         state.Name = Localizator.SG.Tr("fItemExecute_btnState", 1020)
 
         filePath.Caption = Localizator.SG.Tr("fItemExecute_btnPath", 1241)
-        filePath.FieldName = Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_btnPath", 1241), 1241)
+        filePath.FieldName = Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_lblName", 1241), 1241)
 
         stateStatus.Caption = Localizator.SG.Tr("State", 1222)
         stateStatus.FieldName = Localizator.SG.Tr("State", 1242)
         stateStatus.Name = Localizator.SG.Tr("State", 1242)
 
         action.Caption = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_msgActionForSelected", 1221), 1221), 1221)
-        action.FieldName = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_msgActionForSelected", 1221), 1221), 1221)
+        action.FieldName = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_btnLastTime", 1221), 1221), 1221)
         action.Name = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_msgActionForSelected", 1221), 1221), 1221)
         ' Set popup menu items states
         bar1.BarName = Localizator.SG.Tr(Localizator.SG.Tr("fItemAutorun_popupMenu", 1081), 1081)
@@ -125,25 +125,25 @@ Partial Public Class StartupEntriesForm
 #Region "Events"
     Private Sub GoToFile(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim item As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemAutorun_columnPath", 1221)))
+            Dim item As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemExecute_btnLastTime", 1221)))
 
             Process.Start(item)
             LoadTable()
         Catch ex As Exception
-            ErrorLogger.Debug(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
     Private Sub ShowProperties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             ' Works only with one application, so it is take selected application (it is not need check the count of selected application)
-            Dim itemName As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns("Path"))
-            Dim itemDesc As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns("Description"))
+            Dim itemName As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), action)
+            Dim itemDesc As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), columnName)
 
             Try
                 Dim detailsData As List(Of String) = New List(Of String)
                 If Not IO.File.Exists(itemName) = True Then
-                    Notifier.ShowWarning(String.Format(Localizator.SG.Tr("fItemExecute_msgFileNotFoundWasDeleted", 1214), itemName))
+                    MessageBoxHelper.ShowWarning(String.Format(Localizator.SG.Tr("fItemExecute_msgFileNotFoundWasDeleted", 1214), itemName))
                 Else
                     Dim file As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(itemName)
                     Try
@@ -161,47 +161,47 @@ Partial Public Class StartupEntriesForm
                         detailsData.Add(file.Language)
                         detailsData.Add(file.Comments)
                     Catch ex As Exception
-                        ErrorLogger.Debug(ex)
+                        ErrorLogger.LogToEventLog(ex)
                     End Try
 
                     Dim fileImage As Image = Nothing
                     Try
                         fileImage = IconExtractor.ExtractIcon(itemName, IconExtractor.IconSize.Large, "").ToBitmap()
                     Catch ex As Exception
-                        ErrorLogger.Info(ex)
+                        ErrorLogger.LogToEventLog(ex)
                     End Try
 
                     Dim propertyForm As AboutForm = New AboutForm(detailsData, fileImage, itemDesc)
                     propertyForm.ShowDialog()
                 End If
             Catch ex As Exception
-                ErrorLogger.Debug(ex)
+                ErrorLogger.LogToEventLog(ex)
             End Try
         Catch ex As Exception
-            ErrorLogger.Debug(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
     Private Sub DeleteAutorunItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim itemName As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemAutorun_columnItemName", 1239)))
+            Dim itemName As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemExecute_btnPath", 1239)))
             Dim itemINT As ListViewItem = autorunBase.execCollection(CInt(gridView.GetSelectedRows().GetValue(0)))
 
-            Dim dialogRes As DialogResult = Notifier.ShowQuestion(String.Format(Localizator.SG.Tr("fItemAutorun_delAutorunElementQuestion", 1216), itemName))
+            Dim dialogRes As DialogResult = MessageBoxHelper.ShowQuestion(String.Format(Localizator.SG.Tr("fItemAutorun_delAutorunElementQuestion", 1216), itemName))
 
             If dialogRes = Windows.Forms.DialogResult.Yes Then
                 Try
                     Cursor = Cursors.WaitCursor
                     autorunBase.DeleteAutorunByIndex(itemINT)
                 Catch ex As Exception
-                    ErrorLogger.Debug(ex)
+                    ErrorLogger.LogToEventLog(ex)
                 Finally
                     Cursor = Cursors.Default
                 End Try
             End If
             LoadTable()
         Catch ex As Exception
-            ErrorLogger.Debug(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -223,7 +223,7 @@ Partial Public Class StartupEntriesForm
 
             grid.DataSource = dt
         Catch ex As Exception
-            ErrorLogger.Debug(ex)
+            ErrorLogger.LogToEventLog(ex)
         Finally
             Cursor = Cursors.Default
         End Try
@@ -237,11 +237,11 @@ Partial Public Class StartupEntriesForm
         Try
             Cursor = Cursors.WaitCursor
             Dim item As ListViewItem = autorunBase.execCollection(CInt(gridView.GetSelectedRows().GetValue(0)))
-            Dim itemState As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_btnState", 1242), 1242)))
-            Dim isItemOn As Boolean = (itemState = Localizator.SG.Tr("Enabled", 1249))
+            Dim itemState As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), stateStatus)
+            Dim isItemOn As Boolean = (itemState = Boolean.TrueString)
             autorunBase.ChangeStateAutorun(item, isItemOn)
         Catch ex As Exception
-            ErrorLogger.Debug(ex)
+            ErrorLogger.LogToEventLog(ex)
         Finally
             Cursor = Cursors.Default
         End Try
@@ -256,8 +256,8 @@ Partial Public Class StartupEntriesForm
     End Sub
 
     Private Sub gridView_CustomUnboundColumnData(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs)
-        If e.Column.FieldName = Localizator.SG.Tr("aVirusNotFoundInQurantine_columnType", 1250) AndAlso e.IsGetData Then
-            Dim unid As Integer = DirectCast(gridView.GetRowCellValue(e.RowHandle, Localizator.SG.Tr(Localizator.SG.Tr("Grid_unId", 1238), 1238)), Integer)
+        If e.Column.FieldName = Localizator.SG.Tr("aPopUp_fileIcon", 1250) AndAlso e.IsGetData Then
+            Dim unid As Integer = DirectCast(gridView.GetRowCellValue(e.RowHandle, Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238)), Integer)
 
             If Me.autorunBase.iconCollection(unid) Is Nothing Then
                 Return
