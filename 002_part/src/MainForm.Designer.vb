@@ -194,6 +194,8 @@ Partial Class MainForm
         'SmallImages
         '
         Me.SmallImages.ImageStream = CType(resources.GetObject(StringDecoder.Decode("", 0)), DevExpress.Utils.ImageCollectionStreamer)
+        ' The image strip is a resource this tree lacks: blank placeholders stand in for its five images
+        If Me.SmallImages.Images.Count = 0 Then Me.SmallImages.Images.AddStrip(New System.Drawing.Bitmap(5 * Me.SmallImages.ImageSize.Width, Me.SmallImages.ImageSize.Height))
         Me.SmallImages.Images.SetKeyName(0, StringDecoder.Decode("", 6))
         Me.SmallImages.Images.SetKeyName(1, StringDecoder.Decode("", 1))
         Me.SmallImages.Images.SetKeyName(2, StringDecoder.Decode("", 2))
@@ -224,6 +226,8 @@ Partial Class MainForm
         'LargeImages
         '
         Me.LargeImages.ImageStream = CType(resources.GetObject(StringDecoder.Decode("", 4)), System.Windows.Forms.ImageListStreamer)
+        ' The image strip is a resource this tree lacks: blank placeholders stand in for its nine images
+        If Me.LargeImages.Images.Count = 0 Then Me.LargeImages.Images.AddStrip(New System.Drawing.Bitmap(9 * Me.LargeImages.ImageSize.Width, Me.LargeImages.ImageSize.Height))
         Me.LargeImages.TransparentColor = System.Drawing.Color.Transparent
         Me.LargeImages.Images.SetKeyName(0, StringDecoder.Decode("", 0))
         Me.LargeImages.Images.SetKeyName(1, StringDecoder.Decode("", 0))
@@ -319,7 +323,7 @@ Partial Class MainForm
         Me.LogDockPanel.FloatSize = New System.Drawing.Size(600, 168)
         Me.LogDockPanel.FloatVertical = True
         Me.LogDockPanel.ForeColor = System.Drawing.Color.White
-        Me.LogDockPanel.ID = New System.Guid(StringDecoder.Decode("", 3))
+        Me.LogDockPanel.ID = If(StringDecoder.Decode("", 3) = "", System.Guid.Empty, New System.Guid(StringDecoder.Decode("", 3)))
         Me.LogDockPanel.Location = New System.Drawing.Point(0, 0)
         Me.LogDockPanel.Name = StringDecoder.Decode("", 6)
         Me.LogDockPanel.Options.AllowDockFill = False

@@ -14,8 +14,10 @@ Public Module Startup
         ResourceImages.Initialize(GetType(Startup).Assembly, String.Empty, String.Empty)
         MessageBoxHelper.SetTitle(ProductInfo.FullProductName)
 
+        Dim pages As ToolRibbonPage() = Nothing
         Dim splash As New SplashForm()
-        splash.ShowWhileRunning(Nothing, Sub()
-                                         End Sub)
+        splash.ShowWhileRunning(Nothing, Sub() pages = TweakPageFactory.BuildPages(splash))
+        If pages Is Nothing Then Return
+        Application.Run(New MainForm(pages))
     End Sub
 End Module

@@ -119,8 +119,8 @@ Module TweakPageFactory
                                          ControlFactory.GenBool(New WarFeerAtOoEo()), ControlFactory.GenBool(New WarFeerCrtR()), ControlFactory.GenBool(New _
                         WarFeerVuc()), ControlFactory.GenBool(New WarFeerNtOc()), ControlFactory.GenBool(New WarFeerNtAt())})}),
                         "Pr", Uac.Tweaker.WarFeerTr, "", False),
-                New ToolEntry(New StackPanel({New JastPlgs()}), Uac.Tweaker.Jast, Localizator.SG.Tr(Uac.Tweaker.JastTp, 1169), Localizator.SG.Tr(Uac.Tweaker.prTp, 1170), True),
-                New ToolEntry(New StackPanel({New Menagerie()}), Uac.Menagerie, Localizator.SG.Tr(Uac.Tweaker.Menagerie, 2551), "", True)
+                New ToolEntry(New StackPanel({New SettingsPanel()}), Uac.Tweaker.Jast, Localizator.SG.Tr(Uac.Tweaker.JastTp, 1169), Localizator.SG.Tr(Uac.Tweaker.prTp, 1170), True),
+                New ToolEntry(New StackPanel({New StartupEntriesForm(), New OptionsPanel()}), Uac.Menagerie, Localizator.SG.Tr(Uac.Tweaker.Menagerie, 2551), "", True)
             })
         pr.Progress = 100
 

@@ -29,8 +29,8 @@ Public Class Uac
     Public Const AeroPeekTp As String = "Folder view and thumbnail settings"
     Public Const SmFasTMneu As String = "Fast context menu"
     Public Const ContMenuTw As String = "Context menu tweaks"
-    Public Const NewFolder As String = "New folder"
-    Public Const NewFolderTp As String = "Change the name and look of new folders"
+    Public Const NewFolder As String = "User folders"
+    Public Const NewFolderTp As String = "Move the folders of the environment variables elsewhere"
     Public Const TabWar As String = "Games"
     Public Const Menagerie As String = "Menagerie"
 
@@ -50,8 +50,8 @@ Public Class Uac
         Public Const ENCp As String = "Energy presets"
         Public Const ENCpTp As String = "Ready-made energy saving settings"
         Public Const ENCpTpDesc As String = "Apply a preset of energy saving settings at once"
-        Public Const ExpjanL As String = "Explorer start folder"
-        Public Const ExpjanLtp As String = "Choose the folder Explorer opens in"
+        Public Const ExpjanL As String = "Explorer icons"
+        Public Const ExpjanLtp As String = "Change the icons of the desktop items"
         Public Const WinVerEx As String = "Windows version on the desktop"
         Public Const ContMenuTwTp As String = "Change how the context menu looks and works"
         Public Const ConBLctlTw As String = "Explorer folder tweaks"
@@ -65,8 +65,8 @@ Public Class Uac
         Public Const PrChckSure As String = "Programs that do not respond"
         Public Const Tw3D As String = "3D settings"
         Public Const WarFeerTr As String = "Game performance"
-        Public Const Jast As String = "Plug-ins"
-        Public Const JastTp As String = "Add-ons for games and programs"
-        Public Const Menagerie As String = "A collection of small tools"
+        Public Const Jast As String = "Programs and cleaning"
+        Public Const JastTp As String = "Program entries, cleaners and Send To folders"
+        Public Const Menagerie As String = "Startup programs and services"
     End Class
 End Class

@@ -37,7 +37,7 @@ Public Module ResourceImages
 
     Public Function GetImage(ByVal name As String) As System.Drawing.Image
         Try
-            If _imagePrefix Is Nothing Then
+            If _imagePrefix Is Nothing OrElse name = "" Then
                 Return Nothing
             End If
 

@@ -4,6 +4,13 @@ Partial Public Class AboutForm
     Private extraInfo As String
     Private logoImage As Image
 
+    ''' <summary>
+    ''' Tells that a tool is locked in the limited edition
+    ''' </summary>
+    Public Sub New(ByVal lockedTool As String)
+        Me.New(New List(Of String) From {lockedTool}, Nothing, Localizator.SG.Tr("This tool is part of the full edition", 2738))
+    End Sub
+
     Public Sub New(ByVal infoLines As List(Of String), ByVal logo As Image, ByVal extraText As String)
 
         extraInfo = extraText
@@ -50,7 +57,9 @@ Partial Public Class AboutForm
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        e.Graphics.DrawImage(Me.logoImage, 10, 10)
+        If Me.logoImage IsNot Nothing Then
+            e.Graphics.DrawImage(Me.logoImage, 10, 10)
+        End If
     End Sub
 
 End Class
