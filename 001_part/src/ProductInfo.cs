@@ -9,6 +9,7 @@ public class ProductInfo
 	public static readonly bool EnableTelemetry = false;
 	public static readonly bool AllowOfflineActivation = true;
 	public static readonly bool IsDemoMode = false;
+	public static readonly bool Enabled = false;
 
 	public static readonly Color HeaderTextColor = System.Drawing.SystemColors.ControlText;
 	public static readonly Color FooterTextColor = System.Drawing.SystemColors.ControlText;

@@ -119,4 +119,29 @@ Friend NotInheritable Class ExecutablePathResolver
     Return ""
   End Function
 
+  ''' <summary>
+  ''' The drive letter ("X:") the system mounted a device on, from the mount table in the registry (MountedDevices), or ""
+  ''' </summary>
+  Public Shared Function GetPNPDeviceDriveLetter(ByVal pnpDeviceId As String) As String
+    Dim deviceName As String = pnpDeviceId.Replace("\", "").Replace("", "#").ToLower()
+    Using mounts As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SYSTEM\MountedDevices")
+      If mounts IsNot Nothing Then
+        For Each name As String In mounts.GetValueNames()
+          Dim data As Byte() = TryCast(mounts.GetValue(name), Byte())
+          If name.StartsWith("\DosDevices") AndAlso data IsNot Nothing AndAlso Text.Encoding.Unicode.GetString(data).ToLower().Contains(deviceName) Then
+            Return name.Substring("\DosDevices".Length)
+          End If
+        Next
+      End If
+    End Using
+    Return ""
+  End Function
+
+  ''' <summary>
+  ''' Whether the drive letter is the one the system folder is on
+  ''' </summary>
+  Public Shared Function IsSystemDriveLetter(ByVal driveLetter As String) As Boolean
+    Return Environment.SystemDirectory.ToLower().StartsWith(driveLetter.ToLower())
+  End Function
+
 End Class

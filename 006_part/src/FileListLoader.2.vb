@@ -421,7 +421,7 @@ Partial Public Class FileListLoader
                 item.SubItems.Add(path)
                 item.SubItems.Add(Localizator.SG.Tr(StringTable.GetString("", 0), 1792))
             End If
-            If ServiceFlags.Enabled Then
+            If ProductInfo.Enabled Then
                 Dim extraValue As String = CStr(Registry.GetValue(StringTable.GetString("", 8) & service.ServiceName, StringTable.GetString("", 6), Localizator.SG.Tr(Localizator.SG.Tr(StringTable.GetString("", 6), 1664), 1664)))
                 item.SubItems(5).Text = extraValue
             End If

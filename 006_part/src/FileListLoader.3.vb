@@ -10,6 +10,13 @@ Imports System.Windows.Forms
 Partial Public Class FileListLoader
     Private ReadOnly _host As Object
 
+    ''' <summary>
+    ''' Creates the loader over this machine's WMI disk-drive class
+    ''' </summary>
+    Public Sub New()
+        _host = New ManagementClass(Smart.Consts.DRTP + AppConstants.D_DEV)
+    End Sub
+
 
     Public Sub PopulateListView(ByVal d As ListView, ByVal ImgList As ImageList)
 
@@ -38,12 +45,12 @@ Partial Public Class FileListLoader
                     If InStr(SR(3).ToLower, Smart.Consts.IDESCSIDev & "\") > 0 AndAlso InStr(SR(3).ToLower, Smart.Consts.IDEDev) = 0 Then
                         SR(3) = SR(3).Replace("\", Smart.Consts.IDEDev)
                     End If
-                    SR(7) = FileInspector.GetPNPDeviceDriveLetter(SR(3))
+                    SR(7) = ExecutablePathResolver.GetPNPDeviceDriveLetter(SR(3))
 
                     Application.DoEvents()
 
                     If SR(7) <> "" Then
-                        If FileInspector.IsSystemDriveLetter(SR(7)) Then
+                        If ExecutablePathResolver.IsSystemDriveLetter(SR(7)) Then
                             SR(4) = Localizator.SG.Tr(Localizator.SG.Tr(Smart.Consts.D_YES, 1034), 1034)
                         Else
                             SR(4) = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Smart.Consts.IDEDev, 1237), 1237), 1237), 1237), 1237), 1237)
@@ -56,7 +63,7 @@ Partial Public Class FileListLoader
                         SR(5) = GetFileDate(SR(7))
                         Application.DoEvents()
                     Catch ex As Exception
-                        ErrorLogger.LogError(ex)
+                        ErrorLogger.LogToEventLog(ex)
 
                     End Try
                     SR(6) = ""
@@ -95,7 +102,7 @@ Partial Public Class FileListLoader
             d.EndUpdate()
 
         Catch ex As Exception
-            ErrorLogger.LogError(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 

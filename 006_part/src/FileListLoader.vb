@@ -57,15 +57,15 @@ Partial Public Class FileListLoader
         list.BeginUpdate()
         list.Items.Clear()
 
-        Dim icon As Image = ImageResources.b("running.png")
-        images.Images.Add(icon)
+        Dim icon As Image = ResourceImages.GetImage("running.png")
+        If icon IsNot Nothing Then images.Images.Add(icon)
 
-        Try
-            For Each service In services
+        For Each service In services
+            Try
 
-                li = list.Items.Add(service.DisplayName, 0)     'building list of services
+                li = New ListViewItem(service.DisplayName, 0)     'building list of services
                 li.SubItems.Add(FileListLoader.GetStatusText(service.Status))        'state of service
-                Dim StartUpType As String = CStr(Registry.GetValue("Службы" & service.ServiceName, "Запуск", Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("Вручную", 1237), 1237), 1237), 1237), 1237), 1237)))
+                Dim StartUpType As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "Start", Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("Вручную", 1237), 1237), 1237), 1237), 1237), 1237)))
 
                 If Math.Abs(CDbl(StartUpType) - 2) < 0.01 Then
 
@@ -79,22 +79,24 @@ Partial Public Class FileListLoader
 
                         If Math.Abs(CDbl(StartUpType) - 3) < 0.01 Then
                             li.SubItems.Add(Localizator.SG.Tr("Вручную", 1778))
+                        Else
+                            li.SubItems.Add(StartUpType)
                         End If
                     End If
                 End If
-                Dim ServiceDescription As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "Описание", Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("Описание отсутствует", 1237), 1237), 1237), 1237), 1237), 1237)))
-                li.SubItems.Add(ServiceDescription)        ' getting service desc
-                li.SubItems.Add(FileListLoader.GetFileDate(FileInspector.d(ServiceDescription)))
+                Dim ServiceDescription As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "ImagePath", Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("Описание отсутствует", 1237), 1237), 1237), 1237), 1237), 1237)))
+                li.SubItems.Add(ServiceDescription)        ' getting the service's binary path
+                li.SubItems.Add(FileListLoader.GetFileDate(ExecutablePathResolver.ResolveExecutablePath(ServiceDescription)))
 
                 Me.AddServiceSubItems(li, service)
                 li.SubItems.Add("")
                 li.ImageIndex = images.Images.Count - 1
+                list.Items.Add(li)
 
-            Next
-
-        Catch
-            MessageBox.Show(Localizator.SG.Tr("Ошибка обновления служб!", 1791))
-        End Try
+            Catch ex As Exception
+                ErrorLogger.LogToEventLog(ex)
+            End Try
+        Next
 
 
         list.EndUpdate()
@@ -122,6 +124,30 @@ Partial Public Class FileListLoader
         End Select
 
     End Function
+
+    ''' <summary>
+    ''' Shows the service's current status in its row (column 1)
+    ''' </summary>
+    ''' <param name="item">The service's row (its text is the display name)</param>
+    ''' <param name="machineName">The computer, "" for this one</param>
+    Public Shared Sub FillOneServiceState(ByVal item As ListViewItem, ByVal machineName As String)
+        Using service As ServiceController = If(machineName = "", New ServiceController(item.Text), New ServiceController(item.Text, machineName))
+            item.SubItems(1).Text = FileListLoader.GetStatusText(service.Status)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Sets a service's start type from its caption (automatic, manual or disabled)
+    ''' </summary>
+    Public Sub SetRun(ByVal serviceName As String, ByVal startType As String)
+        Dim scope As AppConstants.ServiceScope = AppConstants.ServiceScope.Automatic
+        If startType = Localizator.SG.Tr("Отключена", 1779) Then
+            scope = AppConstants.ServiceScope.Disabled
+        ElseIf startType = Localizator.SG.Tr("Вручную", 1778) Then
+            scope = AppConstants.ServiceScope.Manual
+        End If
+        AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, serviceName, AppConstants.ServiceAction.ChangeStartType, scope)
+    End Sub
 
 
 End Class

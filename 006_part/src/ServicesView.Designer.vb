@@ -79,8 +79,8 @@ Partial Class ServicesView
         '
         'fhistAdmin
         '
-        Me.fhistAdmin.Location = New System.Drawing.Point(0, 0)
-        Me.fhistAdmin.Size = New System.Drawing.Size(881, 18)
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(881, 18)
         '
         'pnBack
         '
@@ -505,7 +505,7 @@ Partial Class ServicesView
         Me.Controls.SetChildIndex(Me.barDockRight, 0)
         Me.Controls.SetChildIndex(Me.barDockLeft, 0)
         Me.Controls.SetChildIndex(Me.pnBack, 0)
-        Me.Controls.SetChildIndex(Me.fhistAdmin, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         Me.pnBack.ResumeLayout(False)
         Me.Panel1.ResumeLayout(False)
         CType(Me.barManMain, System.ComponentModel.ISupportInitialize).EndInit()

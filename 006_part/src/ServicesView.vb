@@ -15,7 +15,7 @@ Public Class ServicesView
     Public Sub New()
         InitializeComponent()
         Me.barControllerMain.LookAndFeel.SkinName = "$Theme_Main$"
-        If Not ServiceFlags.SpecialLicense Then
+        If Not ProductInfo.IsDemoMode Then
             menModeBasic.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
             menModeAdvanced.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
             menModeBasic.Border = BorderStyles.Simple
@@ -28,7 +28,7 @@ Public Class ServicesView
         ApplyLocalizedText()
     End Sub
 
-    Public Sub BuildMenus()
+    Public Sub BuildMenus() Implements IIconEditor.Init
         Try
             m_Controller_TweaksServices = New FileListLoader
             ' Resize
@@ -36,34 +36,34 @@ Public Class ServicesView
             ' Setup menu popup voice for ListView control -------------------------------
             popmenListProcess = New System.Windows.Forms.ContextMenuStrip()
             popmenListProcess.ImageScalingSize = New System.Drawing.Size(24, 24)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$Run$", 1243), ImageResources.GetImage("$RunImage$"), AddressOf ResetProc_ItemClick)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$Browse$", 1813), ImageResources.GetImage("$BrowseImage$"), AddressOf popmenRefreshSelected)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$GoogleThis$", 1694), ImageResources.GetImage("$GoogleImage$"), AddressOf menOperProc1Start_ItemClick)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$DisableProperty$", 1814), ImageResources.GetImage("$DisablePropertyImage$"), AddressOf popmenStart)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$EnableProperty$", 1815), ImageResources.GetImage("$EnablePropertyImage$"), AddressOf popmenStop)
-            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$Delete$", 1786), 1786), ImageResources.GetImage("$DeleteImage$"), AddressOf popmenStartTypeAuto)
-            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$StartTypeManual$", 1778), 1778), ImageResources.GetImage("$StartTypeManualImage$"), AddressOf popmenStartTypeManual)
-            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$StartTypeDisabled$", 1779), 1779), ImageResources.GetImage("$StartTypeDisabledImage$"), AddressOf popmenStartTypeDisabled)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$DeleteService$", 1307), ImageResources.GetImage("$DeleteServiceImage$"), AddressOf barbtnStart_ItemClick)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$Run$", 1243), ResourceImages.GetImage("$RunImage$"), AddressOf ResetProc_ItemClick)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$Browse$", 1813), ResourceImages.GetImage("$BrowseImage$"), AddressOf popmenRefreshSelected)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$GoogleThis$", 1694), ResourceImages.GetImage("$GoogleImage$"), AddressOf menOperProc1Start_ItemClick)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$DisableProperty$", 1814), ResourceImages.GetImage("$DisablePropertyImage$"), AddressOf popmenStart)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$EnableProperty$", 1815), ResourceImages.GetImage("$EnablePropertyImage$"), AddressOf popmenStop)
+            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$Delete$", 1786), 1786), ResourceImages.GetImage("$DeleteImage$"), AddressOf popmenStartTypeAuto)
+            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$StartTypeManual$", 1778), 1778), ResourceImages.GetImage("$StartTypeManualImage$"), AddressOf popmenStartTypeManual)
+            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$StartTypeDisabled$", 1779), 1779), ResourceImages.GetImage("$StartTypeDisabledImage$"), AddressOf popmenStartTypeDisabled)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$DeleteService$", 1307), ResourceImages.GetImage("$DeleteServiceImage$"), AddressOf barbtnStart_ItemClick)
             slvwMain.ContextMenuStrip = popmenListProcess
-            barbtnRefresh.Glyph = ImageResources.GetImage("$RunImage$")
-            barbtnFindInGoogle.Glyph = ImageResources.GetImage("$EnableImage$")
-            barbtnOpenFolder.Glyph = ImageResources.GetImage("$DisablePropertyImage$")
-            barbtnRun.Glyph = ImageResources.GetImage("$DeleteImage$")
-            barbutStop.Glyph = ImageResources.GetImage("$DisablePropertyImage$")
-            menStartTypeAuto.Glyph = ImageResources.GetImage("$DeleteImage$")
-            menStartTypeManual.Glyph = ImageResources.GetImage("$DiskImage$")
-            menStartTypeDisabled.Glyph = ImageResources.GetImage("$RunImage$")
-            barbtnDelete.Glyph = ImageResources.GetImage("$DisablePropertyImage$")
-            barsubTweaks.Glyph = ImageResources.GetImage("$EjectImage$")
+            barbtnRefresh.Glyph = ResourceImages.GetImage("$RunImage$")
+            barbtnFindInGoogle.Glyph = ResourceImages.GetImage("$EnableImage$")
+            barbtnOpenFolder.Glyph = ResourceImages.GetImage("$DisablePropertyImage$")
+            barbtnRun.Glyph = ResourceImages.GetImage("$DeleteImage$")
+            barbutStop.Glyph = ResourceImages.GetImage("$DisablePropertyImage$")
+            menStartTypeAuto.Glyph = ResourceImages.GetImage("$DeleteImage$")
+            menStartTypeManual.Glyph = ResourceImages.GetImage("$DiskImage$")
+            menStartTypeDisabled.Glyph = ResourceImages.GetImage("$RunImage$")
+            barbtnDelete.Glyph = ResourceImages.GetImage("$DisablePropertyImage$")
+            barsubTweaks.Glyph = ResourceImages.GetImage("$EjectImage$")
             RefreshList()
             Me.timRefresh.Enabled = True
         Catch ex As Exception
-            ErrorLogger.ProcessError(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
-    Public Property IsBusy() As Boolean
+    Public Property IsBusy() As Boolean Implements IIconEditor.IsInitialized
         Get
             Return mySpecialDemonstration
         End Get
@@ -75,7 +75,7 @@ Public Class ServicesView
 #End Region
 
 #Region "Локализация"
-    Public Sub ApplyLocalizedText()
+    Public Sub ApplyLocalizedText() Implements IIconEditor.ApplyLocalization
         lblDescription.Text = Localizator.SG.Tr("$ClickBar$", 1822)
         colservice.Text = Localizator.SG.Tr("$Service$", 1251)
         ColHeadStatus.Text = Localizator.SG.Tr("$StatusCaption$", 1295)
@@ -147,7 +147,7 @@ Public Class ServicesView
     Private Sub menOperProc1Start_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1034), 1034), 1034) Then
             Try
-                System.Diagnostics.Process.Start("$Process$", "$Explorer$" & FileInspector.GetFullPath(slvwMain.SelectedItems(0).SubItems(3).Text))
+                System.Diagnostics.Process.Start("$Process$", "$Explorer$" & ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
             Catch
             End Try
         End If
@@ -212,7 +212,7 @@ Public Class ServicesView
             slvwMain.Items(0).Selected = True
             slvwMain.Focus()
         Catch ex As System.Exception
-            ErrorLogger.ProcessError(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -230,9 +230,9 @@ Public Class ServicesView
     Private Sub menWindowErrorMessage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Running$", 1034), 1034), 1034) Then
             Try
-                System.Diagnostics.Process.Start("$Running$", "$Media$" & FileInspector.GetFullPath(slvwMain.SelectedItems(0).SubItems(3).Text))
+                System.Diagnostics.Process.Start("$Running$", "$Media$" & ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
             Catch ex As Exception
-                ErrorLogger.ProcessError(ex)
+                ErrorLogger.LogToEventLog(ex)
                 Exit Sub
             End Try
         End If
@@ -240,9 +240,9 @@ Public Class ServicesView
 
     Private Sub menDefragment_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            ShellExecuteInfo.OpenPath(FileInspector.GetFullPath(slvwMain.SelectedItems(0).SubItems(3).Text))
+            ShellExecuteInfo.OpenPath(ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
         Catch ex As Exception
-            ErrorLogger.ProcessError(ex)
+            ErrorLogger.LogToEventLog(ex)
             Exit Sub
         End Try
     End Sub
@@ -281,7 +281,7 @@ Public Class ServicesView
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Automatic)
-            If rez = Localizator.SG.Tr("$StopTweaksBecauseMustberoot$", 1752) Then
+            If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1786), 1786)
                 menOperProc1Start_EnabledChanged(sender, e)
             Else
@@ -299,7 +299,7 @@ Public Class ServicesView
                 lblDescription.Text = slvwMain.SelectedItems(0).SubItems(5).Text
             End If
         Catch ex As Exception
-            ErrorLogger.ProcessError(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -311,7 +311,7 @@ Public Class ServicesView
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Manual)
-            If rez = Localizator.SG.Tr("$Tweaksisdisabled$", 1752) Then
+            If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Delete$", 1778), 1778)
                 menOperProc1Start_EnabledChanged(sender, e)
             Else
@@ -327,7 +327,7 @@ Public Class ServicesView
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Disabled)
-            If rez = Localizator.SG.Tr("$Tweaksisdisabled$", 1752) Then
+            If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1779), 1779)
                 menOperProc1Start_EnabledChanged(sender, e)
             Else
@@ -386,7 +386,7 @@ Public Class ServicesView
             menModeBasic.Border = BorderStyles.Simple
             menModeAdvanced.Border = BorderStyles.NoBorder
         Catch ex As Exception
-            ErrorLogger.ProcessError(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -401,7 +401,7 @@ Public Class ServicesView
             menModeBasic.Border = BorderStyles.NoBorder
             menModeAdvanced.Border = BorderStyles.Simple
         Catch ex As Exception
-            ErrorLogger.ProcessError(ex)
+            ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
@@ -413,7 +413,7 @@ Public Class ServicesView
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Stop, AppConstants.ServiceScope.None)
-            If rez = Localizator.SG.Tr("$StopTweaks$", 1752) Then
+            If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(1).Text = FileListLoader.GetStatusText(ServiceControllerStatus.Stopped)
             Else
                 System.Windows.Forms.MessageBox.Show(rez)

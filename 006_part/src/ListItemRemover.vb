@@ -1,0 +1,13 @@
+''' <summary>
+''' Removes rows from a list view
+''' </summary>
+Public Module ListItemRemover
+    ''' <summary>
+    ''' Removes the selected rows
+    ''' </summary>
+    Public Sub DeleteProcessias(ByVal list As ListView)
+        For Each item As ListViewItem In list.SelectedItems.Cast(Of ListViewItem)().ToList()
+            list.Items.Remove(item)
+        Next
+    End Sub
+End Module

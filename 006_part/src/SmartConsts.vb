@@ -1,0 +1,15 @@
+Namespace Smart
+    ''' <summary>
+    ''' Names used to list the disk drives through WMI
+    ''' </summary>
+    Public Class Consts
+        ''' <summary> Prefix of the WMI classes </summary>
+        Public Const DRTP As String = "Win32_"
+        ''' <summary> Bus part of an IDE device's PNP id </summary>
+        Public Const IDESCSIDev As String = "ide"
+        ''' <summary> A PNP id's separator as a WMI query writes it </summary>
+        Public Const IDEDev As String = "\\"
+        ''' <summary> Shown when the drive holds the system </summary>
+        Public Const D_YES As String = "Yes"
+    End Class
+End Namespace
