@@ -120,7 +120,7 @@ Module TweakPageFactory
                         WarFeerVuc()), ControlFactory.GenBool(New WarFeerNtOc()), ControlFactory.GenBool(New WarFeerNtAt())})}),
                         "Pr", Uac.Tweaker.WarFeerTr, "", False),
                 New ToolEntry(New StackPanel({New SettingsPanel()}), Uac.Tweaker.Jast, Localizator.SG.Tr(Uac.Tweaker.JastTp, 1169), Localizator.SG.Tr(Uac.Tweaker.prTp, 1170), True),
-                New ToolEntry(New StackPanel({New StartupEntriesForm(), New OptionsPanel()}), Uac.Menagerie, Localizator.SG.Tr(Uac.Tweaker.Menagerie, 2551), "", True)
+                New ToolEntry(New StackPanel({New StartupEntriesForm(), New ServicesView(), New OptionsPanel()}), Uac.Menagerie, Localizator.SG.Tr(Uac.Tweaker.Menagerie, 2551), "", True)
             })
         pr.Progress = 100
 
