@@ -21,10 +21,13 @@ Public Class RegistrySettings
     ''' <returns>Value</returns>
     ''' <remarks>Attention! Successful DOES NOT MEAN value is correctly read from registry!</remarks>
     Public Shared Function Read(Of T)(ByVal name As String, ByVal defValue As T) As T
+        ' A setting whose name is a hidden string left empty here has no place of its own: it reads as its default
+        If name = "" Then Return defValue
         Return ReadVal(RegAp, name, defValue)
     End Function
 
     Public Shared Sub Write(Of T)(ByVal name As String, ByVal value As T)
+        If name = "" Then Return
         Write_Val(RegAp, name, value)
     End Sub
 
