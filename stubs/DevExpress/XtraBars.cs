@@ -658,6 +658,16 @@ namespace DevExpress.XtraBars
             return ti;
         }
 
+        private static readonly Image BlankButtonImage = CreateBlankButtonImage();
+
+        private static Image CreateBlankButtonImage()
+        {
+            var bitmap = new Bitmap(24, 24);
+            using (var g = Graphics.FromImage(bitmap))
+                g.DrawRectangle(SystemPens.ControlDark, 1, 1, 21, 21);
+            return bitmap;
+        }
+
         private void Update(ToolStripItem ti, BarItem item, BarItemLink link)
         {
             ti.Text = item.Caption ?? "";
@@ -666,6 +676,12 @@ namespace DevExpress.XtraBars
             ti.Image = image;
             ti.DisplayStyle = image != null && !string.IsNullOrEmpty(ti.Text) ? ToolStripItemDisplayStyle.ImageAndText
                 : image != null ? ToolStripItemDisplayStyle.Image : ToolStripItemDisplayStyle.Text;
+            // A button with neither caption nor image shows as an empty framed box, so it can still be seen and clicked.
+            if (ti is ToolStripButton && string.IsNullOrEmpty(ti.Text) && image == null)
+            {
+                ti.Image = BlankButtonImage;
+                ti.DisplayStyle = ToolStripItemDisplayStyle.Image;
+            }
             ti.Enabled = item.Enabled;
             ti.Visible = item.IsShown && link.Visible;
             ti.ToolTipText = string.IsNullOrEmpty(item.Hint) ? item.Description : item.Hint;
