@@ -1,13 +1,18 @@
 #!/usr/bin/env bash
-# Builds the solution and runs the xunit tests under Mono inside Xvfb, with an empty emulated registry.
+# Builds the solution and runs the xunit tests under Mono inside Xvfb, with an empty emulated registry,
+# in a scratch folder (the program keeps its files in the working folder here), with the servers' stand-in running.
 set -euo pipefail
 cd "$(dirname "$0")/.."
+root=$(pwd)
 dotnet build App.sln -nologo -v q -clp:ErrorsOnly
 runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)
 export HOME=$(mktemp -d) MONO_IOMAP=all
+python3 stubs/servers/server.py 8765 & server=$!
+trap 'kill $server 2>/dev/null' EXIT
+cd "$HOME"
 out=$(mktemp)
 status=0
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/Tests.dll -noshadow -parallel none "$@" | tee "$out" || status=$?
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$root/tests/bin/Debug/net48/Tests.dll" -noshadow -parallel none "$@" | tee "$out" || status=$?
 total=$(grep -oP 'Total: \K[0-9]+' "$out" | tail -1); failed=$(grep -oP 'Failed: \K[0-9]+' "$out" | tail -1); errors=$(grep -oP 'Errors: \K[0-9]+' "$out" | tail -1)
 skipped=$(grep -oP 'Skipped: \K[0-9]+' "$out" | tail -1)
 echo "$(( ${total:-0} - ${failed:-0} - ${skipped:-0} )) passed, $(( ${failed:-0} + ${errors:-0} )) failed"
