@@ -12,6 +12,7 @@ Public Class LayoutStore
     End Sub
 
     Public Shared Sub Save(ByVal folder As String)
+        If folder.Length > 0 Then IO.Directory.CreateDirectory(folder)
         IO.File.WriteAllLines(IO.Path.Combine(folder, FileName), _entries)
     End Sub
 End Class

@@ -48,7 +48,7 @@ Public Class LogControl
     End Sub
 
     Public Sub Save(ByVal folder As String)
-        IO.Directory.CreateDirectory(folder)
+        If folder.Length > 0 Then IO.Directory.CreateDirectory(folder)
         Dim lines As New List(Of String)()
         For Each notice As Notice In _notices
             Dim fields() As String = {notice.Title, CInt(notice.Priority).ToString(), notice.Message, notice.Details, notice.Footer}

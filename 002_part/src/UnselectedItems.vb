@@ -13,6 +13,7 @@ Namespace Scaners.Base
         End Sub
 
         Public Shared Function GetDefault(ByVal folder As String) As UnselectedItems
+            If folder.Length > 0 Then IO.Directory.CreateDirectory(folder)
             Return New UnselectedItems(IO.Path.Combine(folder, FileName))
         End Function
 
