@@ -106,7 +106,7 @@ Module TweakPageFactory
                                                  New ConfigEntry(Localizator.SG.Tr("", 1138), {ControlFactory.GenBool(New ProgramSwitch()), ControlFactory.GenByCustomWidth(New ProgramInterval1(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval2(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval3(), 200)})}), "", Localizator.SG.Tr(Uac.Tweaker.prg, 1139), "", False),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.prg, 1140), 2, {ControlFactory.GenBool(New PrOptimize()), ControlFactory.GenBool(New PrOptimize2()), ControlFactory.GenBool(New PrOptimize3())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.PrChckSure, 1141), {ControlFactory.GenSelct(New PrChck())})}), Uac.Tweaker.Pr, Localizator.SG.Tr(Uac.Tweaker.prTp, 1142), "", False),
-                New ToolEntry(New StackPanel({New TweakPage()}), Uac.T3, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.Tw3D, 1099), 1099), "", True)
+                New ToolEntry(New StackPanel({New TweakPage(), New ConfigEntry("", New TweakInfoPanel(New AppInfo(Application.ProductName, Application.CompanyName, Application.ProductVersion)))}), Uac.T3, Localizator.SG.Tr(Localizator.SG.Tr(Uac.Tweaker.Tw3D, 1099), 1099), "", True)
             })
         pr.Progress = 97
 

@@ -48,10 +48,10 @@ Partial Class OptionsForm
         CType(Me.barAndDockingController1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'm_pnlTitle
+        'HeaderLabel
         '
-        Me.m_pnlTitle.Location = New System.Drawing.Point(0, 0)
-        Me.m_pnlTitle.Size = New System.Drawing.Size(951, 18)
+        Me.HeaderLabel.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderLabel.Size = New System.Drawing.Size(951, 18)
         '
         'm_pnlBrowserContent
         '
@@ -252,7 +252,7 @@ Partial Class OptionsForm
         Me.Controls.SetChildIndex(Me.barDockControlRight, 0)
         Me.Controls.SetChildIndex(Me.barDockControlLeft, 0)
         Me.Controls.SetChildIndex(Me.m_pnlBrowserContent, 0)
-        Me.Controls.SetChildIndex(Me.m_pnlTitle, 0)
+        Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         Me.m_pnlBrowserContent.ResumeLayout(False)
         CType(Me.m_barManager, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.barAndDockingController1, System.ComponentModel.ISupportInitialize).EndInit()

@@ -21,19 +21,19 @@ Public Class OptionsForm
         m_browserMng = New FileListLoader
         m_itemList = New ContextMenuStrip
         m_itemList.ImageScalingSize = New Size(24, 24)
-        m_itemList.Items.Add(SG.Tr(SG.cBrowser, 1608), CType(ImageResources.GetImage(SG.BTN_PIC_CLEAR_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTC_Click))
-        m_itemList.Items.Add(SG.Tr(SG.cEventsViewer, 1780), CType(ImageResources.GetImage(SG.BTN_PIC_CLEARALL_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTD_Click))
+        m_itemList.Items.Add(SG.Tr(SG.cBrowser, 1608), CType(ResourceImages.GetImage(SG.BTN_PIC_CLEAR_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTC_Click))
+        m_itemList.Items.Add(SG.Tr(SG.cEventsViewer, 1780), CType(ResourceImages.GetImage(SG.BTN_PIC_CLEARALL_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTD_Click))
         CheckedList.ContextMenuStrip = m_itemList
         m_barManager.AllowQuickCustomization = False
         m_barManager.AllowCustomization = False
         m_barManager.ShowFullMenus = False
-        m_btnIconsTC.Glyph = ImageResources.GetImage(SG.BTN_PIC_CLEAR_16)
-        m_btnIconsTD.Glyph = ImageResources.GetImage(SG.BTN_PIC_CLEARALL_16)
+        m_btnIconsTC.Glyph = ResourceImages.GetImage(SG.BTN_PIC_CLEAR_16)
+        m_btnIconsTD.Glyph = ResourceImages.GetImage(SG.BTN_PIC_CLEARALL_16)
         UpdateCaptions()
     End Sub
 
 
-    Public Sub UpdateCaptions() Implements IIconEditor.UpdateCaptions
+    Public Sub UpdateCaptions() Implements IIconEditor.ApplyLocalization
         ColumnHeader1.Text = SG.Tr(SG.cDaysGrid, 1787)
         ColumnHeader2.Text = SG.Tr(SG.cDaysGrid, 1788)
         ColumnHeader3.Text = SG.Tr(SG.cDaysGrid, 1295)
@@ -59,11 +59,11 @@ Public Class OptionsForm
     Private Sub m_btnIconsTD_Click(ByVal sender As Object, ByVal e As EventArgs)
         m_btnIconsTD_Click(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
-    Public Sub SaveWithProgress() Implements IIconEditor.SaveWithProgress
-        ProgressRunner.Run(SG.Tr(SG.cBrowserText, 1781), New MethodInvoker(AddressOf View))
+    Public Sub SaveWithProgress() Implements IIconEditor.Init
+        AppState.RunWithMessage(FindForm(), SG.Tr(SG.cBrowserText, 1781), New MethodInvoker(AddressOf View))
     End Sub
 
-    Public Property IsUpdating() As Boolean
+    Public Property IsUpdating() As Boolean Implements IIconEditor.IsInitialized
         Get
             Return m_isIn
         End Get
@@ -78,12 +78,12 @@ Public Class OptionsForm
 
     Private Sub m_btnIconsTC_Click(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If (MessageBox.Show(SG.Tr(SG.cBrowserText, 1782), SG.Tr(SG.cMenu, 1725), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
-            ProgressRunner.Run(SG.Tr(SG.cBrowserText, 1783), New MethodInvoker(AddressOf ValuesClean))
+            AppState.RunWithMessage(FindForm(), SG.Tr(SG.cBrowserText, 1783), New MethodInvoker(AddressOf ValuesClean))
         End If
     End Sub
 
     Private Sub m_btnIconsTD_Click(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        ProgressRunner.Run(SG.cMenu, New MethodInvoker(AddressOf LastRuns))
+        AppState.RunWithMessage(FindForm(), SG.cMenu, New MethodInvoker(AddressOf LastRuns))
     End Sub
 
     ' In this procedure we change all statuses in the listview to desired one
