@@ -8,7 +8,7 @@ dotnet build App.sln -nologo -v q -clp:ErrorsOnly
 runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)
 export HOME=$(mktemp -d) MONO_IOMAP=all
 python3 stubs/servers/server.py 8765 & server=$!
-trap 'kill $server 2>/dev/null' EXIT
+trap 'kill $server 2>/dev/null || true' EXIT
 cd "$HOME"
 out=$(mktemp)
 status=0
