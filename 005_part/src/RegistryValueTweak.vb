@@ -1,34 +1,18 @@
 ''' <summary>
-''' Base of the on-off tweaks that keep one registry value: on writes the on value, off writes the off value,
-''' and the tweak reads as on while the value holds the on value
+''' The caption and description of a tweak, each a text with its string-table id
 ''' </summary>
-Public MustInherit Class RegistryValueTweak
-    Implements Interfaces.IBooleanTweaker
+Public MustInherit Class LocalizedTweak
+    Implements Interfaces.ITweak
     Private ReadOnly _title As String
     Private ReadOnly _titleId As Integer
     Private ReadOnly _description As String
     Private ReadOnly _descriptionId As Integer
-    Private ReadOnly _hive As Microsoft.Win32.RegistryKey
-    Private ReadOnly _key As String
-    Private ReadOnly _valueName As String
-    Private ReadOnly _onValue As Object
-    Private ReadOnly _offValue As Object
-    Private ReadOnly _kind As Microsoft.Win32.RegistryValueKind
 
-    Protected Sub New(ByVal title As String, ByVal titleId As Integer, ByVal description As String, ByVal descriptionId As Integer, _
-                      ByVal hive As Microsoft.Win32.RegistryKey, ByVal key As String, ByVal valueName As String, _
-                      ByVal onValue As Object, ByVal offValue As Object, _
-                      Optional ByVal kind As Microsoft.Win32.RegistryValueKind = Microsoft.Win32.RegistryValueKind.DWord)
+    Protected Sub New(ByVal title As String, ByVal titleId As Integer, ByVal description As String, ByVal descriptionId As Integer)
         _title = title
         _titleId = titleId
         _description = description
         _descriptionId = descriptionId
-        _hive = hive
-        _key = key
-        _valueName = valueName
-        _onValue = onValue
-        _offValue = offValue
-        _kind = kind
     End Sub
 
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
@@ -41,6 +25,35 @@ Public MustInherit Class RegistryValueTweak
             Return Localizator.SG.Tr(_description, _descriptionId)
         End Get
     End Property
+End Class
+
+''' <summary>
+''' Base of the on-off tweaks that keep one registry value: on writes the on value, off writes the off value,
+''' and the tweak reads as on while the value holds the on value
+''' </summary>
+Public MustInherit Class RegistryValueTweak
+    Inherits LocalizedTweak
+    Implements Interfaces.IBooleanTweaker
+    Private ReadOnly _hive As Microsoft.Win32.RegistryKey
+    Private ReadOnly _key As String
+    Private ReadOnly _valueName As String
+    Private ReadOnly _onValue As Object
+    Private ReadOnly _offValue As Object
+    Private ReadOnly _kind As Microsoft.Win32.RegistryValueKind
+
+    Protected Sub New(ByVal title As String, ByVal titleId As Integer, ByVal description As String, ByVal descriptionId As Integer, _
+                      ByVal hive As Microsoft.Win32.RegistryKey, ByVal key As String, ByVal valueName As String, _
+                      ByVal onValue As Object, ByVal offValue As Object, _
+                      Optional ByVal kind As Microsoft.Win32.RegistryValueKind = Microsoft.Win32.RegistryValueKind.DWord)
+        MyBase.New(title, titleId, description, descriptionId)
+        _hive = hive
+        _key = key
+        _valueName = valueName
+        _onValue = onValue
+        _offValue = offValue
+        _kind = kind
+    End Sub
+
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return Convert.ToString(RegistryHelper.a(_hive, _key, _valueName, Nothing)) = Convert.ToString(_onValue)
@@ -55,11 +68,8 @@ End Class
 ''' Base of the interval tweaks that keep one registry value as a number
 ''' </summary>
 Public MustInherit Class RegistryIntervalTweak
+    Inherits LocalizedTweak
     Implements Interfaces.IIntervalSelecter
-    Private ReadOnly _title As String
-    Private ReadOnly _titleId As Integer
-    Private ReadOnly _description As String
-    Private ReadOnly _descriptionId As Integer
     Private ReadOnly _hive As Microsoft.Win32.RegistryKey
     Private ReadOnly _key As String
     Private ReadOnly _valueName As String
@@ -73,10 +83,7 @@ Public MustInherit Class RegistryIntervalTweak
                       ByVal hive As Microsoft.Win32.RegistryKey, ByVal key As String, ByVal valueName As String, _
                       ByVal defaultValue As Integer, ByVal minimum As Integer, ByVal maximum As Integer, ByVal smallStep As Integer, _
                       Optional ByVal kind As Microsoft.Win32.RegistryValueKind = Microsoft.Win32.RegistryValueKind.DWord)
-        _title = title
-        _titleId = titleId
-        _description = description
-        _descriptionId = descriptionId
+        MyBase.New(title, titleId, description, descriptionId)
         _hive = hive
         _key = key
         _valueName = valueName
@@ -87,16 +94,6 @@ Public MustInherit Class RegistryIntervalTweak
         _kind = kind
     End Sub
 
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
-        Get
-            Return Localizator.SG.Tr(_title, _titleId)
-        End Get
-    End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
-        Get
-            Return Localizator.SG.Tr(_description, _descriptionId)
-        End Get
-    End Property
     Public Property Value() As Integer Implements Interfaces.IIntervalSelecter.Value
         Get
             Return Convert.ToInt32(RegistryHelper.a(_hive, _key, _valueName, _defaultValue))
@@ -127,9 +124,8 @@ End Class
 ''' while the value (or, when absent, the default) holds it
 ''' </summary>
 Public Class RegistryChoiceOption
+    Inherits LocalizedTweak
     Implements Interfaces.IBooleanTweaker
-    Private ReadOnly _title As String
-    Private ReadOnly _titleId As Integer
     Private ReadOnly _hive As Microsoft.Win32.RegistryKey
     Private ReadOnly _key As String
     Private ReadOnly _valueName As String
@@ -140,8 +136,7 @@ Public Class RegistryChoiceOption
     Public Sub New(ByVal title As String, ByVal titleId As Integer, ByVal hive As Microsoft.Win32.RegistryKey, ByVal key As String, _
                    ByVal valueName As String, ByVal optionValue As Object, ByVal defaultValue As Object, _
                    ByVal kind As Microsoft.Win32.RegistryValueKind)
-        _title = title
-        _titleId = titleId
+        MyBase.New(title, titleId, Nothing, 0)
         _hive = hive
         _key = key
         _valueName = valueName
@@ -150,16 +145,6 @@ Public Class RegistryChoiceOption
         _kind = kind
     End Sub
 
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
-        Get
-            Return Localizator.SG.Tr(_title, _titleId)
-        End Get
-    End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
-        Get
-            Return Nothing
-        End Get
-    End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Return Convert.ToString(RegistryHelper.a(_hive, _key, _valueName, _defaultValue)) = Convert.ToString(_optionValue)
@@ -176,32 +161,16 @@ End Class
 ''' Base of the choices kept in one registry value, one option per value
 ''' </summary>
 Public MustInherit Class RegistryChoiceTweak
+    Inherits LocalizedTweak
     Implements Interfaces.ISelectTweaker
-    Private ReadOnly _title As String
-    Private ReadOnly _titleId As Integer
-    Private ReadOnly _description As String
-    Private ReadOnly _descriptionId As Integer
     Private ReadOnly _options As Interfaces.IBooleanTweaker()
 
     Protected Sub New(ByVal title As String, ByVal titleId As Integer, ByVal description As String, ByVal descriptionId As Integer, _
                       ByVal options As Interfaces.IBooleanTweaker())
-        _title = title
-        _titleId = titleId
-        _description = description
-        _descriptionId = descriptionId
+        MyBase.New(title, titleId, description, descriptionId)
         _options = options
     End Sub
 
-    Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
-        Get
-            Return Localizator.SG.Tr(_title, _titleId)
-        End Get
-    End Property
-    Public ReadOnly Property Description() As String Implements Interfaces.ITweak.Description
-        Get
-            Return Localizator.SG.Tr(_description, _descriptionId)
-        End Get
-    End Property
     Public ReadOnly Property Options() As Interfaces.IBooleanTweaker() Implements Interfaces.ISelectTweaker.Options
         Get
             Return _options
