@@ -157,21 +157,17 @@ Public Class StartupItemStore
     ''' The user's and the common Startup folder (under the application-data folders where the system names none)
     ''' </summary>
     Private Shared Function StartupFolders() As String()
-        Return New String() {UserStartupFolder(), CommonStartupFolder()}
-    End Function
-
-    Private Shared Function UserStartupFolder() As String
-        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.Startup)
-        If folder = "" Then
-            folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Microsoft", "Windows", "Start Menu", "Programs", "Startup")
-        End If
-        Return folder
+        Return New String() {StartupFolder(Environment.SpecialFolder.Startup, Environment.SpecialFolder.ApplicationData), CommonStartupFolder()}
     End Function
 
     Private Shared Function CommonStartupFolder() As String
-        Dim folder As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
+        Return StartupFolder(Environment.SpecialFolder.CommonStartup, Environment.SpecialFolder.CommonApplicationData)
+    End Function
+
+    Private Shared Function StartupFolder(ByVal startup As Environment.SpecialFolder, ByVal applicationData As Environment.SpecialFolder) As String
+        Dim folder As String = Environment.GetFolderPath(startup)
         If folder = "" Then
-            folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Microsoft", "Windows", "Start Menu", "Programs", "Startup")
+            folder = Path.Combine(Environment.GetFolderPath(applicationData), "Microsoft", "Windows", "Start Menu", "Programs", "Startup")
         End If
         Return folder
     End Function
