@@ -78,4 +78,23 @@ Public Class FolderToolsTests
             Assert.Equal(chosen, CType(panel.CreateShortcut(link), IWshRuntimeLibrary.IWshShortcut).TargetPath)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DeletingAStartupEntryRemovesItsRunValueAndLeavesItsFolder()
+        Dim folder As String = NewFolder()
+        Dim run As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+        Registry.CurrentUser.CreateSubKey(run).SetValue("TestDeleted", folder)
+        Using host As New Form(), panel As New SettingsPanel()
+            host.Controls.Add(panel)
+            host.Show()
+            Dim tree As DevExpress.XtraTreeList.TreeList = Field(Of DevExpress.XtraTreeList.TreeList)(panel, "SmartLauncherApplication")
+            Field(Of ShellIntegration)(panel, "chm").se(tree, "", 4, Nothing)
+            tree.FocusedNode = tree.FindNodeByFieldValue("ProgramFriendlyName", "TestDeleted")
+            Using answer As Timer = TestWindow.Answer(DialogResult.Yes)
+                TestWindow.Click(panel, "DeleteApplicationBarButtonItem_ItemClick")
+            End Using
+            Assert.Null(Registry.CurrentUser.OpenSubKey(run).GetValue("TestDeleted"))
+            Assert.True(Directory.Exists(folder))
+        End Using
+    End Sub
 End Class

@@ -42,7 +42,7 @@ Friend Module TestWindow
         End While
     End Sub
 
-    Friend Sub Click(ByVal form As Form, ByVal handler As String)
+    Friend Sub Click(ByVal form As Control, ByVal handler As String)
         form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Nothing, Nothing})
     End Sub
 

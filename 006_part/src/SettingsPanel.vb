@@ -209,7 +209,7 @@ Public NotInheritable Class SettingsPanel
 
                     End Select
 
-                Else : chm.c(SmartLauncherApplication.FocusedNode.GetValue("AppPath"))
+                Else : chm.c(SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyName"))
 
 
                 End If

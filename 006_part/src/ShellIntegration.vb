@@ -54,10 +54,11 @@ Public Class ShellIntegration
     ''' </summary>
     Public Sub se(ByVal tree As TreeList, ByVal key As String, ByVal caption As String, ByVal kind As Integer, ByVal images As ImageList)
         Dim group As Nodes.TreeListNode = AddGroup(tree, caption, kind)
-        Using values As RegistryKey = Registry.CurrentUser.OpenSubKey(If(key = "", RunKey, key))
+        If key = "" Then key = RunKey
+        Using values As RegistryKey = Registry.CurrentUser.OpenSubKey(key)
             If values Is Nothing Then Return
             For Each name As String In values.GetValueNames()
-                AddEntry(tree, group, name, CStr(values.GetValue(name)), "", "", name, "HKEY_CURRENT_USER")
+                AddEntry(tree, group, name, CStr(values.GetValue(name)), "", key, name, "HKEY_CURRENT_USER")
             Next
         End Using
     End Sub
@@ -170,11 +171,9 @@ Public Class ShellIntegration
     End Sub
 
     ''' <summary>
-    ''' Deletes a program entry that has no registration: its folder
+    ''' Deletes the registration of an entry without a key name: it has none, so the caller only takes it off the tree
     ''' </summary>
-    Public Sub c(ByVal appPath As Object)
-        Dim folder As String = Environment.ExpandEnvironmentVariables(CStr(appPath))
-        If folder <> "" AndAlso Directory.Exists(folder) Then Directory.Delete(folder, True)
+    Public Sub c(ByVal keyName As Object)
     End Sub
 
     ''' <summary>
