@@ -157,7 +157,11 @@ Public Class LicenceTests
         TestWindow.BuildPages()
         LicenseManager.Validate(False)
         Dim daysLeft As Integer = LicenseManager.TrialDaysLeft()
-        Assert.False(LoginValidator.a("user", "order"))
+        For send As Integer = 1 To 3
+            Dim answered As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+            Assert.False(LoginValidator.a("user", "order"))
+            Assert.True(answered.Elapsed.TotalSeconds < 10, "send " & send & " waited " & answered.Elapsed.ToString())
+        Next
         LicenseManager.Refresh(True)
         Assert.False(LicenseManager.IsActivated())
         Assert.False(LicenseManager.IsExpired())

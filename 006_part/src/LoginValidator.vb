@@ -21,6 +21,7 @@ Public Class LoginValidator
                 Return response.StatusCode = Net.HttpStatusCode.OK
             End Using
         Catch ex As Net.WebException
+            If ex.Response IsNot Nothing Then ex.Response.Close()
             ErrorLogger.LogToEventLog(ex)
             Return False
         End Try
