@@ -27,13 +27,27 @@ Public Class FolderToolsTests
         Return CType(owner.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner), T)
     End Function
 
-    <Fact>
-    Public Sub ChangingAnIconStoresTheLocationAndKeepsTheBackup_RevertRestoresIt()
-        Dim folder As String = NewFolder()
-        Using bmp As New Bitmap(16, 16)
-            bmp.Save(Path.Combine(folder, "computer.png"), Imaging.ImageFormat.Png)
+    ''' <summary>
+    ''' Answers the icon picker with a file (OK) or, for Nothing, Cancel
+    ''' </summary>
+    Private Shared Sub PickIcon(ByVal list As ListView, ByVal chosen As String)
+        Using answer As Timer = TestWindow.Answer(DialogResult.OK, Sub(picker)
+                                                                        If chosen IsNot Nothing Then TestWindow.Find(Of TextBox)(picker)(0).Text = chosen
+                                                                        picker.DialogResult = If(chosen Is Nothing, DialogResult.Cancel, DialogResult.OK)
+                                                                    End Sub)
+            list.ContextMenuStrip.Items(0).PerformClick()
         End Using
-        Dim iconFile As String = folder & "\computer.png"
+    End Sub
+
+    <Fact>
+    Public Sub ChangingAnIconStoresTheChosenLocationAndKeepsTheFirstBackup_RevertRestoresIt()
+        Dim folder As String = NewFolder()
+        For Each name As String In {"computer.png", "other.png"}
+            Using bmp As New Bitmap(16, 16)
+                bmp.Save(Path.Combine(folder, name), Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Dim iconFile As String = folder & "\computer.png", otherFile As String = folder & "\other.png"
         Dim section As String = "CLSID\{20D04FE0-3AEA-1069-A2D8-08002B30309D}\DefaultIcon"
         Registry.ClassesRoot.CreateSubKey(section).SetValue("", iconFile)
         Using host As New Form(), page As New ShortcutsPage()
@@ -45,8 +59,10 @@ Public Class FolderToolsTests
             Assert.Equal(0, list.Items(0).ImageIndex)
             list.Items(0).Selected = True
             Assert.Equal(1, list.SelectedItems.Count)
-            list.ContextMenuStrip.Items(0).PerformClick()
-            Assert.Equal(iconFile & ",0", Registry.ClassesRoot.OpenSubKey(section).GetValue(""))
+            PickIcon(list, otherFile)
+            Assert.Equal(otherFile & ",0", Registry.ClassesRoot.OpenSubKey(section).GetValue(""))
+            PickIcon(list, Nothing)
+            Assert.Equal(otherFile & ",0", Registry.ClassesRoot.OpenSubKey(section).GetValue(""))
             Assert.Equal(iconFile, Registry.ClassesRoot.OpenSubKey(section).GetValue("IconBackup"))
 
             list.ContextMenuStrip.Items(1).PerformClick()

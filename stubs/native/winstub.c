@@ -4,7 +4,7 @@
  * <dllmap> entries. Each call does its job on this machine's files where it has one:
  *   ShellExecute / ShellExecuteEx  open an existing path (or a URL) with xdg-open when it is installed;
  *   ExtractIconA / SHGetFileInfo   read an .ico/.png/.bmp file through libgdiplus into a handle Icon.FromHandle accepts;
- *   PickIconDlg (#62)              no dialog host here: the given location comes back as chosen;
+ *   PickIconDlg (#62)              shows IconPicker.dll's dialog (beside this library) through Mono's embedding API;
  *   LoadLibraryA / LoadStringA     read a string from the string table (RT_STRING) of a PE file;
  *   SHChangeNotify / SendMessage   nothing listens here: no-ops.
  *   ExitWindowsEx                  there is no Windows session to log off or restart: it says so and succeeds.
@@ -166,8 +166,32 @@ intptr_t SHGetFileInfo(const char *path, int attrs, struct file_info *info, int 
 intptr_t SHGetFileInfoA(const char *path, int attrs, struct file_info *info, int size, int flags)
 { return SHGetFileInfo(path, attrs, info, size, flags); }
 
-/* PickIconDlg: no dialog host; the location given comes back as the one chosen */
-int PickIconDlg(void *hwnd, wchar16 *path, int size, int *index) { return path && path[0] ? 1 : 0; }
+/* PickIconDlg: the running Mono shows IconPicker.Pick's dialog, which writes the chosen file and index; 0 when cancelled */
+int PickIconDlg(void *hwnd, wchar16 *path, int size, int *index)
+{
+    void *(*domain_get)(void) = dlsym(RTLD_DEFAULT, "mono_domain_get");
+    void *(*assembly_open)(void *, const char *) = dlsym(RTLD_DEFAULT, "mono_domain_assembly_open");
+    void *(*get_image)(void *) = dlsym(RTLD_DEFAULT, "mono_assembly_get_image");
+    void *(*class_from_name)(void *, const char *, const char *) = dlsym(RTLD_DEFAULT, "mono_class_from_name");
+    void *(*method_from_name)(void *, const char *, int) = dlsym(RTLD_DEFAULT, "mono_class_get_method_from_name");
+    void *(*invoke)(void *, void *, void **, void **) = dlsym(RTLD_DEFAULT, "mono_runtime_invoke");
+    void *(*unbox)(void *) = dlsym(RTLD_DEFAULT, "mono_object_unbox");
+    Dl_info self;
+    if (!path || !index || !domain_get || !assembly_open || !get_image || !class_from_name || !method_from_name || !invoke || !unbox
+        || !dladdr((void *)PickIconDlg, &self)) return 0;
+    const char *slash = strrchr(self.dli_fname, '/');
+    char *file = malloc(strlen(self.dli_fname) + sizeof "IconPicker.dll");
+    sprintf(file, "%.*sIconPicker.dll", slash ? (int)(slash - self.dli_fname + 1) : 0, self.dli_fname);
+    void *assembly = assembly_open(domain_get(), file);
+    free(file);
+    void *picker = assembly ? class_from_name(get_image(assembly), "", "IconPicker") : NULL;
+    void *pick = picker ? method_from_name(picker, "Pick", 3) : NULL;
+    if (!pick) return 0;
+    intptr_t path_arg = (intptr_t)path, index_arg = (intptr_t)index;
+    void *args[] = { &path_arg, &size, &index_arg }, *exc = NULL;
+    void *result = invoke(pick, NULL, args, &exc);
+    return exc || !result ? 0 : *(int32_t *)unbox(result);
+}
 
 int DestroyIcon(intptr_t h) { return 1; }
 
