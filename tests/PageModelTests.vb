@@ -16,7 +16,6 @@ Public Class TweakControlTests
     <Fact>
     Public Sub IntervalControlKeepsToTheTweakBounds()
         Dim editor As ControlFactory.IntervalEditor = CType(ControlFactory.GenByCustomWidth(New ProgramInterval1(), 155), ControlFactory.IntervalEditor)
-        Assert.Equal(155, editor.Number.Width)
         editor.Number.Value = 600
         Assert.Equal(600, New ProgramInterval1().Value)
         RegistryHelper.SetValue(Registry.CurrentUser, "Control Panel\Desktop", "MenuShowDelay", 5000, RegistryValueKind.String)

@@ -51,25 +51,37 @@ Public Class ControlFactory
         Private ReadOnly _tweak As Interfaces.IIntervalSelecter
         Private ReadOnly _original As Integer
         Private _loading As Boolean
+        Private ReadOnly _caption As New Label()
 
+        ''' <summary>
+        ''' An editor the given width: the number box as wide as its largest value, the caption beside it
+        ''' </summary>
         Public Sub New(ByVal tweak As Interfaces.IIntervalSelecter, ByVal width As Integer)
             _tweak = tweak
-            Dim caption As New Label()
-            caption.Text = tweak.Name
-            caption.Dock = DockStyle.Fill
-            caption.TextAlign = ContentAlignment.MiddleLeft
+            _caption.Text = tweak.Name
+            _caption.Dock = DockStyle.Fill
+            _caption.TextAlign = ContentAlignment.MiddleLeft
             Number.Minimum = tweak.Minimum
             Number.Maximum = tweak.Maximum
             Number.Increment = tweak.SmallStep
-            Number.Width = width
+            Number.Width = TextRenderer.MeasureText(CStr(tweak.Maximum), Number.Font).Width + 24
             Number.Dock = DockStyle.Right
-            Controls.Add(caption)
+            Controls.Add(_caption)
             Controls.Add(Number)
             Height = Number.Height
-            Width = width * 2
+            Width = width
             RefreshValue()
             _original = tweak.Value
             AddHandler Number.ValueChanged, AddressOf OnNumberChanged
+        End Sub
+
+        ''' <summary>
+        ''' A caption longer than the room beside the number wraps onto more lines
+        ''' </summary>
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
+            MyBase.OnResize(e)
+            Dim room As New Size(Math.Max(1, Width - Number.Width), Integer.MaxValue)
+            Height = Math.Max(Number.Height, TextRenderer.MeasureText(_caption.Text, _caption.Font, room, TextFormatFlags.WordBreak).Height)
         End Sub
 
         Private Sub OnNumberChanged(ByVal sender As Object, ByVal e As EventArgs)

@@ -38,6 +38,14 @@ Public Class BaseUserControl
     End Sub
 
     ''' <summary>
+    ''' Once shown, the stack that holds this row lays out again: it scrolls when its rows are taller than it
+    ''' </summary>
+    Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+        MyBase.OnHandleCreated(e)
+        If Parent IsNot Nothing Then Parent.PerformLayout()
+    End Sub
+
+    ''' <summary>
     ''' Folds the control to its header
     ''' </summary>
     Public Sub Collapse()

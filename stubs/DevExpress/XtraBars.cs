@@ -495,6 +495,12 @@ namespace DevExpress.XtraBars
                     case BarDockStyle.Right: strip.Dock = System.Windows.Forms.DockStyle.Right; strip.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow; break;
                     default: strip.Dock = System.Windows.Forms.DockStyle.Top; break;
                 }
+                // A tool bar wider than its side wraps onto more rows instead of an overflow menu (Mono opens that unpainted)
+                if (!(strip is MenuStrip) && (strip.Dock == System.Windows.Forms.DockStyle.Top || strip.Dock == System.Windows.Forms.DockStyle.Bottom))
+                {
+                    strip.LayoutStyle = ToolStripLayoutStyle.Flow;
+                    if (host != null) strip.SizeChanged += (s, e) => host.FitToContent();
+                }
                 if (host != null) host.Controls.Add(strip);
                 else form.Controls.Add(strip);
                 strips[bar] = strip;
