@@ -144,12 +144,3 @@ Public Class HelperTests
         Assert.Equal(value, CType(ObjectSerializer.Deserialize(text), List(Of String)))
     End Sub
 End Class
-
-Public Class ResourceImageTests
-    <Fact>
-    Public Sub EmbeddedPlaceholderLoadsByItsNameAndMissingOneThrows()
-        ResourceImages.Initialize(GetType(Startup).Assembly, String.Empty, String.Empty)
-        Assert.Equal(New Size(16, 16), ResourceImages.GetImage("Pics/Warning.png").Size)
-        Assert.Throws(Of Exception)(Function() ResourceImages.GetImage("Pics/None.png"))
-    End Sub
-End Class

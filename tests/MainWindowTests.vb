@@ -7,7 +7,7 @@ Friend Module TestWindow
     Friend Function BuildPages() As ToolRibbonPage()
         RegistrySettings.Initialize("TestCompany", "TestProduct", Guid.Empty)
         ResourceImages.Initialize(GetType(Startup).Assembly, String.Empty, String.Empty)
-        ' The tests run inside a trial that starts today (the class store is machine-wide, so a run starts it anew)
+        ' The tests run inside a trial that starts today
         RegistrySettings.WriteClassValue(LicenseManager.TrialStartName, CInt(DateTime.Today.ToOADate()))
         ' The splash's background is a resource of the entry assembly, which is the test runner here
         Dim splash = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(SplashForm)), SplashForm)

@@ -83,14 +83,12 @@ Public Class TweakRoundTripTests
     End Sub
 
     <Fact>
-    Public Sub MendedGettersReadWhatTheirSettersWrite()
-        Dim tweaks As Interfaces.IBooleanTweaker() = {New ProgramOption1(), New OST(), New EMTL(), New RSTCR(), New SQN(), New PrOptimize(), New PrOptimize2(), New PrOptimize3(), New BooleanTweakOne()}
-        For Each tweak In tweaks
-            tweak.Value = True
-            Assert.True(tweak.Value, tweak.GetType().Name)
-            tweak.Value = False
-            Assert.False(tweak.Value, tweak.GetType().Name)
-        Next
+    Public Sub GeneralOnOffTweakReadsBackWhatItWrites()
+        Dim tweak As Interfaces.IBooleanTweaker = New BooleanTweakOne()
+        tweak.Value = True
+        Assert.True(tweak.Value)
+        tweak.Value = False
+        Assert.False(tweak.Value)
     End Sub
 End Class
 

@@ -11,7 +11,9 @@ runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9
 bin="$root/tests/bin/Debug/net48"
 cp "$runner" "$(dirname "$runner")"/xunit.runner.*.dll "$bin/"
 cp "$bin/Tests.dll.config" "$bin/xunit.console.exe.config"
+# A scratch HOME and registry: HKCU lives under HOME, HKLM and HKCR under MONO_REGISTRY_PATH (machine-wide otherwise)
 export HOME=$(mktemp -d) MONO_IOMAP=all
+export MONO_REGISTRY_PATH=$HOME/registry
 python3 stubs/servers/server.py 8765 & server=$!
 trap 'kill $server 2>/dev/null || true' EXIT
 cd "$HOME"
