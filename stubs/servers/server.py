@@ -1,19 +1,13 @@
 #!/usr/bin/env python3
-"""Stand-in for the program's two outside servers, served on this machine (127.0.0.1):
-- the news server that UpdateChecker reads its notices from: GET /news answers with news.xml beside this file;
-- the licence (activation) server: GET /activate answers every request with a refusal (HTTP 403), always.
-The program reaches them through the NewsUrl and ActivationUrlFormat settings in its App.config.
+"""Stand-in for the program's licence (activation) server, served on this machine (127.0.0.1):
+GET /activate answers every request with a refusal (HTTP 403), always.
+The program reaches it through the ActivationUrlFormat setting in its App.config.
 Usage: server.py [port]   (default 8765)"""
-import http.server, os, sys
-
-HERE = os.path.dirname(os.path.abspath(__file__))
+import http.server, sys
 
 class Handler(http.server.BaseHTTPRequestHandler):
     def do_GET(self):
-        if self.path.startswith("/news"):
-            with open(os.path.join(HERE, "news.xml"), "rb") as f:
-                body, status = f.read(), 200
-        elif self.path.startswith("/activate"):
+        if self.path.startswith("/activate"):
             body, status = b"refused", 403
         else:
             body, status = b"not found", 404
