@@ -38,11 +38,19 @@ Public Class BaseUserControl
     End Sub
 
     ''' <summary>
-    ''' Once shown, the stack that holds this row lays out again: it scrolls when its rows are taller than it
+    ''' Once shown, the stack that holds this row, and the panels in it, lay out again: Mono shows a scroll bar only
+    ''' after a layout, so one done before they were shown would leave rows taller than the view out of reach
     ''' </summary>
     Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
         MyBase.OnHandleCreated(e)
+        BeginInvoke(New MethodInvoker(AddressOf LayOutAgain))
+    End Sub
+
+    Private Sub LayOutAgain()
         If Parent IsNot Nothing Then Parent.PerformLayout()
+        For Each child As Control In Controls
+            child.PerformLayout()
+        Next
     End Sub
 
     ''' <summary>
