@@ -18,12 +18,9 @@ namespace DevExpress.XtraBars.Docking
         public bool AllowDockLeft { get; set; } = true;
         public bool AllowDockRight { get; set; } = true;
         public bool AllowDockTop { get; set; } = true;
-        public bool AllowDockBottom { get; set; } = true;
         public bool AllowFloating { get; set; } = true;
         public bool FloatOnDblClick { get; set; } = true;
         public bool ShowCloseButton { get; set; } = true;
-        public bool ShowAutoHideButton { get; set; } = true;
-        public bool ShowMaximizeButton { get; set; }
     }
 
     /// <summary>The client area of a dock panel.</summary>
@@ -82,18 +79,11 @@ namespace DevExpress.XtraBars.Docking
         public DockPanelOptions Options { get; private set; }
         public Size FloatSize { get; set; }
         public bool FloatVertical { get; set; }
-        public Point FloatLocation { get; set; }
         public Guid ID { get; set; }
         public DockingStyle SavedDock { get; set; }
         public int SavedIndex { get; set; }
         public Size OriginalSize { get { return originalSize; } set { originalSize = value; } }
         public string TabText { get; set; }
-
-        /// <summary>The ControlContainer placed in the panel.</summary>
-        public ControlContainer ControlContainer
-        {
-            get { foreach (Control c in Controls) if (c is ControlContainer) return (ControlContainer)c; return null; }
-        }
 
         /// <summary>The side the panel docks to.</summary>
         public new DockingStyle Dock
@@ -143,28 +133,6 @@ namespace DevExpress.XtraBars.Docking
             expanded = false;
             ApplyDock();
         }
-
-        /// <summary>Opens an auto-hidden panel (or shows a hidden one).</summary>
-        public void ShowSliding()
-        {
-            if (visibility == DockVisibility.Hidden) { Visibility = DockVisibility.Visible; return; }
-            expanded = true;
-            ApplyDock();
-        }
-
-        public new void Show()
-        {
-            if (visibility == DockVisibility.Hidden) Visibility = DockVisibility.Visible;
-            else if (visibility == DockVisibility.AutoHide) ShowSliding();
-        }
-
-        public new void Hide()
-        {
-            if (visibility == DockVisibility.AutoHide) HideImmediately();
-            else Visibility = DockVisibility.Hidden;
-        }
-
-        public void Close() { Visibility = DockVisibility.Hidden; }
 
         internal void ToggleSliding()
         {
@@ -343,42 +311,21 @@ namespace DevExpress.XtraBars.Docking
 
     public class AutoHideContainerCollection : CollectionBase
     {
-        public AutoHideContainer this[int index] { get { return (AutoHideContainer)List[index]; } }
-        public int Add(AutoHideContainer c) { return List.Add(c); }
         public void AddRange(AutoHideContainer[] cs) { foreach (var c in cs) List.Add(c); }
     }
 
-    public class DockPanelCollection : CollectionBase
-    {
-        public DockPanel this[int index] { get { return (DockPanel)List[index]; } }
-        public int Add(DockPanel p) { return List.Add(p); }
-    }
-
-    /// <summary>Keeps the form's dock panels; AddPanel creates one docked at a side of Form.</summary>
+    /// <summary>Keeps the form's auto-hide containers and the names of the controls kept on top.</summary>
     public class DockManager : Component, ISupportInitialize
     {
         private readonly AutoHideContainerCollection autoHideContainers = new AutoHideContainerCollection();
         private readonly StringCollection topZIndexControls = new StringCollection();
-        private readonly DockPanelCollection panels = new DockPanelCollection();
 
-        public DockManager() { }
         public DockManager(System.ComponentModel.IContainer container) { if (container != null) container.Add(this); }
 
         public AutoHideContainerCollection AutoHideContainers { get { return autoHideContainers; } }
         public StringCollection TopZIndexControls { get { return topZIndexControls; } }
-        public DockPanelCollection Panels { get { return panels; } }
         public BarAndDockingController Controller { get; set; }
         public ContainerControl Form { get; set; }
-
-        public DockPanel AddPanel(DockingStyle dock)
-        {
-            var p = new DockPanel();
-            p.Controls.Add(new ControlContainer());
-            p.Dock = dock;
-            panels.Add(p);
-            if (Form != null) Form.Controls.Add(p);
-            return p;
-        }
 
         public void BeginInit() { }
         public void EndInit() { }

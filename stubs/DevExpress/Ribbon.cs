@@ -28,10 +28,8 @@ namespace DevExpress.XtraBars.Ribbon
     /// <summary>The application-button menu.</summary>
     public class ApplicationMenu : PopupMenu
     {
-        public ApplicationMenu() { }
         public ApplicationMenu(System.ComponentModel.IContainer container) : base(container) { }
         public bool ShowRightPane { get; set; }
-        public int RightPaneWidth { get; set; }
     }
 
     /// <summary>A group of item links inside a page.</summary>
@@ -52,8 +50,6 @@ namespace DevExpress.XtraBars.Ribbon
         public bool Visible { get { return visible; } set { visible = value; OnChanged(); } }
         public string Name { get; set; }
         public bool ShowCaptionButton { get; set; }
-        public bool AllowTextClipping { get; set; }
-        public object Tag { get; set; }
     }
 
     public class RibbonPageGroupCollection : CollectionBase
@@ -62,8 +58,6 @@ namespace DevExpress.XtraBars.Ribbon
         internal RibbonPageGroupCollection(RibbonPage page) { this.page = page; }
         public RibbonPageGroup this[int index] { get { return (RibbonPageGroup)List[index]; } }
         public int Add(RibbonPageGroup group) { return List.Add(group); }
-        public void AddRange(RibbonPageGroup[] groups) { foreach (var g in groups) List.Add(g); }
-        public void Remove(RibbonPageGroup group) { List.Remove(group); }
         protected override void OnInsertComplete(int index, object value) { ((RibbonPageGroup)value).Changed += page.OnContentChanged; page.OnContentChanged(this, EventArgs.Empty); }
         protected override void OnRemoveComplete(int index, object value) { ((RibbonPageGroup)value).Changed -= page.OnContentChanged; page.OnContentChanged(this, EventArgs.Empty); }
         protected override void OnClearComplete() { page.OnContentChanged(this, EventArgs.Empty); }
@@ -86,9 +80,7 @@ namespace DevExpress.XtraBars.Ribbon
         public string Text { get { return text; } set { text = value; OnContentChanged(this, EventArgs.Empty); } }
         public bool Visible { get { return visible; } set { visible = value; OnContentChanged(this, EventArgs.Empty); } }
         public string Name { get; set; }
-        public object Tag { get; set; }
         public RibbonControl Ribbon { get; internal set; }
-        public Image Image { get; set; }
     }
 
     public class RibbonPageCollection : CollectionBase
@@ -97,10 +89,7 @@ namespace DevExpress.XtraBars.Ribbon
         internal RibbonPageCollection(RibbonControl ribbon) { this.ribbon = ribbon; }
         public RibbonPage this[int index] { get { return (RibbonPage)List[index]; } }
         public int Add(RibbonPage page) { return List.Add(page); }
-        public void AddRange(RibbonPage[] pages) { foreach (var p in pages) List.Add(p); }
-        public void Remove(RibbonPage page) { List.Remove(page); }
         public bool Contains(RibbonPage page) { return List.Contains(page); }
-        public int IndexOf(RibbonPage page) { return List.IndexOf(page); }
         protected override void OnInsertComplete(int index, object value)
         {
             var p = (RibbonPage)value;
@@ -195,8 +184,6 @@ namespace DevExpress.XtraBars.Ribbon
         public RibbonControlStyle RibbonStyle { get; set; }
         public bool AutoSaveLayoutToXml { get; set; }
         public string AutoSaveLayoutToXmlPath { get; set; }
-        public bool ShowToolbarCustomizeItem { get; set; }
-        public bool Minimized { get; set; }
 
         private Control applicationButtonDropDownControl;
         private PopupMenu applicationMenu;

@@ -8,31 +8,26 @@ using System.Windows.Forms;
 namespace DevExpress.Utils
 {
     public enum HorzAlignment { Default, Near, Center, Far }
-    public enum VertAlignment { Default, Top, Center, Bottom }
-    public enum DefaultBoolean { True, False, Default }
 
     /// <summary>Which appearance values are meant to be used.</summary>
     public class AppearanceOptions
     {
         private readonly AppearanceObject owner;
-        private bool useBackColor, useForeColor, useFont, useBorderColor, useTextOptions, useImage;
+        private bool useBackColor, useForeColor, useFont, useBorderColor, useTextOptions;
         internal AppearanceOptions(AppearanceObject owner) { this.owner = owner; }
         public bool UseBackColor { get { return useBackColor; } set { useBackColor = value; owner.OnChanged(); } }
         public bool UseForeColor { get { return useForeColor; } set { useForeColor = value; owner.OnChanged(); } }
         public bool UseFont { get { return useFont; } set { useFont = value; owner.OnChanged(); } }
         public bool UseBorderColor { get { return useBorderColor; } set { useBorderColor = value; owner.OnChanged(); } }
         public bool UseTextOptions { get { return useTextOptions; } set { useTextOptions = value; owner.OnChanged(); } }
-        public bool UseImage { get { return useImage; } set { useImage = value; owner.OnChanged(); } }
     }
 
     public class TextOptions
     {
         private readonly AppearanceObject owner;
         private HorzAlignment hAlignment;
-        private VertAlignment vAlignment;
         internal TextOptions(AppearanceObject owner) { this.owner = owner; }
         public HorzAlignment HAlignment { get { return hAlignment; } set { hAlignment = value; owner.OnChanged(); } }
-        public VertAlignment VAlignment { get { return vAlignment; } set { vAlignment = value; owner.OnChanged(); } }
 
         internal ContentAlignment ToContentAlignment(ContentAlignment fallback)
         {
@@ -62,7 +57,6 @@ namespace DevExpress.Utils
         private Color backColor = Color.Empty, backColor2 = Color.Empty, foreColor = Color.Empty, borderColor = Color.Empty;
         private Font font;
         private LinearGradientMode gradientMode;
-        private Image image;
 
         public AppearanceObject()
         {
@@ -81,7 +75,6 @@ namespace DevExpress.Utils
         public Color BorderColor { get { return borderColor; } set { borderColor = value; OnChanged(); } }
         public Font Font { get { return font; } set { font = value; OnChanged(); } }
         public LinearGradientMode GradientMode { get { return gradientMode; } set { gradientMode = value; OnChanged(); } }
-        public Image Image { get { return image; } set { image = value; OnChanged(); } }
 
         // A colour counts when it was set (DevExpress's designers also set the matching Use* flag).
         internal bool HasBackColor { get { return !backColor.IsEmpty; } }
@@ -99,10 +92,7 @@ namespace DevExpress.Utils
         }
     }
 
-    public class ImageCollectionStreamer
-    {
-        public ImageCollectionStreamer() { }
-    }
+    public class ImageCollectionStreamer { }
 
     /// <summary>A list of images (backed by a WinForms ImageList).</summary>
     public class ImageCollection : Component, ISupportInitialize
@@ -110,16 +100,11 @@ namespace DevExpress.Utils
         private readonly ImageList list = new ImageList { ColorDepth = ColorDepth.Depth32Bit, ImageSize = new Size(16, 16) };
         private ImageCollectionStreamer imageStream;
 
-        public ImageCollection() { }
         public ImageCollection(System.ComponentModel.IContainer container) { if (container != null) container.Add(this); }
 
         public ImageList.ImageCollection Images { get { return list.Images; } }
         public ImageCollectionStreamer ImageStream { get { return imageStream; } set { imageStream = value; } }
         public Size ImageSize { get { return list.ImageSize; } set { list.ImageSize = value; } }
-        public Color TransparentColor { get { return list.TransparentColor; } set { list.TransparentColor = value; } }
-        public void AddImage(Image image) { if (image != null) list.Images.Add(image); }
-        public void AddImage(Image image, string name) { if (image != null) list.Images.Add(name, image); }
-        internal ImageList ImageList { get { return list; } }
 
         /// <summary>The image at index, or null when out of range.</summary>
         internal Image GetImage(int index)
@@ -153,9 +138,7 @@ namespace DevExpress.LookAndFeel
         public UserLookAndFeel() { SkinName = "DevExpress Style"; UseDefaultLookAndFeel = true; Style = LookAndFeelStyle.Skin; }
         public string SkinName { get; set; }
         public bool UseDefaultLookAndFeel { get; set; }
-        public bool UseWindowsXPTheme { get; set; }
         public LookAndFeelStyle Style { get; set; }
-        public void SetSkinStyle(string skinName) { SkinName = skinName; }
 
         private static readonly UserLookAndFeel defaultLookAndFeel = new UserLookAndFeel();
         public static UserLookAndFeel Default { get { return defaultLookAndFeel; } }
@@ -163,7 +146,6 @@ namespace DevExpress.LookAndFeel
 
     public class DefaultLookAndFeel : Component
     {
-        public DefaultLookAndFeel() { }
         public DefaultLookAndFeel(System.ComponentModel.IContainer container) { if (container != null) container.Add(this); }
         public UserLookAndFeel LookAndFeel { get { return UserLookAndFeel.Default; } }
     }

@@ -68,9 +68,7 @@ namespace DevExpress.XtraBars
         public string Name { get; set; }
         public object Tag { get; set; }
         public BorderStyles Border { get; set; }
-        public BarItemPaintStyle PaintStyle { get; set; }
         public Ribbon.RibbonItemStyles RibbonStyle { get; set; }
-        public BarManagerCategory Category { get; set; }
 
         internal bool IsShown { get { return visibility == BarItemVisibility.Always || visibility == BarItemVisibility.OnlyInRuntime; } }
 
@@ -94,9 +92,6 @@ namespace DevExpress.XtraBars
     {
         private bool down;
         public BarButtonStyle ButtonStyle { get; set; }
-        public bool AllowAllUp { get; set; }
-        public int GroupIndex { get; set; }
-        public PopupMenu DropDownControl { get; set; }
         /// <summary>Shows pressed.</summary>
         public bool Down { get { return down; } set { down = value; OnChanged(); } }
 
@@ -109,8 +104,6 @@ namespace DevExpress.XtraBars
     public class BarStaticItem : BarItem
     {
         public StringAlignment TextAlignment { get; set; }
-        public bool AutoSize { get; set; }
-        public int Width { get; set; }
     }
 
     /// <summary>An item that holds other items' links (shown as a drop-down).</summary>
@@ -126,7 +119,6 @@ namespace DevExpress.XtraBars
         public BarItemLinkCollection ItemLinks { get { return itemLinks; } }
         public LinksInfo LinksPersistInfo { get { return linksPersistInfo; } }
         public MenuDrawMode MenuDrawMode { get; set; }
-        public void AddItem(BarItem item) { itemLinks.Add(item); }
     }
 
     public class BarSubItem : BarLinkContainerItem { }
@@ -139,26 +131,18 @@ namespace DevExpress.XtraBars
         internal BarItemLink(BarItem item, bool beginGroup) { Item = item; BeginGroup = beginGroup; }
         public BarItem Item { get; private set; }
         public bool BeginGroup { get; set; }
-        public string Caption { get { return Item.Caption; } }
         public bool Visible { get; set; } = true;
     }
 
     public class BarItemLinkCollection : CollectionBase
     {
         public event EventHandler Changed;
-        public BarItemLink this[int index] { get { return (BarItemLink)List[index]; } }
         public BarItemLink Add(BarItem item) { return Add(item, false); }
         public BarItemLink Add(BarItem item, bool beginGroup)
         {
             var link = new BarItemLink(item, beginGroup);
             List.Add(link);
             return link;
-        }
-        public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); }
-        public void Remove(BarItemLink link) { List.Remove(link); }
-        public void Remove(BarItem item)
-        {
-            for (int i = Count - 1; i >= 0; i--) if (this[i].Item == item) RemoveAt(i);
         }
         protected override void OnInsertComplete(int index, object value) { OnChanged(); }
         protected override void OnRemoveComplete(int index, object value) { OnChanged(); }
@@ -173,8 +157,6 @@ namespace DevExpress.XtraBars
         public LinkPersistInfo(BarItem item, bool beginGroup) { Item = item; BeginGroup = beginGroup; }
         public LinkPersistInfo(BarLinkUserDefines userDefine, BarItem item, BarItemPaintStyle paintStyle)
             : this(item, false) { UserDefine = userDefine; PaintStyle = paintStyle; }
-        public LinkPersistInfo(BarLinkUserDefines userDefine, BarItem item, bool beginGroup)
-            : this(item, beginGroup) { UserDefine = userDefine; }
         public LinkPersistInfo(BarLinkUserDefines userDefine, bool mostRecentlyUsed, BarItem item, bool beginGroup)
             : this(item, beginGroup) { UserDefine = userDefine; }
         public LinkPersistInfo(BarLinkUserDefines userDefine, BarItem item, string keyTip, bool beginGroup, bool visible,
@@ -192,8 +174,6 @@ namespace DevExpress.XtraBars
     {
         private readonly BarItemLinkCollection target;
         internal LinksInfo(BarItemLinkCollection target) { this.target = target; }
-        public LinkPersistInfo this[int index] { get { return (LinkPersistInfo)List[index]; } }
-        public int Add(LinkPersistInfo info) { return List.Add(info); }
         public void AddRange(LinkPersistInfo[] infos) { foreach (var i in infos) List.Add(i); }
         protected override void OnInsertComplete(int index, object value)
         {
@@ -204,7 +184,6 @@ namespace DevExpress.XtraBars
 
     public class BarManagerCategory
     {
-        public BarManagerCategory() { }
         public BarManagerCategory(string name, Guid guid) { Name = name; Guid = guid; }
         public string Name { get; set; }
         public Guid Guid { get; set; }
@@ -212,8 +191,6 @@ namespace DevExpress.XtraBars
 
     public class BarManagerCategoryCollection : CollectionBase
     {
-        public BarManagerCategory this[int index] { get { return (BarManagerCategory)List[index]; } }
-        public int Add(BarManagerCategory c) { return List.Add(c); }
         public void AddRange(BarManagerCategory[] cs) { foreach (var c in cs) List.Add(c); }
     }
 
@@ -225,9 +202,6 @@ namespace DevExpress.XtraBars
         public BarItem this[int index] { get { return (BarItem)List[index]; } }
         public int Add(BarItem item) { return List.Add(item); }
         public void AddRange(BarItem[] items) { foreach (var i in items) if (i != null) List.Add(i); }
-        public bool Contains(BarItem item) { return List.Contains(item); }
-        public void Remove(BarItem item) { List.Remove(item); }
-        public BarItem[] ToArray() { var a = new BarItem[Count]; List.CopyTo(a, 0); return a; }
         protected override void OnInsertComplete(int index, object value) { ((BarItem)value).Owner = owner; }
     }
 
@@ -235,8 +209,6 @@ namespace DevExpress.XtraBars
     {
         public bool MultiLine { get; set; }
         public bool UseWholeRow { get; set; }
-        public bool DrawDragBorder { get; set; } = true;
-        public bool AllowQuickCustomization { get; set; } = true;
     }
 
     /// <summary>A toolbar (or main menu, or status bar) of a BarManager.</summary>
@@ -257,8 +229,6 @@ namespace DevExpress.XtraBars
             itemLinks.Changed += delegate { OnChanged(); };
         }
 
-        public Bar(BarManager manager, string name) : this() { BarName = name; if (manager != null) manager.Bars.Add(this); }
-
         private void OnChanged() { var h = Changed; if (h != null) h(this, EventArgs.Empty); }
 
         public string BarName { get; set; }
@@ -267,24 +237,16 @@ namespace DevExpress.XtraBars
         public int DockRow { get; set; }
         public BarDockStyle DockStyle { get; set; }
         public Point FloatLocation { get; set; }
-        public Size FloatSize { get; set; }
         public bool Visible { get { return visible; } set { visible = value; OnChanged(); } }
         public BarOptions OptionsBar { get; private set; }
         public BarItemLinkCollection ItemLinks { get { return itemLinks; } }
         public LinksInfo LinksPersistInfo { get { return linksPersistInfo; } }
-        public void AddItem(BarItem item) { itemLinks.Add(item); }
     }
 
     public class Bars : CollectionBase
     {
         private readonly BarManager manager;
         internal Bars(BarManager manager) { this.manager = manager; }
-        public Bar this[int index] { get { return (Bar)List[index]; } }
-        public Bar this[string name]
-        {
-            get { foreach (Bar b in List) if (b.BarName == name) return b; return null; }
-        }
-        public int Add(Bar bar) { return List.Add(bar); }
         public void AddRange(Bar[] bars) { foreach (var b in bars) List.Add(b); }
         protected override void OnInsertComplete(int index, object value)
         {
@@ -317,34 +279,20 @@ namespace DevExpress.XtraBars
 
     public class BarDockControls : CollectionBase
     {
-        public BarDockControl this[int index] { get { return (BarDockControl)List[index]; } }
         public int Add(BarDockControl c) { return List.Add(c); }
-        public void AddRange(BarDockControl[] cs) { foreach (var c in cs) List.Add(c); }
     }
 
     public class BarControllerProperties
     {
         public bool AllowLinkLighting { get; set; }
-        public bool ShowMenuShadow { get; set; }
     }
 
     /// <summary>Appearance entries of the docking windows.</summary>
     public class DockingAppearances
     {
         public AppearanceObject ActiveTab { get; } = new AppearanceObject();
-        public AppearanceObject PanelCaption { get; } = new AppearanceObject();
         public AppearanceObject PanelCaptionActive { get; } = new AppearanceObject();
-        public AppearanceObject HidePanelButton { get; } = new AppearanceObject();
         public AppearanceObject HidePanelButtonActive { get; } = new AppearanceObject();
-        public AppearanceObject Tabs { get; } = new AppearanceObject();
-    }
-
-    public class BarAppearances
-    {
-        public AppearanceObject Bar { get; } = new AppearanceObject();
-        public AppearanceObject MainMenu { get; } = new AppearanceObject();
-        public AppearanceObject StatusBar { get; } = new AppearanceObject();
-        public AppearanceObject ItemsFont { get; } = new AppearanceObject();
     }
 
     /// <summary>Shared look settings for bars and dock panels (kept; plain WinForms draws no skins).</summary>
@@ -355,7 +303,6 @@ namespace DevExpress.XtraBars
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public BarControllerProperties PropertiesBar { get; } = new BarControllerProperties();
         public DockingAppearances AppearancesDocking { get; } = new DockingAppearances();
-        public BarAppearances AppearancesBar { get; } = new BarAppearances();
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -363,10 +310,8 @@ namespace DevExpress.XtraBars
     public class DefaultBarAndDockingController : Component
     {
         private static readonly BarAndDockingController shared = new BarAndDockingController();
-        public DefaultBarAndDockingController() { }
         public DefaultBarAndDockingController(System.ComponentModel.IContainer container) { if (container != null) container.Add(this); }
         public BarAndDockingController Controller { get { return shared; } }
-        public UserLookAndFeel LookAndFeel { get { return shared.LookAndFeel; } }
     }
 
     /// <summary>Owns bars and items; shows each docked bar as a ToolStrip in the matching BarDockControl of Form.</summary>
@@ -375,10 +320,8 @@ namespace DevExpress.XtraBars
         private readonly Bars bars;
         private readonly BarItems items;
         private readonly BarDockControls dockControls = new BarDockControls();
-        private readonly BarManagerCategoryCollection categories = new BarManagerCategoryCollection();
         private readonly Dictionary<Bar, ToolStrip> strips = new Dictionary<Bar, ToolStrip>();
         private readonly List<BarItemViews> views = new List<BarItemViews>();
-        private readonly Dictionary<Control, PopupMenu> popupMenus = new Dictionary<Control, PopupMenu>();
         private Control form;
         private int initCount;
         private bool built;
@@ -397,17 +340,13 @@ namespace DevExpress.XtraBars
         public Bars Bars { get { return bars; } }
         public BarItems Items { get { return items; } }
         public BarDockControls DockControls { get { return dockControls; } }
-        public BarManagerCategoryCollection Categories { get { return categories; } }
         public Bar MainMenu { get; set; }
         public Bar StatusBar { get; set; }
         public int MaxItemId { get; set; }
         public BarAndDockingController Controller { get; set; }
-        public object Images { get; set; }
-        public object LargeImages { get; set; }
         public bool AllowCustomization { get; set; }
         public bool AllowQuickCustomization { get; set; }
         public bool ShowFullMenus { get; set; }
-        public bool AllowShowToolbarsPopup { get; set; }
 
         public Control Form
         {
@@ -421,31 +360,6 @@ namespace DevExpress.XtraBars
         internal void OnBarChanged(object sender, EventArgs e)
         {
             if (initCount == 0 && built) Build();
-        }
-
-        /// <summary>Lets a right click on the control open the menu.</summary>
-        public void SetPopupContextMenu(Control control, PopupMenu menu)
-        {
-            if (control == null) return;
-            if (popupMenus.ContainsKey(control)) control.MouseUp -= OnPopupControlMouseUp;
-            popupMenus.Remove(control);
-            if (menu == null) return;
-            if (menu.Manager == null) menu.Manager = this;
-            popupMenus[control] = menu;
-            control.MouseUp += OnPopupControlMouseUp;
-        }
-
-        public PopupMenu GetPopupContextMenu(Control control)
-        {
-            PopupMenu m;
-            return control != null && popupMenus.TryGetValue(control, out m) ? m : null;
-        }
-
-        private void OnPopupControlMouseUp(object sender, MouseEventArgs e)
-        {
-            var c = (Control)sender;
-            PopupMenu m;
-            if (e.Button == MouseButtons.Right && popupMenus.TryGetValue(c, out m)) m.ShowPopup(c.PointToScreen(e.Location));
         }
 
         private BarDockControl FindDockControl(BarDockStyle style)
@@ -519,34 +433,24 @@ namespace DevExpress.XtraBars
         }
     }
 
-    /// <summary>A context menu of item links; ShowPopup opens it.</summary>
+    /// <summary>A menu of item links; the ribbon's application button opens it.</summary>
     public class PopupMenu : Component, ISupportInitialize
     {
         private readonly BarItemLinkCollection itemLinks = new BarItemLinkCollection();
         private ContextMenuStrip strip;
         private BarItemViews view;
 
-        public PopupMenu() { }
         public PopupMenu(System.ComponentModel.IContainer container) { if (container != null) container.Add(this); }
-        public PopupMenu(BarManager manager) { Manager = manager; }
 
-        public event EventHandler Popup;
         public event EventHandler CloseUp;
 
         public BarItemLinkCollection ItemLinks { get { return itemLinks; } }
-        public BarManager Manager { get; set; }
         public Ribbon.RibbonControl Ribbon { get; set; }
         public string Name { get; set; }
         public bool ShowCaption { get; set; }
         public string MenuCaption { get; set; }
-        public MenuDrawMode MenuDrawMode { get; set; }
-        public bool Visible { get { return strip != null && strip.Visible; } }
 
-        public void AddItem(BarItem item) { itemLinks.Add(item); }
-        public void AddItems(BarItem[] items) { foreach (var i in items) itemLinks.Add(i); }
-        public void ClearLinks() { itemLinks.Clear(); }
-
-        /// <summary>Builds a ContextMenuStrip from the links (used also by the ribbon's application button).</summary>
+        /// <summary>Builds a ContextMenuStrip from the links (used by the ribbon's application button).</summary>
         internal ContextMenuStrip BuildStrip()
         {
             if (view != null) view.Detach();
@@ -562,18 +466,6 @@ namespace DevExpress.XtraBars
             strip.Closed += delegate { var h = CloseUp; if (h != null) h(this, EventArgs.Empty); };
             return strip;
         }
-
-        public void ShowPopup(Point screenPoint)
-        {
-            var s = BuildStrip();
-            var h = Popup;
-            if (h != null) h(this, EventArgs.Empty);
-            s.Show(screenPoint);
-        }
-
-        public void ShowPopup(BarManager manager, Point screenPoint) { if (manager != null) Manager = manager; ShowPopup(screenPoint); }
-
-        public void HidePopup() { if (strip != null) strip.Close(); }
 
         public void BeginInit() { }
         public void EndInit() { }

@@ -99,7 +99,6 @@ namespace DevExpress.XtraEditors
 
         public AppearanceObject Appearance { get { return appearance; } }
         public UserLookAndFeel LookAndFeel { get { return lookAndFeel; } }
-        public BorderStyles ButtonStyle { get; set; }
 
         public string ToolTip
         {
@@ -116,35 +115,6 @@ namespace DevExpress.XtraEditors
         {
             if (disposing && tip != null) tip.Dispose();
             base.Dispose(disposing);
-        }
-    }
-
-    /// <summary>A button that stays pressed (Checked) after a click.</summary>
-    public class CheckButton : SimpleButton
-    {
-        private bool isChecked;
-        public event EventHandler CheckedChanged;
-
-        public bool Checked
-        {
-            get { return isChecked; }
-            set
-            {
-                if (isChecked == value) return;
-                isChecked = value;
-                FlatStyle = value ? FlatStyle.Flat : FlatStyle.Standard;
-                var h = CheckedChanged;
-                if (h != null) h(this, EventArgs.Empty);
-            }
-        }
-
-        public bool AllowAllUnchecked { get; set; }
-        public int GroupIndex { get; set; }
-
-        protected override void OnClick(EventArgs e)
-        {
-            Checked = !Checked;
-            base.OnClick(e);
         }
     }
 
@@ -178,18 +148,6 @@ namespace DevExpress.XtraEditors
             var h = EditValueChanged;
             if (h != null) h(this, EventArgs.Empty);
         }
-    }
-
-    /// <summary>A multi-line text editor.</summary>
-    public class MemoEdit : TextEdit
-    {
-        public MemoEdit() : base(new RepositoryItemMemoEdit())
-        {
-            Multiline = true;
-            ScrollBars = ScrollBars.Vertical;
-        }
-
-        public new RepositoryItemMemoEdit Properties { get { return (RepositoryItemMemoEdit)base.Properties; } }
     }
 
     /// <summary>A text box with buttons at its right; a click on the box or a button raises Click and ButtonClick.</summary>
@@ -227,12 +185,6 @@ namespace DevExpress.XtraEditors
         {
             get { return box.Text; }
             set { box.Text = value; }
-        }
-
-        public object EditValue
-        {
-            get { return box.Text; }
-            set { box.Text = value == null || value is DBNull ? "" : Convert.ToString(value); }
         }
 
         public event EventHandler EditValueChanged;
@@ -286,12 +238,6 @@ namespace DevExpress.XtraEditors
         }
 
         public RepositoryItemCheckEdit Properties { get { return properties; } }
-
-        public object EditValue
-        {
-            get { return Checked; }
-            set { Checked = value != null && !(value is DBNull) && Convert.ToBoolean(value); }
-        }
 
         public event EventHandler EditValueChanged;
 
@@ -410,20 +356,12 @@ namespace DevExpress.XtraEditors
         }
 
         public RepositoryItemPictureEdit Properties { get { return properties; } }
-
-        public object EditValue
-        {
-            get { return Image; }
-            set { Image = value as Image; }
-        }
     }
 
     /// <summary>A panel with an optional border.</summary>
     public class PanelControl : Panel, ISupportInitialize
     {
         private readonly AppearanceObject appearance = new AppearanceObject();
-        private readonly UserLookAndFeel lookAndFeel = new UserLookAndFeel();
-        private BorderStyles borderStyle = BorderStyles.Default;
 
         public PanelControl()
         {
@@ -431,19 +369,7 @@ namespace DevExpress.XtraEditors
             appearance.Changed += delegate { appearance.ApplyTo(this); };
         }
 
-        public AppearanceObject Appearance { get { return appearance; } }
-        public UserLookAndFeel LookAndFeel { get { return lookAndFeel; } }
         public bool FireScrollEventOnMouseWheel { get; set; }
-
-        public new BorderStyles BorderStyle
-        {
-            get { return borderStyle; }
-            set
-            {
-                borderStyle = value;
-                base.BorderStyle = value == BorderStyles.NoBorder ? System.Windows.Forms.BorderStyle.None : System.Windows.Forms.BorderStyle.FixedSingle;
-            }
-        }
 
         public void BeginInit() { }
         public void EndInit() { }
@@ -469,7 +395,6 @@ namespace DevExpress.XtraEditors
         public AppearanceObject AppearanceCaption { get { return appearanceCaption; } }
         public UserLookAndFeel LookAndFeel { get { return lookAndFeel; } }
         public bool ShowCaption { get; set; } = true;
-        public BorderStyles GroupStyle { get; set; }
 
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); Invalidate(); }
 
@@ -515,15 +440,11 @@ namespace DevExpress.XtraEditors.Controls
         public Image Image { get; set; }
         public bool Visible { get; set; }
         public bool Enabled { get; set; }
-        public object Tag { get; set; }
-        public int Width { get; set; }
     }
 
     public class EditorButtonCollection : CollectionBase
     {
         public event EventHandler Changed;
-        public EditorButton this[int index] { get { return (EditorButton)List[index]; } }
-        public int Add(EditorButton button) { return List.Add(button); }
         public void AddRange(EditorButton[] buttons) { foreach (var b in buttons) List.Add(b); }
         protected override void OnInsertComplete(int index, object value) { OnChanged(); }
         protected override void OnRemoveComplete(int index, object value) { OnChanged(); }
@@ -544,12 +465,10 @@ namespace DevExpress.XtraEditors.Controls
         private string description;
         internal event EventHandler Changed;
 
-        public RadioGroupItem() { Enabled = true; }
         public RadioGroupItem(object value, string description) { Value = value; this.description = description; Enabled = true; }
 
         public object Value { get; set; }
         public bool Enabled { get; set; }
-        public object Tag { get; set; }
 
         public string Description
         {
@@ -562,7 +481,6 @@ namespace DevExpress.XtraEditors.Controls
     {
         public event EventHandler Changed;
         public RadioGroupItem this[int index] { get { return (RadioGroupItem)List[index]; } }
-        public int Add(RadioGroupItem item) { return List.Add(item); }
         public void AddRange(RadioGroupItem[] items) { foreach (var i in items) List.Add(i); }
         public int IndexOfValue(object value)
         {
@@ -598,7 +516,6 @@ namespace DevExpress.XtraEditors.Repository
         public UserLookAndFeel LookAndFeel { get { return lookAndFeel; } }
         public BorderStyles BorderStyle { get; set; }
         public bool AutoHeight { get; set; }
-        public string NullText { get; set; }
 
         internal event EventHandler ReadOnlyChanged;
         public bool ReadOnly
@@ -614,8 +531,6 @@ namespace DevExpress.XtraEditors.Repository
     public class RepositoryItemTextEdit : RepositoryItem
     {
         private TextEdit owner;
-        private int maxLength;
-        private char passwordChar;
 
         internal void Attach(TextEdit edit)
         {
@@ -627,25 +542,15 @@ namespace DevExpress.XtraEditors.Repository
             };
             ReadOnlyChanged += delegate { owner.ReadOnly = ReadOnly; };
         }
-
-        public int MaxLength { get { return maxLength; } set { maxLength = value; if (owner != null) owner.MaxLength = value > 0 ? value : 32767; } }
-        public char PasswordChar { get { return passwordChar; } set { passwordChar = value; if (owner != null) owner.PasswordChar = value; } }
     }
 
-    public class RepositoryItemMemoEdit : RepositoryItemTextEdit
-    {
-        public ScrollBars ScrollBars { get; set; }
-        public bool WordWrap { get; set; } = true;
-    }
+    public class RepositoryItemMemoEdit : RepositoryItemTextEdit { }
 
     public class RepositoryItemButtonEdit : RepositoryItemTextEdit
     {
         private readonly EditorButtonCollection buttons = new EditorButtonCollection();
         public EditorButtonCollection Buttons { get { return buttons; } }
-        public TextEditStyles TextEditStyle { get; set; }
     }
-
-    public enum TextEditStyles { Standard, DisableTextEditor, HideTextEditor }
 
     public class RepositoryItemCheckEdit : RepositoryItem
     {
@@ -671,7 +576,6 @@ namespace DevExpress.XtraEditors.Repository
     {
         private readonly RadioGroupItemCollection items = new RadioGroupItemCollection();
         public RadioGroupItemCollection Items { get { return items; } }
-        public int Columns { get; set; }
     }
 
     public enum PictureSizeMode { Clip, Stretch, Zoom, Squeeze, StretchHorizontal, StretchVertical }
@@ -680,14 +584,6 @@ namespace DevExpress.XtraEditors.Repository
     {
         private PictureSizeMode sizeMode = PictureSizeMode.Zoom;
         internal event EventHandler SizeModeChanged;
-
-        public PictureSizeMode SizeMode
-        {
-            get { return sizeMode; }
-            set { sizeMode = value; var h = SizeModeChanged; if (h != null) h(this, EventArgs.Empty); }
-        }
-        public bool ShowMenu { get; set; }
-        public ContentAlignment PictureAlignment { get; set; }
 
         internal PictureBoxSizeMode ToPictureBoxSizeMode()
         {
@@ -705,8 +601,6 @@ namespace DevExpress.XtraEditors.Repository
 
     public class RepositoryItemCollection : CollectionBase
     {
-        public RepositoryItem this[int index] { get { return (RepositoryItem)List[index]; } }
-        public int Add(RepositoryItem item) { return List.Add(item); }
         public void AddRange(RepositoryItem[] items) { foreach (var i in items) List.Add(i); }
     }
 }

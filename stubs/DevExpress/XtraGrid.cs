@@ -18,8 +18,6 @@ namespace DevExpress.XtraGrid
 {
     public class ViewCollection : CollectionBase
     {
-        public BaseView this[int index] { get { return (BaseView)List[index]; } }
-        public int Add(BaseView view) { return List.Add(view); }
         public void AddRange(BaseView[] views) { foreach (var v in views) List.Add(v); }
     }
 
@@ -56,7 +54,6 @@ namespace DevExpress.XtraGrid
         public RepositoryItemCollection RepositoryItems { get { return repositoryItems; } }
         public UserLookAndFeel LookAndFeel { get { return lookAndFeel; } }
         public string DataMember { get; set; }
-        public bool UseEmbeddedNavigator { get; set; }
 
         public BaseView MainView
         {
@@ -73,9 +70,6 @@ namespace DevExpress.XtraGrid
                 RefreshDataSource();
             }
         }
-
-        public BaseView DefaultView { get { return mainView; } }
-        public BaseView FocusedView { get { return mainView; } }
 
         /// <summary>A DataTable, DataView, DataSet (first table) or IList; the view reads rows from it.</summary>
         public object DataSource
@@ -164,10 +158,6 @@ namespace DevExpress.XtraGrid.Columns
     {
         public bool AllowEdit { get; set; } = true;
         public bool ReadOnly { get; set; }
-        public bool AllowSort { get; set; } = true;
-        public bool AllowMove { get; set; } = true;
-        public bool AllowSize { get; set; } = true;
-        public bool AllowFocus { get; set; } = true;
     }
 
     /// <summary>One column: FieldName (a data field, or an unbound field filled by CustomUnboundColumnData), Caption, Visible, VisibleIndex, Width.</summary>
@@ -197,9 +187,7 @@ namespace DevExpress.XtraGrid.Columns
         public AppearanceObject AppearanceHeader { get; private set; }
         public RepositoryItem ColumnEdit { get; set; }
         public int MinWidth { get; set; }
-        public object Tag { get; set; }
         public ColumnView View { get; internal set; }
-        public int AbsoluteIndex { get { return View != null ? View.Columns.IndexOf(this) : -1; } }
 
         /// <summary>Shown or not; showing a column with no VisibleIndex puts it last.</summary>
         public bool Visible
@@ -229,8 +217,6 @@ namespace DevExpress.XtraGrid.Columns
         private readonly ColumnView view;
         internal GridColumnCollection(ColumnView view) { this.view = view; }
 
-        public GridColumn this[int index] { get { return (GridColumn)List[index]; } }
-
         /// <summary>The column with this FieldName (or Name), or null.</summary>
         public GridColumn this[string fieldName]
         {
@@ -242,11 +228,9 @@ namespace DevExpress.XtraGrid.Columns
             }
         }
 
-        public GridColumn ColumnByFieldName(string fieldName) { return this[fieldName]; }
         public int Add(GridColumn column) { return List.Add(column); }
         public GridColumn AddField(string fieldName) { var c = new GridColumn { FieldName = fieldName, Caption = fieldName }; Add(c); c.Visible = true; return c; }
         public void AddRange(GridColumn[] columns) { foreach (var c in columns) List.Add(c); }
-        public void Remove(GridColumn column) { List.Remove(column); }
         public int IndexOf(GridColumn column) { return List.IndexOf(column); }
         protected override void OnInsertComplete(int index, object value)
         {
@@ -280,7 +264,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public int RowHandle { get; private set; }
         public int ListSourceRowIndex { get; private set; }
         public bool IsGetData { get; private set; }
-        public bool IsSetData { get { return !IsGetData; } }
         public object Value { get; set; }
     }
     public delegate void CustomColumnDataEventHandler(object sender, CustomColumnDataEventArgs e);
@@ -308,7 +291,6 @@ namespace DevExpress.XtraGrid.Views.Base
         private GridControl gridControl;
         public string Name { get; set; }
         public string PaintStyleName { get; set; }
-        public object Tag { get; set; }
 
         public GridControl GridControl
         {
@@ -344,12 +326,8 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool ShowGroupPanel { get; set; } = true;
         public bool ShowColumnHeaders { get; set; } = true;
         public bool ShowDetailButtons { get; set; } = true;
-        public bool ShowIndicator { get; set; } = true;
         public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
-        public bool ColumnAutoWidth { get; set; } = true;
-        public bool ShowHorzLines { get; set; } = true;
-        public bool ShowVertLines { get; set; } = true;
     }
 
     public class ColumnViewOptionsCustomization
@@ -357,7 +335,6 @@ namespace DevExpress.XtraGrid.Views.Base
         public bool AllowColumnMoving { get; set; } = true;
         public bool AllowFilter { get; set; } = true;
         public bool AllowSort { get; set; } = true;
-        public bool AllowGroup { get; set; } = true;
     }
 
     /// <summary>A view with columns; reads and writes cells of the GridControl's DataSource by row handle (the row's position).</summary>
@@ -410,7 +387,6 @@ namespace DevExpress.XtraGrid.Views.Base
 
         /// <summary>The number of data rows.</summary>
         public int RowCount { get { var r = Rows; return r != null ? r.Count : 0; } }
-        public int DataRowCount { get { return RowCount; } }
 
         public bool IsValidRowHandle(int rowHandle) { return rowHandle >= 0 && rowHandle < RowCount; }
 
@@ -426,16 +402,6 @@ namespace DevExpress.XtraGrid.Views.Base
                     if (cell != null) { attached.Grid.CurrentCell = cell; return; }
                 }
                 SetFocusedRow(value);
-            }
-        }
-
-        public GridColumn FocusedColumn
-        {
-            get
-            {
-                if (attached == null || attached.Grid.CurrentCell == null) return null;
-                int i = attached.Grid.CurrentCell.ColumnIndex;
-                return i >= 0 && i < shown.Count ? shown[i] : null;
             }
         }
 
@@ -464,24 +430,6 @@ namespace DevExpress.XtraGrid.Views.Base
             list.Sort();
             return list.ToArray();
         }
-
-        public void SelectRow(int rowHandle)
-        {
-            if (attached != null && rowHandle >= 0 && rowHandle < attached.Grid.Rows.Count) attached.Grid.Rows[rowHandle].Selected = true;
-        }
-
-        public void ClearSelection() { if (attached != null) attached.Grid.ClearSelection(); }
-
-        public object GetRow(int rowHandle) { var r = Rows; return IsValidRowHandle(rowHandle) ? r[rowHandle] : null; }
-
-        public DataRow GetDataRow(int rowHandle)
-        {
-            var drv = GetRow(rowHandle) as DataRowView;
-            return drv != null ? drv.Row : null;
-        }
-
-        public DataRow GetFocusedDataRow() { return GetDataRow(focusedRowHandle); }
-        public object GetFocusedRow() { return GetRow(focusedRowHandle); }
 
         private PropertyDescriptor FindProperty(string fieldName)
         {
@@ -520,9 +468,6 @@ namespace DevExpress.XtraGrid.Views.Base
             return stored;
         }
 
-        public object GetFocusedRowCellValue(string fieldName) { return GetRowCellValue(focusedRowHandle, fieldName); }
-        public object GetFocusedRowCellValue(GridColumn column) { return GetRowCellValue(focusedRowHandle, column); }
-
         public string GetRowCellDisplayText(int rowHandle, string fieldName) { return GetRowCellDisplayText(rowHandle, ColumnOf(fieldName)); }
 
         public string GetRowCellDisplayText(int rowHandle, GridColumn column)
@@ -557,24 +502,6 @@ namespace DevExpress.XtraGrid.Views.Base
             var changed = CellValueChanged;
             if (changed != null) changed(this, new CellValueChangedEventArgs(rowHandle, column, value));
         }
-
-        public void SetFocusedRowCellValue(string fieldName, object value) { SetRowCellValue(focusedRowHandle, fieldName, value); }
-
-        public void DeleteRow(int rowHandle)
-        {
-            var rows = Rows;
-            if (rows == null || !IsValidRowHandle(rowHandle)) return;
-            var drv = rows[rowHandle] as DataRowView;
-            if (drv != null) drv.Delete(); else rows.RemoveAt(rowHandle);
-            if (attached != null) attached.RefreshDataSource();
-        }
-
-        public void RefreshData() { if (attached != null) attached.RefreshDataSource(); }
-        public void RefreshRow(int rowHandle) { foreach (var c in shown) ShowCell(rowHandle, c); }
-        public void BeginUpdate() { updateCount++; }
-        public void EndUpdate() { if (updateCount > 0) updateCount--; if (updateCount == 0) RefreshData(); }
-        public void BeginDataUpdate() { BeginUpdate(); }
-        public void EndDataUpdate() { EndUpdate(); }
 
         /// <summary>Creates a column for every field of the data source.</summary>
         public void PopulateColumns()
@@ -853,9 +780,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         public AppearanceObject VertLine { get; } = new AppearanceObject();
     }
 
-    public class GridViewOptionsView : ColumnViewOptionsView { }
-    public class GridViewOptionsSelection : ColumnViewOptionsSelection { }
-
     public class RowClickEventArgs : MouseEventArgs
     {
         public RowClickEventArgs(MouseEventArgs e, int rowHandle) : base(e.Button, e.Clicks, e.X, e.Y, e.Delta) { RowHandle = rowHandle; }
@@ -870,8 +794,6 @@ namespace DevExpress.XtraGrid.Views.Grid
         {
             Appearance = new GridViewAppearances();
         }
-
-        public GridView(GridControl grid) : this() { GridControl = grid; }
 
         public GridViewAppearances Appearance { get; private set; }
         public DrawFocusRectStyle FocusRectStyle { get; set; }

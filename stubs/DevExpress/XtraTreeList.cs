@@ -20,13 +20,6 @@ namespace DevExpress.XtraTreeList
     }
     public delegate void FocusedNodeChangedEventHandler(object sender, FocusedNodeChangedEventArgs e);
 
-    public class NodeEventArgs : EventArgs
-    {
-        public NodeEventArgs(TreeListNode node) { Node = node; }
-        public TreeListNode Node { get; private set; }
-    }
-    public delegate void NodeEventHandler(object sender, NodeEventArgs e);
-
     public class TreeListAppearanceCollection
     {
         public AppearanceObject Empty { get; } = new AppearanceObject();
@@ -54,10 +47,6 @@ namespace DevExpress.XtraTreeList
         public bool AutoWidth { get; set; } = true;
         public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
-        public bool ShowIndicator { get; set; } = true;
-        public bool ShowColumns { get; set; } = true;
-        public bool ShowHorzLines { get; set; } = true;
-        public bool ShowVertLines { get; set; } = true;
     }
 
     /// <summary>
@@ -71,7 +60,7 @@ namespace DevExpress.XtraTreeList
         private readonly TreeListNodes nodes;
         private readonly UserLookAndFeel lookAndFeel = new UserLookAndFeel();
         private TreeListNode focusedNode;
-        private object selectImageList, stateImageList;
+        private object selectImageList;
         private int updateCount;
         private int nextId;
 
@@ -98,8 +87,6 @@ namespace DevExpress.XtraTreeList
         }
 
         public event FocusedNodeChangedEventHandler FocusedNodeChanged;
-        public event NodeEventHandler AfterExpand;
-        public event NodeEventHandler AfterCollapse;
 
         public TreeListColumnCollection Columns { get { return columns; } }
         public TreeListNodes Nodes { get { return nodes; } }
@@ -108,21 +95,13 @@ namespace DevExpress.XtraTreeList
         public TreeListOptionsSelection OptionsSelection { get; private set; }
         public TreeListOptionsView OptionsView { get; private set; }
         public UserLookAndFeel LookAndFeel { get { return lookAndFeel; } }
-        public string KeyFieldName { get; set; }
-        public string ParentFieldName { get; set; }
         internal TreeView View { get { return tree; } }
 
-        /// <summary>An ImageList for the nodes' ImageIndex/SelectImageIndex.</summary>
+        /// <summary>An ImageList for the nodes' ImageIndex.</summary>
         public object SelectImageList
         {
             get { return selectImageList; }
             set { selectImageList = value; tree.ImageList = value as ImageList; }
-        }
-
-        public object StateImageList
-        {
-            get { return stateImageList; }
-            set { stateImageList = value; tree.StateImageList = value as ImageList; }
         }
 
         public TreeListNode FocusedNode
@@ -164,20 +143,6 @@ namespace DevExpress.XtraTreeList
             return node;
         }
 
-        public TreeListNode AppendNode(object nodeData, TreeListNode parentNode, object tag)
-        {
-            var node = AppendNode(nodeData, parentNode);
-            node.Tag = tag;
-            return node;
-        }
-
-        public TreeListNode AppendNode(object nodeData, int parentNodeId)
-        {
-            return AppendNode(nodeData, parentNodeId < 0 ? null : FindNodeByID(parentNodeId));
-        }
-
-        public TreeListNode FindNodeByID(int id) { return Find(nodes, n => n.Id == id); }
-
         public TreeListNode FindNodeByFieldValue(string fieldName, object value)
         {
             return Find(nodes, n => Equals(n.GetValue(fieldName), value));
@@ -202,13 +167,9 @@ namespace DevExpress.XtraTreeList
             return new[] { nodeData };
         }
 
-        public void ClearNodes() { nodes.Clear(); }
         public void BeginUpdate() { updateCount++; tree.BeginUpdate(); }
         public void EndUpdate() { if (updateCount > 0) { updateCount--; tree.EndUpdate(); } }
-        public void BeginUnboundLoad() { BeginUpdate(); }
-        public void EndUnboundLoad() { EndUpdate(); }
         public void ExpandAll() { tree.ExpandAll(); }
-        public void CollapseAll() { tree.CollapseAll(); }
 
         /// <summary>Re-reads every node's text after a column change.</summary>
         internal void RefreshTexts()
@@ -267,9 +228,7 @@ namespace DevExpress.XtraTreeList.Columns
         public string Name { get; set; }
         public int Width { get; set; }
         public int MinWidth { get; set; }
-        public object Tag { get; set; }
         public TreeList TreeList { get; internal set; }
-        public int AbsoluteIndex { get { return TreeList != null ? TreeList.Columns.IndexOf(this) : -1; } }
 
         public bool Visible
         {
@@ -330,22 +289,9 @@ namespace DevExpress.XtraTreeList.Nodes
         public int Id { get; private set; }
         public TreeListNodes Nodes { get; private set; }
         public TreeListNode ParentNode { get; internal set; }
-        public TreeList TreeList { get { return owner; } }
-        public object Tag { get; set; }
-        public bool HasChildren { get { return Nodes.Count > 0; } }
-        public int Level { get { return ParentNode == null ? 0 : ParentNode.Level + 1; } }
         internal object[] Values { get { return values; } }
 
-        public bool Expanded
-        {
-            get { return TreeNode.IsExpanded; }
-            set { if (value) TreeNode.Expand(); else TreeNode.Collapse(); }
-        }
-
-        public bool Checked { get { return TreeNode.Checked; } set { TreeNode.Checked = value; } }
         public int ImageIndex { get { return TreeNode.ImageIndex; } set { TreeNode.ImageIndex = value; } }
-        public int SelectImageIndex { get { return TreeNode.SelectedImageIndex; } set { TreeNode.SelectedImageIndex = value; } }
-        public int StateImageIndex { get { return TreeNode.StateImageIndex; } set { TreeNode.StateImageIndex = value; } }
 
         private int IndexOf(object column)
         {
@@ -369,12 +315,6 @@ namespace DevExpress.XtraTreeList.Nodes
             return i >= 0 && i < values.Length ? values[i] : null;
         }
 
-        public string GetDisplayText(object column)
-        {
-            var v = GetValue(column);
-            return v == null || v is DBNull ? "" : Convert.ToString(v);
-        }
-
         public void SetValue(object column, object value)
         {
             int i = IndexOf(column);
@@ -383,8 +323,6 @@ namespace DevExpress.XtraTreeList.Nodes
             values[i] = value;
             UpdateText();
         }
-
-        public void ExpandAll() { TreeNode.ExpandAll(); }
 
         internal bool HasAncestor(TreeListNode node)
         {
@@ -407,11 +345,6 @@ namespace DevExpress.XtraTreeList.Nodes
 
         public int Count { get { return list.Count; } }
         public TreeListNode this[int index] { get { return list[index]; } }
-        public TreeListNode FirstNode { get { return list.Count > 0 ? list[0] : null; } }
-        public TreeListNode LastNode { get { return list.Count > 0 ? list[list.Count - 1] : null; } }
-        public TreeListNode ParentNode { get { return parent; } }
-
-        public TreeListNode Add(object[] nodeData) { return owner.AppendNode(nodeData, parent); }
 
         internal void Add(TreeListNode node)
         {
@@ -435,7 +368,6 @@ namespace DevExpress.XtraTreeList.Nodes
             foreach (var n in all) owner.OnNodeRemoved(n);
         }
 
-        public int IndexOf(TreeListNode node) { return list.IndexOf(node); }
         public IEnumerator GetEnumerator() { return list.GetEnumerator(); }
     }
 }

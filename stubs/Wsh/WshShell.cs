@@ -9,12 +9,7 @@ namespace IWshRuntimeLibrary
 {
     public interface IWshShortcut
     {
-        string FullName { get; }
         string TargetPath { get; set; }
-        string Arguments { get; set; }
-        string WorkingDirectory { get; set; }
-        string Description { get; set; }
-        string IconLocation { get; set; }
         void Save();
     }
 
@@ -42,10 +37,6 @@ namespace IWshRuntimeLibrary
 
         public string FullName { get; private set; }
         public string TargetPath { get { return Get("TargetPath"); } set { values["TargetPath"] = value; } }
-        public string Arguments { get { return Get("Arguments"); } set { values["Arguments"] = value; } }
-        public string WorkingDirectory { get { return Get("WorkingDirectory"); } set { values["WorkingDirectory"] = value; } }
-        public string Description { get { return Get("Description"); } set { values["Description"] = value; } }
-        public string IconLocation { get { return Get("IconLocation"); } set { values["IconLocation"] = value; } }
 
         private string Get(string key) { string v; return values.TryGetValue(key, out v) ? v : ""; }
 
