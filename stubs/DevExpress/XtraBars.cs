@@ -527,7 +527,19 @@ namespace DevExpress.XtraBars
             var container = item as BarLinkContainerItem;
             if (container != null)
             {
-                ti = menuStyle ? (ToolStripDropDownItem)new ToolStripMenuItem() : new ToolStripDropDownButton();
+                var dd = menuStyle ? (ToolStripDropDownItem)new ToolStripMenuItem() : new ToolStripDropDownButton();
+                // Mono makes a drop-down's window at once, on the thread that makes it, and the pages are built on the
+                // splash's worker thread, which never paints or moves that window: before it first opens, a drop-down
+                // made there hands its items to a new one made on the window's thread.
+                dd.DropDownOpening += delegate
+                {
+                    if (!dd.DropDown.InvokeRequired) return;
+                    var items = new ToolStripItem[dd.DropDownItems.Count];
+                    dd.DropDownItems.CopyTo(items, 0);
+                    dd.DropDown = new ToolStripDropDownMenu();
+                    dd.DropDownItems.AddRange(items);
+                };
+                ti = dd;
             }
             else if (item is BarStaticItem)
             {
