@@ -21,8 +21,8 @@ Public Module ErrorLogger
                 Return
             End If
 
-            EventLog.WriteEntry(EventSource, err.ToString(), EventLogEntryType.Error)
             LogMessage(err.ToString())
+            EventLog.WriteEntry(EventSource, err.ToString(), EventLogEntryType.Error)
         Catch
         End Try
     End Sub

@@ -29,6 +29,8 @@ Public Class FileOperation
 		info.fAnyOperationsAborted = 0
 		info.hNameMappings = IntPtr.Zero
 		Dim result As Integer = NativeMethods.SHFileOperation(info)
+		Marshal.FreeHGlobal(info.pFrom)
+		Marshal.FreeHGlobal(info.pTo)
 		NativeMethods.SHChangeNotify(CUInt(ChangeNotifyEvent.AllEvents), 3UI, IntPtr.Zero, IntPtr.Zero)
 		If result <> 0 Then
 			Return False

@@ -142,16 +142,18 @@ Public Class FolderBrowser
 		End With
 
 		Dim itemId As IntPtr = NativeMethods.SHBrowseForFolder(My_BrowseInfo)
-		_DisplayName = My_BrowseInfo.pszDisplayName.ToString()
 		Dim folder As Utils.Shell.IShellFolder = ShellComFactory.CreateDesktopFolder()
-		Dim strRet As NativeMethods.StrRet
-		folder.GetDisplayNameOf(itemId, 32768UI, strRet) 'SHGDN_FORPARSING
+		If itemId <> IntPtr.Zero Then 'Cancel returns no item
+			_DisplayName = My_BrowseInfo.pszDisplayName.ToString()
+			Dim strRet As NativeMethods.StrRet
+			folder.GetDisplayNameOf(itemId, 32768UI, strRet) 'SHGDN_FORPARSING
 
-		Dim retString As String
-		NativeMethods.StrRetToBSTR(strRet, destination, retString)
+			Dim retString As String
+			NativeMethods.StrRetToBSTR(strRet, itemId, retString)
 
-		' Store the return value.
-		_FileName = retString
+			' Store the return value.
+			_FileName = retString
+		End If
 
 		If destination <> IntPtr.Zero Then malloc.Free(destination)
 		If itemId <> IntPtr.Zero Then malloc.Free(itemId)

@@ -16,5 +16,6 @@ Public Class Foomp
     Public Const s_Vista As String = "Windows Vista"
     Public Const s_7 As String = "Windows 7"
     Public Const s_2008 As String = "Windows Server 2008"
+    Public Const s_8 As String = "Windows 8"
     Public Const g_Utilites As String = "Unknown"
 End Class

@@ -17,7 +17,7 @@ Public Class NoticeDispatcher
     ''' <param name="action">Notice</param>
     Public Shared Sub Notify(ByVal action As Notice)
         Try
-            For Each act As INoticeListener In _actions
+            For Each act As INoticeListener In _actions.ToArray()
                 act.a(action)
             Next
         Catch ex As Exception
@@ -31,7 +31,7 @@ Public Class NoticeDispatcher
     ''' <param name="text">Message</param>
     Public Shared Sub NotifyMessage(ByVal text As String)
         Try
-            For Each act As INoticeListener In _actions
+            For Each act As INoticeListener In _actions.ToArray()
                 act.a(text)
             Next
         Catch ex As Exception
@@ -44,7 +44,7 @@ Public Class NoticeDispatcher
     ''' </summary>
     Public Shared Sub NotifyAll()
         Try
-            For Each act As INoticeListener In _actions
+            For Each act As INoticeListener In _actions.ToArray()
                 act.a()
             Next
         Catch ex As Exception
@@ -82,7 +82,7 @@ Public Class NoticeDispatcher
     ''' <param name="text">Message</param>
     Public Shared Sub DismissMessage(ByVal text As String)
         Try
-            For Each act As INoticeListener In _actions
+            For Each act As INoticeListener In _actions.ToArray()
                 act.b(text)
             Next
         Catch ex As Exception

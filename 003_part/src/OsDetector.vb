@@ -54,7 +54,7 @@ Public Class OsDetector
 							Case 1
 								Return Foomp.s_7
 							Case 2
-								Return Foomp.s_2008
+								Return Foomp.s_8
 						End Select
 				End Select
 		End Select

@@ -49,7 +49,9 @@ Public Module ResourceImages
 
             Dim resourceStream As System.IO.Stream = _assembly.GetManifestResourceStream(key)
             If resourceStream IsNot Nothing Then
-                result = New System.Drawing.Bitmap(resourceStream)
+                Using source As New System.Drawing.Bitmap(resourceStream)
+                    result = New System.Drawing.Bitmap(source)
+                End Using
                 resourceStream.Close()
                 _images(key) = result
                 Return result
@@ -70,7 +72,9 @@ Public Module ResourceImages
 
             Dim resourceStream As System.IO.Stream = resourceAssembly.GetManifestResourceStream(resourceName)
             If resourceStream IsNot Nothing Then
-                result = New System.Drawing.Bitmap(resourceStream)
+                Using source As New System.Drawing.Bitmap(resourceStream)
+                    result = New System.Drawing.Bitmap(source)
+                End Using
                 resourceStream.Close()
                 _images(resourceName) = result
                 Return result

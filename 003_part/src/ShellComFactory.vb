@@ -13,7 +13,7 @@ Public Class ShellComFactory
 		Dim ppIShellFolder As IntPtr
 		NativeMethods.SHGetDesktopFolder(ppIShellFolder)
 		Dim folderType As Type
-		folderType = Type.GetType("System.Runtime.InteropServices.ComTypes.IEnumT")
+		folderType = ResolveDesktopFolderType()
 		Dim obj As Object
 		obj = Marshal.GetTypedObjectForIUnknown(
 		ppIShellFolder, folderType)
@@ -21,21 +21,21 @@ Public Class ShellComFactory
 	End Function
 	Public Shared Function ResolveMallocType() As Type
 		Dim result As Type
-		result = Type.GetType("System.Runtime.InteropServices.ComTypes.IEnumT")
+		result = GetType(Utils.Shell.IMalloc)
 		Return result
 	End Function
 	Public Shared Function ResolveMallocInterfaceType() As Type
-		Return Type.GetType("System.Runtime.InteropServices.ComTypes.IEnumT")
+		Return GetType(Utils.Shell.IMalloc)
 	End Function
 	Public Shared Function ResolveShellFolderType() As Type
-		Return Type.GetType("System.Runtime.InteropServices.ComTypes.IEnumT")
+		Return GetType(Utils.Shell.IShellFolder)
 	End Function
 	Public Shared Function ResolveDesktopFolderType() As Type
-		Return Type.GetType("System.Runtime.InteropServices.ComTypes.IEnumT")
+		Return GetType(Utils.Shell.IShellFolder)
 	End Function
 	' Converts an unmanaged interface pointer to a managed IShellFolder.
 	Public Shared Function WrapShellFolder(ByVal ppsf As IntPtr) As Utils.Shell.IShellFolder
-		Dim T As Type = ResolveMallocType()
+		Dim T As Type = ResolveShellFolderType()
 		Dim obj As Object = Marshal.GetTypedObjectForIUnknown(ppsf, T)
 		Return CType(obj, Utils.Shell.IShellFolder)
 	End Function
