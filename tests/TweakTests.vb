@@ -56,11 +56,20 @@ Public Class TweakRoundTripTests
     <Fact>
     Public Sub OnOffTweakWritesAndReadsItsValue()
         Dim tweak As Interfaces.IBooleanTweaker = New ProgramSwitch()
+        Registry.CurrentUser.CreateSubKey("Control Panel\Accessibility\StickyKeys").SetValue("Flags", "510")
+        Assert.False(tweak.Value)
         tweak.Value = True
         Assert.True(tweak.Value)
-        Assert.Equal(1, Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
+        Assert.Equal("511", Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
+        Assert.Equal(RegistryValueKind.String, Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValueKind("Flags"))
         tweak.Value = False
         Assert.False(tweak.Value)
+        Assert.Equal("510", Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
+        ' the disk timeout's off state is the system's default: no value
+        Dim timeout As Interfaces.IBooleanTweaker = New ProgramOption2()
+        timeout.Value = True
+        timeout.Value = False
+        Assert.Null(Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\Disk").GetValue("TimeOutValue"))
     End Sub
 
     <Fact>
@@ -89,6 +98,10 @@ Public Class TweakRoundTripTests
         Assert.True(tweak.Value)
         tweak.Value = False
         Assert.False(tweak.Value)
+        Dim daylight As Interfaces.IBooleanTweaker = New BooleanTweakTwo()
+        daylight.Value = True
+        Assert.True(daylight.Value)
+        Assert.Equal(RegistryValueKind.DWord, Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\TimeZoneInformation").GetValueKind("DynamicDaylightTimeDisabled"))
     End Sub
 End Class
 

@@ -144,7 +144,7 @@ Public Class BooleanTweakTwo
 		Set(ByVal value As Boolean)
 			Using regkey As Microsoft.Win32.RegistryKey = _
 			Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\TimeZoneInformation")
-				regkey.SetValue("DynamicDaylightTimeDisabled", System.Convert.ToInt32(value).ToString())
+				regkey.SetValue("DynamicDaylightTimeDisabled", System.Convert.ToInt32(value))
 			End Using
 		End Set
 	End Property

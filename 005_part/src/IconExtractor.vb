@@ -132,10 +132,10 @@ Public Module IconExtractor
             SHGetFileInfo(FileName, 256, nfo, cbFileInfo, flags)
             Dim ico As Icon = Icon.FromHandle(nfo.IconHandle)
             If Not String.IsNullOrEmpty(SaveToFile) Then
-                Dim tFS As System.IO.FileStream = _
+                Using tFS As System.IO.FileStream = _
                     New System.IO.FileStream(SaveToFile, IO.FileMode.Create)
-                ico.Save(tFS)
-                tFS.Close()
+                    ico.Save(tFS)
+                End Using
             End If
             IconStash.Add(ico)
             Return ico
