@@ -23,6 +23,19 @@ Public Class FolderToolsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AMoveThatCannotCopyEveryFileKeepsTheSource()
+        Dim source As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(source, "sub"))
+        File.WriteAllText(Path.Combine(source, "sub", "a.txt"), "x")
+        Dim target As String = NewFolder()
+        File.WriteAllText(Path.Combine(target, "sub"), "a file where the folder goes")
+        Using form As New TransferForm()
+            form.ExecuteTransfer("HKEY_CURRENT_USER", "HKEY_CURRENT_USER", "testmove", source, target)
+        End Using
+        Assert.Equal("x", File.ReadAllText(Path.Combine(source, "sub", "a.txt")))
+    End Sub
+
     Private Shared Function Field(Of T)(ByVal owner As Object, ByVal name As String) As T
         Return CType(owner.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner), T)
     End Function
@@ -105,6 +118,8 @@ Public Class FolderToolsTests
             host.Show()
             Dim tree As DevExpress.XtraTreeList.TreeList = Field(Of DevExpress.XtraTreeList.TreeList)(panel, "SmartLauncherApplication")
             Field(Of ShellIntegration)(panel, "chm").se(tree, "", 4, Nothing)
+            tree.FocusedNode = Nothing
+            TestWindow.Click(panel, "DeleteApplicationBarButtonItem_ItemClick")
             tree.FocusedNode = tree.FindNodeByFieldValue("ProgramFriendlyName", "TestDeleted")
             Using answer As Timer = TestWindow.Answer(DialogResult.Yes)
                 TestWindow.Click(panel, "DeleteApplicationBarButtonItem_ItemClick")

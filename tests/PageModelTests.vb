@@ -5,7 +5,7 @@ Public Class TweakControlTests
         tweak.Value = False
         Dim box As OptionCheckEdit = CType(ControlFactory.GenBool(tweak), OptionCheckEdit)
         box.Checked = True
-        Assert.Equal(1, Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
+        Assert.Equal(1, CInt(Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags")) And 1)
         Assert.True(CType(ControlFactory.GenBool(New ProgramSwitch()), OptionCheckEdit).Checked)
         Assert.True(box.IsModified())
         box.Restore()

@@ -51,6 +51,21 @@ Public Class SmartPanelTests
     End Sub
 
     <Fact>
+    Public Sub AScrolledSmartTableLaysItsGroupsOutInPlace()
+        UseDisks(String.Format(Hdd, 38))
+        Using host As New Form()
+            Dim table As New ReadingGroupPanel(New SmartReaderSource().GetSnapshot())
+            host.Controls.Add(table)
+            host.Show()
+            table.Height = 60
+            Dim scroller As Panel = table.Controls.OfType(Of Panel)().First(Function(p) p.AutoScroll)
+            scroller.AutoScrollPosition = New Point(0, 30)
+            scroller.PerformLayout()
+            Assert.Equal(0, scroller.Controls(0).Top)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnAttributeBelowItsThresholdFails()
         UseDisks(String.Format(Hdd, 38))
         Dim data As EntryCatalog = New SmartReaderSource().GetSnapshot()

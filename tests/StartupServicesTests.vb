@@ -13,15 +13,18 @@ Public Class StartupEntriesTests
     <Fact>
     Public Sub PageListsARunEntryAndTickingItsStateDisablesIt()
         Registry.CurrentUser.CreateSubKey(RunKey).SetValue("PageTool", "/bin/true --quiet")
+        Registry.CurrentUser.CreateSubKey(RunKey).SetValue("PageOther", "/bin/true")
         Dim page As New StartupEntriesForm()
         CType(page, IIconEditor).Init()
         Dim view As GridView = CType(page.Controls.OfType(Of GridControl)().First().MainView, GridView)
         Dim row As Integer = Enumerable.Range(0, view.RowCount).First(Function(r) view.GetRowCellDisplayText(r, "fItemExecute_btnPath") = "PageTool")
         Assert.Equal("/bin/true --quiet", view.GetRowCellDisplayText(row, "fItemExecute_lblName"))
-        view.FocusedRowHandle = row
+        ' the box ticked is the entry changed, whichever row is selected
+        view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).First(Function(r) view.GetRowCellDisplayText(r, "fItemExecute_btnPath") = "PageOther")
         view.SetRowCellValue(row, "State", False)
         Assert.Null(Registry.CurrentUser.OpenSubKey(RunKey).GetValue("PageTool"))
         Assert.False(Entry(New StartupItemStore(), "PageTool").Checked)
+        Assert.True(Entry(New StartupItemStore(), "PageOther").Checked)
     End Sub
 
     <Fact>
@@ -104,8 +107,11 @@ Public Class ServicesPageTests
         AddService("TestAuto", 2, "/usr/sbin/auto")
         AddService("TestOff", 4, "/usr/sbin/off")
         AddService("TestBoot", 0, "/usr/sbin/boot")
+        AddService("TestNoStart", 3, "/usr/sbin/nostart")
+        Registry.LocalMachine.OpenSubKey(Services & "TestNoStart", True).DeleteValue("Start")
         Dim list As ListView = Nothing
         OpenPage(list)
+        Assert.Equal("Вручную", Row(list, "TestNoStart").SubItems(2).Text)
         Assert.Equal("Автоматически", Row(list, "TestAuto").SubItems(2).Text)
         Assert.Equal("Отключена", Row(list, "TestOff").SubItems(2).Text)
         Assert.Equal("0", Row(list, "TestBoot").SubItems(2).Text)
@@ -157,6 +163,21 @@ Public Class ServicesPageTests
         answer.Stop()
         Assert.Null(Row(list, "TestGone"))
         Assert.Null(Registry.LocalMachine.OpenSubKey(Services & "TestGone"))
+    End Sub
+
+    <Fact>
+    Public Sub RowCommandsWithNoRowSelectedDoNothing()
+        Dim list As ListView = Nothing
+        OpenPage(list)
+        list.SelectedItems.Clear()
+        For Each index As Integer In New Integer() {1, 2, 8}
+            list.ContextMenuStrip.Items(index).PerformClick()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub OpenFolderHandsTheShellItsOwnStructureSize()
+        Assert.Equal(If(IntPtr.Size = 8, 112, 60), Runtime.InteropServices.Marshal.SizeOf(GetType(ShellExecuteInfo)))
     End Sub
 
     <Fact>

@@ -30,7 +30,7 @@ Public Class ActionRowControl
             Me.lbl_Description.Text = _groupControlTag.Description
             Me.btnState.Visible = _groupControlTag.IsTogglable
             If Not _groupControlTag.IsTogglable Then
-                Me.btnActionButton.Location = Me.btnState.Location
+                Me.btnActionButton.Location = New Point(Me.btnState.Right - Me.btnActionButton.Width, Me.btnState.Top)
             End If
             Me.btnActionButton.Text = _groupControlTag.ActionButtonCaption
             If _groupControlTag.PerformActionButtonAction Is Nothing AndAlso _groupControlTag.PerformActionButtonActionWithArgs Is Nothing Then

@@ -99,6 +99,10 @@ Public Class ChartControl
                 barX = origin.X + imageWidth \ 2 + 4
                 gr.DrawLine(New Global.System.Drawing.Pen(Color.Red, 2), barX, origin.Y + imageHeight, barX, lineY)
             End If
+            textBrush.Dispose()
+            scaleBrush.Dispose()
+            rightScaleBrush.Dispose()
+            boldFont.Dispose()
             index += 1
         End While
     End Sub

@@ -65,7 +65,7 @@ Partial Public Class FileListLoader
 
                 li = New ListViewItem(service.DisplayName, 0)     'building list of services
                 li.SubItems.Add(FileListLoader.GetStatusText(service.Status))        'state of service
-                Dim StartUpType As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "Start", Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("Вручную", 1237), 1237), 1237), 1237), 1237), 1237)))
+                Dim StartUpType As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "Start", 3))
 
                 If Math.Abs(CDbl(StartUpType) - 2) < 0.01 Then
 

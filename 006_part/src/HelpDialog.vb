@@ -21,7 +21,9 @@ Partial Public Class HelpDialog
     End Sub
 
     Public Shared Function ShowModal() As DialogResult
-        Return (New HelpDialog()).ShowDialog()
+        Using dialog As New HelpDialog()
+            Return dialog.ShowDialog()
+        End Using
     End Function
 
     Private Sub viewPasswB_Click(sender As Object, e As EventArgs)

@@ -184,7 +184,7 @@ Public Class OptionsForm
     End Sub
 
     Private Sub LastRuns()
-        CheckState(SG.cBrowser)
+        CheckState(SG.cEventsViewerNameApp)
     End Sub
 
 End Class

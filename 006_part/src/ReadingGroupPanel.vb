@@ -39,7 +39,7 @@ Public Class ReadingGroupPanel
             Dim _minColumnIndex As Integer = GetMinColumnIndex(_deviceColumns)
             Dim _positionY As Integer = GetColumnHeight(_deviceColumns(_minColumnIndex))
 
-            _groupControl.Location = New Point(_minColumnIndex * 425 + 10 * _minColumnIndex, _positionY)
+            _groupControl.Location = New Point(_minColumnIndex * 425 + 10 * _minColumnIndex + mPanel.AutoScrollPosition.X, _positionY + mPanel.AutoScrollPosition.Y)
 
             _deviceColumns(_minColumnIndex).Add(_groupControl)
         Next

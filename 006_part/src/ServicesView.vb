@@ -145,6 +145,7 @@ Public Class ServicesView
     End Sub
 
     Private Sub menOperProc1Start_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1034), 1034), 1034) Then
             Try
                 System.Diagnostics.Process.Start("$Process$", "$Explorer$" & ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
@@ -217,17 +218,19 @@ Public Class ServicesView
     End Sub
 
     Private Sub menWindowBreak_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         FileListLoader.FillOneServiceState(slvwMain.SelectedItems(0), "")
     End Sub
 
     Private Sub menWindowStarted_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         menModeBasic.Enabled = False
         menModeAdvanced.Enabled = False
-        slvwMain.Enabled = True
+        slvwMain.Enabled = False
         bworkStartType.RunWorkerAsync()
     End Sub
 
     Private Sub menWindowErrorMessage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Running$", 1034), 1034), 1034) Then
             Try
                 System.Diagnostics.Process.Start("$Running$", "$Media$" & ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
@@ -340,6 +343,7 @@ Public Class ServicesView
     End Sub
 
     Private Sub menOperProc2Start_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         Dim ItemIndex As Short
         ItemIndex = slvwMain.SelectedItems.Item(0).Index
         Try

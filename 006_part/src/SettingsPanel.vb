@@ -192,6 +192,7 @@ Public NotInheritable Class SettingsPanel
     End Sub
 
     Private Sub DeleteApplicationBarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        If SmartLauncherApplication.FocusedNode Is Nothing Then Exit Sub
 
         If MessageBox.Show(Localizator.SG.Tr("", 1519) & SmartLauncherApplication.FocusedNode.GetValue("ProgramFriendlyName") & Localizator.SG.Tr("", 1520),
                            Localizator.SG.Tr("", 1521), MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then

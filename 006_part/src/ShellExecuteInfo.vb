@@ -24,17 +24,17 @@ Imports System.Runtime.InteropServices
 
     Public StructSize As Integer
     Public Mask As Integer
-    Public WindowHandle As Integer
+    Public WindowHandle As IntPtr
     <MarshalAs(UnmanagedType.LPWStr), VBFixedString(255)> Public Verb As String = ""
     <MarshalAs(UnmanagedType.LPWStr), VBFixedString(255)> Public FilePath As String = ""
     <MarshalAs(UnmanagedType.LPWStr), VBFixedString(255)> Public Parameters As String = ""
     <MarshalAs(UnmanagedType.LPWStr), VBFixedString(255)> Public Directory As String = ""
     Public Show As Integer
-    Public InstanceApp As Integer
-    Public IdList As Integer
+    Public InstanceApp As IntPtr
+    Public IdList As IntPtr
     Public ClassName As String
-    Public ClassKey As Integer
+    Public ClassKey As IntPtr
     Public HotKey As Integer
-    Public Icon As Integer
-    Public Process As Integer
+    Public Icon As IntPtr
+    Public Process As IntPtr
 End Class

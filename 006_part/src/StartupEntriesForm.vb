@@ -127,7 +127,7 @@ Partial Public Class StartupEntriesForm
         Try
             Dim item As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemExecute_btnLastTime", 1221)))
 
-            Process.Start(item)
+            ShellExecuteInfo.OpenPath(IO.Path.GetDirectoryName(item))
             LoadTable()
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
@@ -185,7 +185,7 @@ Partial Public Class StartupEntriesForm
     Private Sub DeleteAutorunItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Dim itemName As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemExecute_btnPath", 1239)))
-            Dim itemINT As ListViewItem = autorunBase.execCollection(CInt(gridView.GetSelectedRows().GetValue(0)))
+            Dim itemINT As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(CInt(gridView.GetSelectedRows().GetValue(0)), Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238))))
 
             Dim dialogRes As DialogResult = MessageBoxHelper.ShowQuestion(String.Format(Localizator.SG.Tr("fItemAutorun_delAutorunElementQuestion", 1216), itemName))
 
@@ -236,8 +236,9 @@ Partial Public Class StartupEntriesForm
 
         Try
             Cursor = Cursors.WaitCursor
-            Dim item As ListViewItem = autorunBase.execCollection(CInt(gridView.GetSelectedRows().GetValue(0)))
-            Dim itemState As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), stateStatus)
+            Dim rowHandle As Integer = DirectCast(args, DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs).RowHandle
+            Dim item As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(rowHandle, Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238))))
+            Dim itemState As String = gridView.GetRowCellDisplayText(rowHandle, stateStatus)
             Dim isItemOn As Boolean = (itemState = Boolean.TrueString)
             autorunBase.ChangeStateAutorun(item, isItemOn)
         Catch ex As Exception

@@ -352,6 +352,7 @@ Public Class TransferForm
     Private Total As Long ' Общее количество файлов в целевом каталоге источника
     Private Move_Destination_Key_Value As String ' Целевой каталог
     Private Source_Key_Value As String ' Исходный каталог
+    Private Copy_Failed As Boolean ' Не все файлы скопированы: исходный каталог не удаляется
 #End Region
 
 #Region "Копирование и перемещение каталога"
@@ -371,7 +372,7 @@ Public Class TransferForm
         Progress = "Копирование" ' Определяем текст сообщения выполнения
         RunTransfer()
         Try
-            System.IO.Directory.Delete(Source_Key_Value, True)
+            If Not Copy_Failed Then System.IO.Directory.Delete(Source_Key_Value, True)
         Catch
         End Try
 
@@ -382,12 +383,14 @@ Public Class TransferForm
 #Region "Процедуры подсчета файлов и папок в указанных директориях"
 
     Private Sub RunTransfer()
+        Copy_Failed = False
         Try
             If Not Directory.Exists(Move_Destination_Key_Value) Then Directory.CreateDirectory(Move_Destination_Key_Value)
             Application.DoEvents()
             Move_CopyFiles(Source_Key_Value, Move_Destination_Key_Value)
             Move_Key_Value_Local(Source_Key_Value)
         Catch ex As Exception
+            Copy_Failed = True
             ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
@@ -431,6 +434,7 @@ Public Class TransferForm
                 Move_CopyFiles(Dir_Info, ShadowDir)
                 Move_Key_Value_Local(Dir_Info) ' Рекурсивный вызов функции с обработкой текущего каталога
             Catch ex As Exception
+                Copy_Failed = True
                 ErrorLogger.LogToEventLog(ex)
             End Try
             Application.DoEvents()
@@ -442,6 +446,7 @@ Public Class TransferForm
             Try
                 File.Copy(Dir_Info_Files, KeyValue_Destination_Key_Value + "\" + Path.GetFileName(Dir_Info_Files), True)
             Catch ex As Exception
+                Copy_Failed = True
                 ErrorLogger.LogToEventLog(ex)
             End Try
             Application.DoEvents()

@@ -539,6 +539,7 @@ namespace DevExpress.XtraGrid.Views.Base
             g.SelectionChanged += OnSelectionChanged;
             g.CurrentCellDirtyStateChanged += OnDirtyStateChanged;
             g.CellValueChanged += OnGridCellValueChanged;
+            g.CellContentClick += OnCellContentClick;
             g.CellMouseDown += OnCellMouseDown;
             g.Click += OnGridClick;
             g.DoubleClick += OnGridDoubleClick;
@@ -556,6 +557,7 @@ namespace DevExpress.XtraGrid.Views.Base
             g.SelectionChanged -= OnSelectionChanged;
             g.CurrentCellDirtyStateChanged -= OnDirtyStateChanged;
             g.CellValueChanged -= OnGridCellValueChanged;
+            g.CellContentClick -= OnCellContentClick;
             g.CellMouseDown -= OnCellMouseDown;
             g.Click -= OnGridClick;
             g.DoubleClick -= OnGridDoubleClick;
@@ -598,6 +600,13 @@ namespace DevExpress.XtraGrid.Views.Base
             filling = true;
             try { SetRowCellValue(e.RowIndex, shown[e.ColumnIndex], value); }
             finally { filling = false; }
+        }
+
+        private void OnCellContentClick(object sender, DataGridViewCellEventArgs e)
+        {
+            // Mono's check box cell marks nothing dirty when clicked, so the click ends the edit itself, which posts the value
+            var g = attached.Grid;
+            if (g.CurrentCell is DataGridViewCheckBoxCell && g.IsCurrentCellInEditMode) g.EndEdit();
         }
 
         private void OnCellMouseDown(object sender, DataGridViewCellMouseEventArgs e)

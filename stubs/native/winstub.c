@@ -75,15 +75,15 @@ intptr_t ShellExecute(void *hwnd, const wchar16 *op, const wchar16 *file, const 
 intptr_t ShellExecuteW(void *hwnd, const wchar16 *op, const wchar16 *file, const wchar16 *args, const wchar16 *dir, int show)
 { return ShellExecute(hwnd, op, file, args, dir, show); }
 
-/* SHELLEXECUTEINFO as 006 ShellExecuteInfo lays it out: three Integers, then the LPWStr verb, file, parameters, directory */
-struct exec_info { int32_t size, mask, hwnd; const wchar16 *verb, *file, *params, *dir; int32_t show, inst; };
+/* SHELLEXECUTEINFOW up to hInstApp, as 006 ShellExecuteInfo lays it out */
+struct exec_info { int32_t size, mask; void *hwnd; const wchar16 *verb, *file, *params, *dir; int32_t show; intptr_t inst; };
 int ShellExecuteEx(struct exec_info *info)
 {
     if (!info) return 0;
     char *f = utf8(info->file);
     intptr_t r = open_path(f);
     free(f);
-    info->inst = (int32_t)r;
+    info->inst = r;
     return r > 32;
 }
 int ShellExecuteExW(struct exec_info *info) { return ShellExecuteEx(info); }
