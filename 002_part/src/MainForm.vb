@@ -315,15 +315,18 @@ Partial Friend NotInheritable Class MainForm
                 Dim index = i
                 reader.Refresh(i)
                 If reader.IsSmartCorrect Then
-                    Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {New DiskItem(reader, index)}),
-                                              StringDecoder.Decode("", 7),
-                                              String.Format(SG.Tr(StringDecoder.Decode("", 5), 1045), number),
-                                              SG.Tr(StringDecoder.Decode("", 4), 1046),
-                                              True)
+                    Me.Invoke(New MethodInvoker(
+                        Sub()
+                            Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {New DiskItem(reader, index)}),
+                                                      StringDecoder.Decode("", 7),
+                                                      String.Format(SG.Tr(StringDecoder.Decode("", 5), 1045), number),
+                                                      SG.Tr(StringDecoder.Decode("", 4), 1046),
+                                                      True)
+                            Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
+                            page.AddEntry(entry)
+                            RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
+                        End Sub))
                     number += 1
-                    Dim page = DirectCast(RibbonControl1.Pages(0), ToolRibbonPage)
-                    page.AddEntry(entry)
-                    RibbonControl1.Items.Add(page.Items(page.Items.Count - 1))
                 End If
             Next
         Catch ex As Exception
