@@ -112,7 +112,8 @@ Public Class ChartControl
     End Function
 
     Private Sub ChartControl_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim dialog As InfoDialog = New InfoDialog()
-        dialog.ShowDialog()
+        Using dialog As InfoDialog = New InfoDialog()
+            dialog.ShowDialog()
+        End Using
     End Sub
 End Class

@@ -87,7 +87,8 @@ Partial Public Class FileListLoader
 
                     SC.Add(tl)
                     Application.DoEvents()
-                Catch
+                Catch ex As Exception
+                    ErrorLogger.LogToEventLog(ex)
                 End Try
 
             Next

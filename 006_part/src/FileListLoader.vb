@@ -18,10 +18,10 @@ Partial Public Class FileListLoader
                 state = Localizator.SG.Tr("Отключена", 2569)
 
             Case "Отключена"
-                state = Localizator.SG.Tr("Запущена", 2570)
+                state = Localizator.SG.Tr("Отключена", 2568)
 
             Case "Запущена"
-                state = Localizator.SG.Tr("Отключена", 2568)
+                state = Localizator.SG.Tr("Запущена", 2570)
 
         End Select
 

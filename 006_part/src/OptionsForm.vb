@@ -19,7 +19,7 @@ Public Class OptionsForm
         'Add any initialization after the InitializeComponent() call
 
         m_browserMng = New FileListLoader
-        m_itemList = New ContextMenuStrip
+        m_itemList = New ContextMenuStrip(Me.components)
         m_itemList.ImageScalingSize = New Size(24, 24)
         m_itemList.Items.Add(SG.Tr(SG.cBrowser, 1608), CType(ResourceImages.GetImage(SG.BTN_PIC_CLEAR_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTC_Click))
         m_itemList.Items.Add(SG.Tr(SG.cEventsViewer, 1780), CType(ResourceImages.GetImage(SG.BTN_PIC_CLEARALL_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTD_Click))

@@ -186,6 +186,7 @@ Public NotInheritable Class SettingsPanel
             SmartLauncherApplication.ExpandAll()
             SmartLauncherApplication.EndUpdate()
         Catch ex As Exception
+            SmartLauncherApplication.EndUpdate()
             ErrorLogger.LogToEventLog(ex)
         End Try
 

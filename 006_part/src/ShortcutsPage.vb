@@ -68,6 +68,7 @@ Public Class ShortcutsPage
             Dim buf As New System.Text.StringBuilder(fs, 500)
             Dim result As Integer = IconExtractor.PickIconDlg(Me.Handle, buf, buf.Capacity, iconIndex)
             fs = buf.ToString()
+            If result = 0 Then Exit Sub
             If Not (result = 0) Then
                 Dim newIcon As Icon = IconExtractor.GetIcon(fs, iconIndex)
                 shortcutsList.SelectedItems(0).SubItems(2).Text = fs & "," & iconIndex
