@@ -6,7 +6,8 @@ Partial Public Class HelpDialog
 
     Private Sub New()
         Me.InitializeComponent()
-        Dim tip As ToolTip = New ToolTip()
+        Me.components = New System.ComponentModel.Container()
+        Dim tip As ToolTip = New ToolTip(Me.components)
         tip.SetToolTip(Me.viewPasswB, "")
         Me.ApplyTranslations()
     End Sub
