@@ -68,7 +68,6 @@ Public Class ShortcutsPage
             Dim buf As New System.Text.StringBuilder(fs, 500)
             Dim result As Integer = IconExtractor.PickIconDlg(Me.Handle, buf, buf.Capacity, iconIndex)
             fs = buf.ToString()
-            If result = 0 Then Exit Sub
             If Not (result = 0) Then
                 Dim newIcon As Icon = IconExtractor.GetIcon(fs, iconIndex)
                 shortcutsList.SelectedItems(0).SubItems(2).Text = fs & "," & iconIndex
@@ -77,11 +76,11 @@ Public Class ShortcutsPage
                 shortcutsList.SelectedItems(0).ImageIndex = -1
                 System.Windows.Forms.Application.DoEvents()
                 shortcutsList.SelectedItems(0).ImageIndex = iconImages.Images.Count - 1
+                ShortcutStore.SetIcon(shortcutsList.SelectedItems(0).SubItems(3).Text, shortcutsList.SelectedItems(0).SubItems(2).Text)
+                shortcutsList.SelectedItems(0).ForeColor = System.Drawing.Color.Red
+                ShortcutsList_SelectedIndexChanged(Nothing, Nothing)
+                ShellNotifier.NotifyAssociationChanged()
             End If
-            ShortcutStore.SetIcon(shortcutsList.SelectedItems(0).SubItems(3).Text, shortcutsList.SelectedItems(0).SubItems(2).Text)
-            shortcutsList.SelectedItems(0).ForeColor = System.Drawing.Color.Red
-            ShortcutsList_SelectedIndexChanged(Nothing, Nothing)
-            ShellNotifier.NotifyAssociationChanged()
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
         End Try
