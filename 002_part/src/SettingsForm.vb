@@ -17,9 +17,9 @@ Public Class SettingsForm
         okButton.Text = Localizator.SG.Tr("OK", 1011)
         okButton.DialogResult = DialogResult.OK
         okButton.Dock = DockStyle.Bottom
-        b.Controls.Add(fahrenheit)
-        b.Controls.Add(confirmExit)
-        b.Controls.Add(okButton)
+        ContentPanel.Controls.Add(fahrenheit)
+        ContentPanel.Controls.Add(confirmExit)
+        ContentPanel.Controls.Add(okButton)
         AcceptButton = okButton
         Text = Localizator.SG.Tr("Settings", 1075)
     End Sub

@@ -13,8 +13,8 @@ Public Class TrialDialog
         okButton.Text = Localizator.SG.Tr("OK", 1011)
         okButton.DialogResult = DialogResult.OK
         okButton.Dock = DockStyle.Bottom
-        b.Controls.Add(messageLabel)
-        b.Controls.Add(okButton)
+        ContentPanel.Controls.Add(messageLabel)
+        ContentPanel.Controls.Add(okButton)
         AcceptButton = okButton
         Text = ProductInfo.FullProductName
     End Sub

@@ -23,12 +23,12 @@ Partial Class AboutForm
         CType(Me.infoGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'b
+        'ContentPanel
         '
-        MyBase.b.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        MyBase.b.Dock = System.Windows.Forms.DockStyle.None
-        MyBase.b.Location = New System.Drawing.Point(12, 327)
-        MyBase.b.Size = New System.Drawing.Size(30, 30)
+        MyBase.ContentPanel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        MyBase.ContentPanel.Dock = System.Windows.Forms.DockStyle.None
+        MyBase.ContentPanel.Location = New System.Drawing.Point(12, 327)
+        MyBase.ContentPanel.Size = New System.Drawing.Size(30, 30)
         '
         'titleLabel
         '
@@ -230,7 +230,7 @@ Partial Class AboutForm
         Me.Controls.SetChildIndex(Me.closeButton, 0)
         Me.Controls.SetChildIndex(Me.titleLabel, 0)
         Me.Controls.SetChildIndex(Me.infoGrid, 0)
-        Me.Controls.SetChildIndex(MyBase.b, 0)
+        Me.Controls.SetChildIndex(MyBase.ContentPanel, 0)
         CType(Me.infoGrid, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.infoGridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -24,21 +24,21 @@ Partial Class HelpDialog
         Me.acceptBtn = New DevExpress.XtraEditors.SimpleButton()
         Me.cancelBtn = New DevExpress.XtraEditors.SimpleButton()
         Me.viewPasswB = New DevExpress.XtraEditors.SimpleButton()
-        Me.b.SuspendLayout()
+        Me.ContentPanel.SuspendLayout()
         CType(Me.currPasswTB.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.newPasswTB.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'b
+        'ContentPanel
         '
-        Me.b.Controls.Add(Me.viewPasswB)
-        Me.b.Controls.Add(Me.cancelBtn)
-        Me.b.Controls.Add(Me.acceptBtn)
-        Me.b.Controls.Add(Me.newPasswTB)
-        Me.b.Controls.Add(Me.currPasswTB)
-        Me.b.Controls.Add(Me.newPasswLbl)
-        Me.b.Controls.Add(Me.currPasswLbl)
-        Me.b.Size = New System.Drawing.Size(495, 173)
+        Me.ContentPanel.Controls.Add(Me.viewPasswB)
+        Me.ContentPanel.Controls.Add(Me.cancelBtn)
+        Me.ContentPanel.Controls.Add(Me.acceptBtn)
+        Me.ContentPanel.Controls.Add(Me.newPasswTB)
+        Me.ContentPanel.Controls.Add(Me.currPasswTB)
+        Me.ContentPanel.Controls.Add(Me.newPasswLbl)
+        Me.ContentPanel.Controls.Add(Me.currPasswLbl)
+        Me.ContentPanel.Size = New System.Drawing.Size(495, 173)
         '
         'currPasswLbl
         '
@@ -117,7 +117,7 @@ Partial Class HelpDialog
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "currPasswLbl"
         AddHandler Me.Shown, New System.EventHandler(AddressOf Me.HelpDialog_Shown)
-        Me.b.ResumeLayout(False)
+        Me.ContentPanel.ResumeLayout(False)
         CType(Me.currPasswTB.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.newPasswTB.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

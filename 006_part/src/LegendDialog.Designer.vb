@@ -24,23 +24,23 @@ Partial Class LegendDialog
         Me.legendLabel6 = New System.Windows.Forms.Label()
         Me.legendLabel7 = New System.Windows.Forms.Label()
         Me.closeButton = New DevExpress.XtraEditors.SimpleButton()
-        Me.b.SuspendLayout()
+        Me.ContentPanel.SuspendLayout()
         Me.SuspendLayout()
         '
-        'b
+        'ContentPanel
         '
-        Me.b.BackColor = System.Drawing.SystemColors.Control
-        Me.b.Controls.Add(Me.closeButton)
-        Me.b.Controls.Add(Me.legendLabel7)
-        Me.b.Controls.Add(Me.legendLabel6)
-        Me.b.Controls.Add(Me.legendLabel5)
-        Me.b.Controls.Add(Me.legendLabel4)
-        Me.b.Controls.Add(Me.legendLabel3)
-        Me.b.Controls.Add(Me.legendLabel2)
-        Me.b.Controls.Add(Me.legendLabel1)
-        Me.b.ForeColor = System.Drawing.Color.Black
-        Me.b.Size = New System.Drawing.Size(466, 174)
-        AddHandler Me.b.Paint, New System.Windows.Forms.PaintEventHandler(AddressOf Me.b_Paint)
+        Me.ContentPanel.BackColor = System.Drawing.SystemColors.Control
+        Me.ContentPanel.Controls.Add(Me.closeButton)
+        Me.ContentPanel.Controls.Add(Me.legendLabel7)
+        Me.ContentPanel.Controls.Add(Me.legendLabel6)
+        Me.ContentPanel.Controls.Add(Me.legendLabel5)
+        Me.ContentPanel.Controls.Add(Me.legendLabel4)
+        Me.ContentPanel.Controls.Add(Me.legendLabel3)
+        Me.ContentPanel.Controls.Add(Me.legendLabel2)
+        Me.ContentPanel.Controls.Add(Me.legendLabel1)
+        Me.ContentPanel.ForeColor = System.Drawing.Color.Black
+        Me.ContentPanel.Size = New System.Drawing.Size(466, 174)
+        AddHandler Me.ContentPanel.Paint, New System.Windows.Forms.PaintEventHandler(AddressOf Me.ContentPanel_Paint)
         '
         'legendLabel1
         '
@@ -142,8 +142,8 @@ Partial Class LegendDialog
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "descColLbl"
-        Me.b.ResumeLayout(False)
-        Me.b.PerformLayout()
+        Me.ContentPanel.ResumeLayout(False)
+        Me.ContentPanel.PerformLayout()
         Me.ResumeLayout(False)
 
     End Sub

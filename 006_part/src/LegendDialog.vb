@@ -25,7 +25,7 @@ Public Class LegendDialog
         Me.Close()
     End Sub
 
-    Private Sub b_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub ContentPanel_Paint(sender As Object, e As PaintEventArgs)
         Dim g = e.Graphics
         LegendDialog.DrawLegendBox(g, Me.legendLabel1, LegendColor.a)
         LegendDialog.DrawLegendBox(g, Me.legendLabel6, LegendColor.g)

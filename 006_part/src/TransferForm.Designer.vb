@@ -38,26 +38,26 @@ Partial Class TransferForm
         Me.PictureEdit1 = New DevExpress.XtraEditors.PictureEdit
         Me.Bt_MoveKeyValue = New DevExpress.XtraEditors.SimpleButton
         Me.Bt_Cancel = New DevExpress.XtraEditors.SimpleButton
-        Me.b.SuspendLayout()
+        Me.ContentPanel.SuspendLayout()
         CType(Me.Tx_Destination.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.Rg_KeyValueType.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureEdit1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'b
+        'ContentPanel
         '
-        Me.b.Controls.Add(Me.Bt_Cancel)
-        Me.b.Controls.Add(Me.Bt_MoveKeyValue)
-        Me.b.Controls.Add(Me.PictureEdit1)
-        Me.b.Controls.Add(Me.But_OK)
-        Me.b.Controls.Add(Me.Rg_KeyValueType)
-        Me.b.Controls.Add(Me.Tx_Destination)
-        Me.b.Controls.Add(Me.Lb_Destination)
-        Me.b.Controls.Add(Me.Lb_Root)
-        Me.b.Controls.Add(Me.Lb_Source)
-        Me.b.Controls.Add(Me.Lb_SourceArg)
-        Me.b.Controls.Add(Me.Lb_SourceValue)
-        Me.b.Size = New System.Drawing.Size(518, 280)
+        Me.ContentPanel.Controls.Add(Me.Bt_Cancel)
+        Me.ContentPanel.Controls.Add(Me.Bt_MoveKeyValue)
+        Me.ContentPanel.Controls.Add(Me.PictureEdit1)
+        Me.ContentPanel.Controls.Add(Me.But_OK)
+        Me.ContentPanel.Controls.Add(Me.Rg_KeyValueType)
+        Me.ContentPanel.Controls.Add(Me.Tx_Destination)
+        Me.ContentPanel.Controls.Add(Me.Lb_Destination)
+        Me.ContentPanel.Controls.Add(Me.Lb_Root)
+        Me.ContentPanel.Controls.Add(Me.Lb_Source)
+        Me.ContentPanel.Controls.Add(Me.Lb_SourceArg)
+        Me.ContentPanel.Controls.Add(Me.Lb_SourceValue)
+        Me.ContentPanel.Size = New System.Drawing.Size(518, 280)
         '
         'Lb_SourceValue
         '
@@ -169,8 +169,8 @@ Partial Class TransferForm
         Me.ClientSize = New System.Drawing.Size(518, 280)
         Me.Name = "Key_View"
         Me.Text = Localizator.SG.Tr("Новый параметр реестра", 1651)
-        Me.b.ResumeLayout(False)
-        Me.b.PerformLayout()
+        Me.ContentPanel.ResumeLayout(False)
+        Me.ContentPanel.PerformLayout()
         CType(Me.Tx_Destination.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Rg_KeyValueType.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureEdit1.Properties, System.ComponentModel.ISupportInitialize).EndInit()

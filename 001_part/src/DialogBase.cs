@@ -10,7 +10,6 @@ public class DialogBase : Form
 
 	#region UI
 	protected Panel ContentPanel;
-	protected Panel b { get { return ContentPanel; } }
 	#endregion
 
 	public DialogBase()
@@ -44,7 +43,7 @@ public class DialogBase : Form
 		this.ContentPanel.Size = new System.Drawing.Size(518, 205);
 		this.ContentPanel.TabIndex = 7;
 		// 
-		// MainForm
+		// DialogBase
 		// 
 		this.AutoScaleDimensions = new System.Drawing.SizeF(6F, 13F);
 		this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
