@@ -1,6 +1,5 @@
 using System;
 using System.Drawing;
-using System.Security.Cryptography;
 
 public class ProductInfo
 {
@@ -15,8 +14,8 @@ public class ProductInfo
 
 	public static readonly Color HeaderTextColor = System.Drawing.SystemColors.ControlText;
 	public static readonly Color FooterTextColor = System.Drawing.SystemColors.ControlText;
-	public static readonly Color AccentColor = System.Drawing.Color.FromArgb(((int)(((byte)(62)))), ((int)(((byte)(97)))), ((int)(((byte)(200)))));
-	public static readonly Color BackgroundColor = System.Drawing.Color.FromArgb(((int)(((byte)(247)))), ((int)(((byte)(248)))), ((int)(((byte)(250)))));
+	public static readonly Color AccentColor = System.Drawing.Color.FromArgb(62, 97, 200);
+	public static readonly Color BackgroundColor = System.Drawing.Color.FromArgb(247, 248, 250);
 	public static readonly Color ForeColor = System.Drawing.SystemColors.ControlText;
 	public static readonly Color PanelColor = ProductInfo.BackgroundColor;
 	public static readonly Color BorderColor = System.Drawing.Color.Black;
@@ -26,7 +25,7 @@ public class ProductInfo
 	public static readonly Color DisabledTextColor = System.Drawing.SystemColors.ControlText;
 
 	public const string Version = "2.2.2";
-	public static int VersionNumber { get { return Int32.Parse("2.2.2".Replace(StringDecoder.DecodeString("", 0), "")); } }
+	public static int VersionNumber { get { return Int32.Parse(Version.Replace(StringDecoder.DecodeString("", 0), "")); } }
 	public const int RevisionNumber = 15;
 	public const string Edition = "Pro";
 	public const string TargetSuite = "Office 2010 Silver";
