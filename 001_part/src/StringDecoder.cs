@@ -1,11 +1,11 @@
 internal class StringDecoder
 {
 	[System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-	internal static string DecodeString(string i, int l) {
-		int b = 603019720 + (l);
-		char[] r = i.ToCharArray();
-		for (int s = 0; s < r.Length; s++)
-			r[s] = (char)((r[s] & 255 ^ b++) << 8 | (byte)(r[s] >> 8 ^ b++));
-                return string.Intern(new string(r));
+	internal static string DecodeString(string value, int key) {
+		int mask = 603019720 + key;
+		char[] chars = value.ToCharArray();
+		for (int index = 0; index < chars.Length; index++)
+			chars[index] = (char)((chars[index] & 255 ^ mask++) << 8 | (byte)(chars[index] >> 8 ^ mask++));
+		return string.Intern(new string(chars));
 	}
 }
