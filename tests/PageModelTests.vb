@@ -26,7 +26,7 @@ Public Class TweakControlTests
 
     <Fact>
     Public Sub ChoiceControlSelectsOneOption()
-        Dim selector As ControlFactory.OptionSelector = CType(ControlFactory.GenSelct(New SelectTweakTwo()), ControlFactory.OptionSelector)
+        Dim selector As ControlFactory.OptionSelector = CType(ControlFactory.GenSelect(New SelectTweakTwo()), ControlFactory.OptionSelector)
         Assert.Equal(2, selector.List.Items.Count)
         selector.List.SelectedIndex = 1
         Assert.True(New SelectTweakTwo().Options(1).Value)

@@ -26,14 +26,10 @@ Public Class ControlFactory
         Return editor
     End Function
 
-    Public Shared Function GenNirWid(ByVal tweak As Interfaces.IIntervalSelecter, ByVal width As Integer) As Control
-        Return GenByCustomWidth(tweak, width)
-    End Function
-
     ''' <summary>
     ''' A drop-down list of a choice tweak's options
     ''' </summary>
-    Public Shared Function GenSelct(ByVal tweak As Interfaces.ISelectTweaker) As Control
+    Public Shared Function GenSelect(ByVal tweak As Interfaces.ISelectTweaker) As Control
         Dim selector As New OptionSelector(tweak)
         Tips.SetToolTip(selector, tweak.Description)
         SettingsPersistence.RegisterRestorable(selector)

@@ -6,10 +6,10 @@ Public Class NStrings
     ''' Captions of tools and tweak groups
     ''' </summary>
     Public Class Tweaker
-        Public Const Tx0 As String = "Power plans"
-        Public Const PowerMGT As String = "Choose and tune the power plan"
+        Public Const PowerPlans As String = "Power plans"
+        Public Const PowerPlansDescription As String = "Choose and tune the power plan"
         Public Const TabOptimization As String = "Optimization"
-        Public Const OfthTyp As String = "Graphics and windows"
-        Public Const ProjectP As String = "Processor"
+        Public Const GraphicsAndWindows As String = "Graphics and windows"
+        Public Const Processor As String = "Processor"
     End Class
 End Class
