@@ -14,13 +14,13 @@ Partial Friend NotInheritable Class MainForm
     Private Const MainDockPanelHeightRegName As String = "MainDockPanelHeight"
     Private Shared mAdmin As Boolean
     Private ReadOnly mGroups As ToolRibbonPage()
-    Private mIShowed As ToolEntry
-    Private mSMRTS As SmartReaderSource
+    Private mShownEntry As ToolEntry
+    Private mSmartSource As SmartReaderSource
     Private mSmartRefreshCounter As Integer
     Private mPartitions As ReportDetailView()
     Private mUsage As ItemDetailsPanel
     Private mVolume As DetailsForm()
-    Private ReadOnly mPhisicalDisk As New List(Of EntryEditor)
+    Private ReadOnly mPhysicalDisks As New List(Of EntryEditor)
     Private mMonitorControl As SingleItemPanel
     Private mNeedRefreshSMART As Boolean
 #End Region
@@ -65,7 +65,7 @@ Partial Friend NotInheritable Class MainForm
 
 #End Region
 
-#Region " Filds "
+#Region " Fields "
     Private _issaving As Boolean = True
     Private _isamimating As Boolean = True
     Private ReadOnly mRunnings As New List(Of IRunable)
@@ -126,10 +126,10 @@ Partial Friend NotInheritable Class MainForm
             Next
 
             'Регистрируем документы
-            For Each docpages As ToolRibbonPage In .mGroups
-                For Each entry As ToolEntry In docpages.Entries
-                    For Each doc As BaseUserControl In entry.Provider.Items
-                        Dim runable = TryCast(doc, Interfaces.IRunable)
+            For Each page As ToolRibbonPage In .mGroups
+                For Each entry As ToolEntry In page.Entries
+                    For Each item As BaseUserControl In entry.Provider.Items
+                        Dim runable = TryCast(item, Interfaces.IRunable)
                         If runable Is Nothing Then Continue For
                         RegisterRunable(runable)
                     Next
@@ -139,8 +139,7 @@ Partial Friend NotInheritable Class MainForm
             'Показываем первую вкладку
             If .mGroups(0).Entries.Count > 0 Then
                 Dim page = .mGroups(0)
-                Dim gr = page.Entries(0)
-                page.RaiseItemSelected(gr)
+                page.RaiseItemSelected(page.Entries(0))
             End If
 
             .ContentPanel.BackColor = ProductInfo.PanelColor
@@ -186,8 +185,8 @@ Partial Friend NotInheritable Class MainForm
 
 
     Private Sub LoadStartupPanels()
-        mSMRTS = New SmartReaderSource()
-        Dim data = mSMRTS.GetSnapshot()
+        mSmartSource = New SmartReaderSource()
+        Dim data = mSmartSource.GetSnapshot()
         If Me.Disposing OrElse Me.IsDisposed Then Return
         Me.Invoke(New MethodInvoker(
             Sub()
@@ -265,8 +264,8 @@ Partial Friend NotInheritable Class MainForm
                 Try
                     If data.GetEntries().Length > 0 Then
                         For i = 0 To data.GetEntries().Length - 1
-                            mPhisicalDisk.Add(New EntryEditor(data, i))
-                            Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {mPhisicalDisk(i)}),
+                            mPhysicalDisks.Add(New EntryEditor(data, i))
+                            Dim entry = New ToolEntry(New StackPanel(New BaseUserControl() {mPhysicalDisks(i)}),
                                                       StringDecoder.Decode("", 4),
                                                       String.Format(SG.Tr(StringDecoder.Decode("", 2), 1041),
                                                                     If(data.Hdds().Length > 1, String.Concat(StringDecoder.Decode("", 0), i + 1), "")),
@@ -337,16 +336,16 @@ Partial Friend NotInheritable Class MainForm
     Private Sub ApplySMARTData()
         Try
             If Not mNeedRefreshSMART Then Return
-            Dim disks = Me.mSMRTS.GetSnapshot()
-            For Each v In mPartitions
-                v.RefreshFromSource(disks)
+            Dim snapshot = Me.mSmartSource.GetSnapshot()
+            For Each panel In mPartitions
+                panel.RefreshFromSource(snapshot)
             Next
 
-            mUsage.LoadRecord(disks)
-            For Each h In mPhisicalDisk
-                h.ShowEntry(disks.GetEntries())
+            mUsage.LoadRecord(snapshot)
+            For Each disk In mPhysicalDisks
+                disk.ShowEntry(snapshot.GetEntries())
             Next
-            mMonitorControl.SetItemData(disks)
+            mMonitorControl.SetItemData(snapshot)
         Catch ex As Exception
             RefreshTimer.Enabled = False
             ErrorLogger.ReportError(ex)
@@ -368,18 +367,18 @@ Partial Friend NotInheritable Class MainForm
     Private Sub OnViewRequested(ByVal sender As Object, ByVal e As EventArgs)
 
 
-        Dim gr As Type = DirectCast(sender, Type)
+        Dim viewType As Type = DirectCast(sender, Type)
         Dim runable As Interfaces.IRunable
-        For Each pg As ToolRibbonPage In mGroups
-            For Each dc As ToolEntry In pg.Entries
-                If dc.ViewType Is gr Then
-                    If ShowEntry(dc) Then
+        For Each page As ToolRibbonPage In mGroups
+            For Each entry As ToolEntry In page.Entries
+                If entry.ViewType Is viewType Then
+                    If ShowEntry(entry) Then
                         Application.DoEvents()
-                        runable = TryCast(dc.Provider.Items(0), Interfaces.IRunable)
-                        If runable IsNot Nothing AndAlso DirectCast(dc.Provider, Control).Enabled Then
+                        runable = TryCast(entry.Provider.Items(0), Interfaces.IRunable)
+                        If runable IsNot Nothing AndAlso entry.Provider.Enabled Then
                             runable.StartRun()
                         End If
-                        RibbonControl1.SelectedPage = pg
+                        RibbonControl1.SelectedPage = page
                     End If
                     Return
                 End If
@@ -393,9 +392,9 @@ Partial Friend NotInheritable Class MainForm
     'Восстанавливаем последний размер и полжение панели
     Private Sub RestoreDockPanelSize()
         Try
-            Dim sw = RegistrySettings.Read(StringDecoder.Decode("", 6), 930)
-            Dim sh = RegistrySettings.Read(StringDecoder.Decode("", 6), 170)
-            LogDockPanel.Size = New Size(sw, sh)
+            Dim width = RegistrySettings.Read(StringDecoder.Decode("", 6), 930)
+            Dim height = RegistrySettings.Read(StringDecoder.Decode("", 6), 170)
+            LogDockPanel.Size = New Size(width, height)
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
         End Try
@@ -503,10 +502,7 @@ Partial Friend NotInheritable Class MainForm
 
         Try
 
-            Dim s As String =
-                SG.Tr(StringDecoder.Decode("", 5), 1053)
-
-            AppState.RunWithMessage(Nothing, s, AddressOf LaunchWelcome)
+            AppState.RunWithMessage(Nothing, SG.Tr(StringDecoder.Decode("", 5), 1053), AddressOf LaunchWelcome)
         Catch ex As Exception
             ErrorLogger.ReportError(ex)
         End Try
@@ -556,19 +552,19 @@ Partial Friend NotInheritable Class MainForm
                 about.ShowDialog()
                 UpdateButtonStates()
                 Return False
-            ElseIf Me.mIShowed Is entry Then
+            ElseIf Me.mShownEntry Is entry Then
                 Return True
             End If
 
-            Me.mIShowed = entry
+            Me.mShownEntry = entry
             entry.Provider.HeaderText = entry.Caption & entry.Description
             UpdateButtonStates()
             System.Windows.Forms.Application.DoEvents()
             ContentPanel.Controls.Clear()
-            DirectCast(entry.Provider, Control).Size = ContentPanel.ClientSize
-            DirectCast(entry.Provider, Control).Location = New Point(0, 0)
-            DirectCast(entry.Provider, Control).Dock = DockStyle.Fill
-            ContentPanel.Controls.Add(DirectCast(entry.Provider, Control))
+            entry.Provider.Size = ContentPanel.ClientSize
+            entry.Provider.Location = New Point(0, 0)
+            entry.Provider.Dock = DockStyle.Fill
+            ContentPanel.Controls.Add(entry.Provider)
             System.Windows.Forms.Application.DoEvents()
             entry.Provider.ActivateItems()
             entry.Provider.RefreshItems()
@@ -582,7 +578,7 @@ Partial Friend NotInheritable Class MainForm
     Private Sub UpdateButtonStates()
         For i = 0 To RibbonControl1.Items.Count - 1
             Dim button = TryCast(RibbonControl1.Items.Item(i), DevExpress.XtraBars.BarButtonItem)
-            If button IsNot Nothing Then button.Down = (button.Tag Is Me.mIShowed)
+            If button IsNot Nothing Then button.Down = (button.Tag Is Me.mShownEntry)
         Next
     End Sub
     Private Sub OnFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
@@ -638,7 +634,7 @@ Partial Friend NotInheritable Class MainForm
         _issaving = False
         SaveSizeAndLocation()
 
-        SHChangeNotify(&H8000000UI, 0UI, IntPtr.Zero, IntPtr.Zero)
+        SHChangeNotify(ShellNotifier.ShellChangeEvent.AssociationChanged, ShellNotifier.ShellChangeFlags.IdList, IntPtr.Zero, IntPtr.Zero)
     End Sub
     Private Sub SaveSizeAndLocation()
         If Me.WindowState = FormWindowState.Normal Then
@@ -678,10 +674,8 @@ Partial Friend NotInheritable Class MainForm
     End Sub
     Private Sub OnRestorePointClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If MessageBoxHelper.ShowQuestion(SG.Tr(StringDecoder.Decode("", 5), 1061)) = System.Windows.Forms.DialogResult.Yes Then
-            Dim s = StringDecoder.Decode("", 8)
-
             Try
-                AppState.RunWithMessage(Nothing, s, AddressOf LaunchRestore)
+                AppState.RunWithMessage(Nothing, StringDecoder.Decode("", 8), AddressOf LaunchRestore)
                 MessageBoxHelper.ShowInfo(SG.Tr(StringDecoder.Decode("", 1), 1062))
             Catch ex As Exception
                 ErrorLogger.ReportError(ex)
@@ -767,18 +761,18 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub OnHelpButtonClicked(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
-            Dim startup_directory = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
-            Dim attributs As String = String.Format(StringDecoder.Decode("", 6), startup_directory)
-            Process.Start("hh.exe", attributs)
+            Dim startupDirectory = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
+            Dim arguments As String = String.Format(StringDecoder.Decode("", 6), startupDirectory)
+            Process.Start("hh.exe", arguments)
         Catch ex As Exception
             ErrorLogger.ReportError(ex)
         End Try
     End Sub
     Private Sub OnOpenFolderClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
-            Dim StartupDirectory As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
+            Dim startupDirectory As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
 
-            Dim parameters As String = String.Format(StringDecoder.Decode("", 3), StartupDirectory)
+            Dim parameters As String = String.Format(StringDecoder.Decode("", 3), startupDirectory)
             Process.Start("Explorer.exe", parameters)
         Catch ex As Exception
             ErrorLogger.ReportError(ex)
