@@ -34,16 +34,16 @@ Public Class NoticeTests
     Private Class Listener
         Implements INoticeListener
         Public Received As New List(Of String)
-        Public Sub OnNotice(ByVal notice As Notice) Implements INoticeListener.a
+        Public Sub OnNotice(ByVal notice As Notice) Implements INoticeListener.OnNotice
             Received.Add(notice.Title)
         End Sub
-        Public Sub OnText(ByVal text As String) Implements INoticeListener.a
+        Public Sub OnText(ByVal text As String) Implements INoticeListener.OnMessage
             Received.Add(text)
         End Sub
-        Public Sub OnAll() Implements INoticeListener.a
+        Public Sub OnAll() Implements INoticeListener.OnRefresh
             Received.Add("all")
         End Sub
-        Public Sub OnDismiss(ByVal text As String) Implements INoticeListener.b
+        Public Sub OnDismiss(ByVal text As String) Implements INoticeListener.OnDismiss
             Received.Add("-" & text)
         End Sub
     End Class

@@ -90,15 +90,15 @@ Public Class LogControl
         End If
     End Sub
 
-    Private Sub OnNotice(ByVal notice As Notice) Implements INoticeListener.a
+    Private Sub OnNotice(ByVal notice As Notice) Implements INoticeListener.OnNotice
         Add(notice)
     End Sub
 
-    Private Sub OnMessage(ByVal text As String) Implements INoticeListener.a
+    Private Sub OnMessage(ByVal text As String) Implements INoticeListener.OnMessage
         Add(New Notice(text, Severity.Information, text, ""))
     End Sub
 
-    Private Sub OnRefresh() Implements INoticeListener.a
+    Private Sub OnRefresh() Implements INoticeListener.OnRefresh
         If InvokeRequired Then
             Invoke(New MethodInvoker(AddressOf ShowNotices))
         Else
@@ -106,7 +106,7 @@ Public Class LogControl
         End If
     End Sub
 
-    Private Sub OnDismiss(ByVal text As String) Implements INoticeListener.b
+    Private Sub OnDismiss(ByVal text As String) Implements INoticeListener.OnDismiss
         _notices.RemoveAll(Function(n) n.Message = text OrElse n.Title = text)
         OnRefresh()
     End Sub

@@ -2,10 +2,10 @@
 ''' Receives what NoticeDispatcher passes on: a notice, a text message, a general notification and a dismissal
 ''' </summary>
 Public Interface INoticeListener
-    Sub a(ByVal notice As Notice)
-    Sub a(ByVal text As String)
-    Sub a()
-    Sub b(ByVal text As String)
+    Sub OnNotice(ByVal notice As Notice)
+    Sub OnMessage(ByVal text As String)
+    Sub OnRefresh()
+    Sub OnDismiss(ByVal text As String)
 End Interface
 
 ''' <summary>

@@ -5,20 +5,20 @@ Public Class NoticeDispatcher
     ''' <summary>
     ''' Registered listeners
     ''' </summary>
-    Private Shared ReadOnly _actions As List(Of INoticeListener)
+    Private Shared ReadOnly _listeners As List(Of INoticeListener)
 
     Shared Sub New()
-        _actions = New List(Of INoticeListener)()
+        _listeners = New List(Of INoticeListener)()
     End Sub
 
     ''' <summary>
     ''' Dispatches notice to listeners
     ''' </summary>
-    ''' <param name="action">Notice</param>
-    Public Shared Sub Notify(ByVal action As Notice)
+    ''' <param name="notice">Notice</param>
+    Public Shared Sub Notify(ByVal notice As Notice)
         Try
-            For Each act As INoticeListener In _actions.ToArray()
-                act.a(action)
+            For Each listener As INoticeListener In _listeners.ToArray()
+                listener.OnNotice(notice)
             Next
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
@@ -31,8 +31,8 @@ Public Class NoticeDispatcher
     ''' <param name="text">Message</param>
     Public Shared Sub NotifyMessage(ByVal text As String)
         Try
-            For Each act As INoticeListener In _actions.ToArray()
-                act.a(text)
+            For Each listener As INoticeListener In _listeners.ToArray()
+                listener.OnMessage(text)
             Next
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
@@ -44,8 +44,8 @@ Public Class NoticeDispatcher
     ''' </summary>
     Public Shared Sub NotifyAll()
         Try
-            For Each act As INoticeListener In _actions.ToArray()
-                act.a()
+            For Each listener As INoticeListener In _listeners.ToArray()
+                listener.OnRefresh()
             Next
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
@@ -58,7 +58,7 @@ Public Class NoticeDispatcher
     ''' <param name="listener">Listener to add</param>
     Public Shared Sub AddListener(ByVal listener As INoticeListener)
         Try
-            _actions.Add(listener)
+            _listeners.Add(listener)
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
         End Try
@@ -70,7 +70,7 @@ Public Class NoticeDispatcher
     ''' <param name="listener">Listener to remove</param>
     Public Shared Sub RemoveListener(ByVal listener As INoticeListener)
         Try
-            _actions.Remove(listener)
+            _listeners.Remove(listener)
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
         End Try
@@ -82,8 +82,8 @@ Public Class NoticeDispatcher
     ''' <param name="text">Message</param>
     Public Shared Sub DismissMessage(ByVal text As String)
         Try
-            For Each act As INoticeListener In _actions.ToArray()
-                act.b(text)
+            For Each listener As INoticeListener In _listeners.ToArray()
+                listener.OnDismiss(text)
             Next
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
