@@ -30,21 +30,21 @@ Public Module ErrorLogger
     ''' <summary>
     ''' Writes error message to file
     ''' </summary>
-    ''' <param name="err">Error message</param>
-    Public Sub LogMessage(ByVal err As String)
-        WriteToFile(err, True)
+    ''' <param name="message">Error message</param>
+    Public Sub LogMessage(ByVal message As String)
+        WriteToFile(message, True)
     End Sub
 
     ''' <summary>
     ''' Writes error to file
     ''' </summary>
-    ''' <param name="err">Exception message</param>
-    Public Sub WriteToFile(ByVal err As String, ByVal write_event_log As Boolean)
+    ''' <param name="message">Exception message</param>
+    Public Sub WriteToFile(ByVal message As String, ByVal writeEventLog As Boolean)
         SyncLock (GetType(ErrorLogger))
 
             Try
                 Using writer As New StreamWriter(LogFilePath, True)
-                    writer.WriteLine("date: {0}, message: {1}{2}", DateTime.Now, err, Environment.NewLine)
+                    writer.WriteLine("date: {0}, message: {1}{2}", DateTime.Now, message, Environment.NewLine)
                 End Using
             Catch
             End Try
@@ -78,10 +78,10 @@ Public Module ErrorLogger
             Dim errDialog As ErrorReportForm = New ErrorReportForm(EventSource, err, err.Message)
 
             LogMessage(err.ToString())
-            Dim str As String = String.Format(Localizator.SG.Tr("There was a serious problem in {0}{1}Would you like to report the problem? (This will cause program to terminate)", 2548), If(errComment, err.Message), Environment.NewLine)
+            Dim question As String = String.Format(Localizator.SG.Tr("There was a serious problem in {0}{1}Would you like to report the problem? (This will cause program to terminate)", 2548), If(errComment, err.Message), Environment.NewLine)
 
-            If MessageBox.Show(str, EventSource, MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.Yes Then
-                CType(errDialog, Form).ShowDialog()
+            If MessageBox.Show(question, EventSource, MessageBoxButtons.YesNo, MessageBoxIcon.Error) = DialogResult.Yes Then
+                errDialog.ShowDialog()
             End If
         Catch
         End Try

@@ -12,8 +12,8 @@ Public Class FileOperation
 	Public SourcePaths As String()
 	Public DestinationPaths As String()
 
-	Public Shared Sub DeleteFile(ByVal fileName As String, ByVal ShowConfirmation As Boolean)
-		Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(fileName, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, If(ShowConfirmation, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently))
+	Public Shared Sub DeleteFile(ByVal fileName As String, ByVal sendToRecycleBin As Boolean)
+		Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(fileName, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, If(sendToRecycleBin, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently))
 	End Sub
 
 	Public Function Execute() As Boolean

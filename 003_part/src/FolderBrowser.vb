@@ -22,7 +22,7 @@ Public Class FolderBrowser
 	''' Handle окна-владельца.
 	''' </summary>
 	Public OwnerHandle As IntPtr = IntPtr.Zero
-	Public RootType As RootType2 = RootType2.Special
+	Public RootType As RootKind = RootKind.Special
 	Public RootFolder As NativeMethods.SpecialFolder = NativeMethods.SpecialFolder.Desktop
 	Public RootPath As String = ""
 	Private _DisplayName As String = ""
@@ -31,7 +31,7 @@ Public Class FolderBrowser
 	''' </summary>
 	Public Title As String = ""
 	Public RootPidl As IntPtr = IntPtr.Zero
-	Private _FileName As String = ""
+	Private _selectedPath As String = ""
 	''' <summary>
 	''' Режимы выбора
 	''' </summary>
@@ -86,11 +86,11 @@ Public Class FolderBrowser
 	''' <param name="hWnd">Handle окна, у которого надо изменить строку состояния.</param>
 	''' <param name="Caption">Новый текст для строки состояния.</param>
 	Public Sub SetStatusText(ByVal hWnd As IntPtr, ByVal Caption As String)
-		SendMessage(hWnd, CUInt(CallbackMessage.SetStatusTextAnsi), 1, Caption)
+		SendMessage(hWnd, CUInt(CallbackMessage.SetStatusTextUnicode), 1, Caption)
 	End Sub
 #End Region
 
-	Private Function Dialog_Hooker(ByVal hWnd As IntPtr, ByVal uMsg As UInteger, ByVal lParam As Integer, ByVal lpData As Integer) As Integer
+	Private Function OnBrowseCallback(ByVal hWnd As IntPtr, ByVal uMsg As UInteger, ByVal lParam As Integer, ByVal lpData As Integer) As Integer
 		Select Case CType(CInt(uMsg), CallbackMessage)
 			Case CallbackMessage.Initialized
 				RaiseEvent Initialized(Me, New InitializedEventArgs(hWnd))
@@ -118,33 +118,33 @@ Public Class FolderBrowser
 	''' Открывает окно выбора каталога. (Использовать только на основном потоке.)
 	''' </summary>
 	Public Sub ShowDialog()
-		_FileName = ""
+		_selectedPath = ""
 		_DisplayName = ""
-		Dim My_BrowseInfo As New NativeMethods.BrowseInfo
+		Dim browseInfo As New NativeMethods.BrowseInfo
 		Dim malloc As Utils.Shell.IMalloc = ShellComFactory.CreateMalloc()
 		Dim destination As IntPtr
 		Dim attributes As UInteger
 
-		If RootType = RootType2.Special Then 'обычная папка
+		If RootType = RootKind.Special Then 'обычная папка
 			NativeMethods.SHGetFolderLocation(OwnerHandle, CInt(RootFolder), RootPidl, 0, destination)
 		Else 'в каком месте надо вызвать папку
 			NativeMethods.SHParseDisplayName(RootPath, IntPtr.Zero, destination, 0, attributes)
 		End If
 		'задаём параметры вызова диалогового окна.
-		With My_BrowseInfo
+		With browseInfo
 			.hwndOwner = OwnerHandle
 			.pidlRoot = destination
 			.pszDisplayName = New String(" "c, 256)
 			.lpszTitle = Title
 			.ulFlags = CUInt(Flags)
 			.lParam = 0
-			.lpfn = New NativeMethods.BrowseCallback(AddressOf Dialog_Hooker)
+			.lpfn = New NativeMethods.BrowseCallback(AddressOf OnBrowseCallback)
 		End With
 
-		Dim itemId As IntPtr = NativeMethods.SHBrowseForFolder(My_BrowseInfo)
+		Dim itemId As IntPtr = NativeMethods.SHBrowseForFolder(browseInfo)
 		Dim folder As Utils.Shell.IShellFolder = ShellComFactory.CreateDesktopFolder()
 		If itemId <> IntPtr.Zero Then 'Cancel returns no item
-			_DisplayName = My_BrowseInfo.pszDisplayName.ToString()
+			_DisplayName = browseInfo.pszDisplayName.ToString()
 			Dim strRet As NativeMethods.StrRet
 			folder.GetDisplayNameOf(itemId, 32768UI, strRet) 'SHGDN_FORPARSING
 
@@ -152,7 +152,7 @@ Public Class FolderBrowser
 			NativeMethods.StrRetToBSTR(strRet, itemId, retString)
 
 			' Store the return value.
-			_FileName = retString
+			_selectedPath = retString
 		End If
 
 		If destination <> IntPtr.Zero Then malloc.Free(destination)
@@ -175,7 +175,7 @@ Public Class FolderBrowser
 	''' </summary>
 	Public ReadOnly Property SelectedDisplayName() As String
 		Get
-			Return _FileName
+			Return _selectedPath
 		End Get
 	End Property
 
@@ -235,7 +235,7 @@ Public Class FolderBrowser
 		End Sub
 	End Class
 
-	Public Enum RootType2 As Integer
+	Public Enum RootKind As Integer
 		Special = 0
 		Path = 1
 	End Enum
@@ -266,11 +266,11 @@ Public Class FolderBrowser
 		ValidateFailedAnsi = 3
 		ValidateFailedUnicode = 4
 		UnknownCallback = 5
-		SetStatusText = 1124
+		SetStatusTextAnsi = 1124
 		EnableOk = 1125
 		SetSelectionAnsi = 1126
 		SetSelectionUnicode = 1127
-		SetStatusTextAnsi = 1128
+		SetStatusTextUnicode = 1128
 		SetOkText = 1129
 		SetExpanded = 1130
 	End Enum

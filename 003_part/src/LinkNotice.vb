@@ -6,7 +6,7 @@ Public Class LinkNotice
 
     Private Sub ShowLink()
         Dim target As Uri = Nothing
-        If Not Uri.TryCreate(s_link, UriKind.Absolute, target) Then
+        If Not Uri.TryCreate(_link, UriKind.Absolute, target) Then
             Return
         End If
 
@@ -27,8 +27,8 @@ Public Class LinkNotice
         Me.Footer = footer
         Me.IsActive = isActive
         Me.Action = New System.Windows.Forms.MethodInvoker(AddressOf ShowLink)
-        s_link = link
+        _link = link
     End Sub
 
-    Private ReadOnly s_link As String
+    Private ReadOnly _link As String
 End Class

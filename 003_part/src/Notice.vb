@@ -18,14 +18,14 @@ Public Class Notice
 #End Region
 
 #Region "Constructors"
-    Sub New(ByVal title As String, ByVal priority As Severity, ByVal message As String, ByVal details As String, ByVal footer As String, ByVal command As NoticeCommand, ByVal ParamArray pars() As Object)
+    Sub New(ByVal title As String, ByVal priority As Severity, ByVal message As String, ByVal details As String, ByVal footer As String, ByVal command As NoticeCommand, ByVal ParamArray arguments() As Object)
         Me.Title = title
         Me.Priority = priority
         Me.Message = message
         Me.Details = details
         Me.Footer = footer
         Me.Command = command
-        Me.Arguments = pars
+        Me.Arguments = arguments
     End Sub
 
     Sub New(ByVal title As String, ByVal priority As Severity, ByVal message As String, ByVal details As String, ByVal footer As String, ByVal showAction As System.Windows.Forms.MethodInvoker)

@@ -1,63 +1,63 @@
 Public Class OsDetector
 	Public Shared Function IsWindows98() As Boolean
-		Return GetOsName() = Foomp.s_98
+		Return GetOsName() = OsNames.Windows98
 	End Function
 	Public Shared Function IsWindowsVista() As Boolean
-		Return GetOsName() = Foomp.s_Vista
+		Return GetOsName() = OsNames.WindowsVista
 	End Function
 	Public Shared Function IsWindowsXpLike() As Boolean
-		Return GetOsName() = Foomp.s_XP
+		Return GetOsName() = OsNames.WindowsXP
 	End Function
 	Public Shared Function IsWindows95() As Boolean
-		Return GetOsName() = Foomp.s_95
+		Return GetOsName() = OsNames.Windows95
 	End Function
 	Public Shared Function IsWindows2000() As Boolean
-		Return GetOsName() = Foomp.s_2000
+		Return GetOsName() = OsNames.Windows2000
 	End Function
 	Public Shared Function GetOsName() As String
 		Dim os As OperatingSystem = System.Environment.OSVersion
 
 		Select Case os.Platform.ToString
-			Case Foomp.s_WIN32
+			Case OsNames.Win32WindowsPlatform
 				Select Case os.Version.Minor
 					Case 0
-						Return Foomp.s_95
+						Return OsNames.Windows95
 					Case 10
 						Select Case os.Version.Revision.ToString
-							Case Foomp.s_WIN32
-								Return Foomp.s_98
+							Case OsNames.Win32WindowsPlatform
+								Return OsNames.Windows98
 							Case Else
-								Return Foomp.s_98SE
+								Return OsNames.Windows98SE
 						End Select
 					Case 90
-						Return Foomp.s_ME
+						Return OsNames.WindowsMe
 				End Select
-			Case Foomp.s_WINNT
+			Case OsNames.Win32NTPlatform
 				Select Case os.Version.Major
 					Case 3
-						Return Foomp.s_NT351
+						Return OsNames.WindowsNT351
 					Case 4
-						Return Foomp.s_NT41
+						Return OsNames.WindowsNT40
 					Case 5
 						Select Case os.Version.Minor
 							Case 0
-								Return Foomp.s_2000
+								Return OsNames.Windows2000
 							Case 1
-								Return Foomp.s_XP
+								Return OsNames.WindowsXP
 							Case 2
-								Return Foomp.s_2003
+								Return OsNames.WindowsServer2003
 						End Select
 					Case 6
 						Select Case os.Version.Minor
 							Case 0
-								Return Foomp.s_Vista
+								Return OsNames.WindowsVista
 							Case 1
-								Return Foomp.s_7
+								Return OsNames.Windows7
 							Case 2
-								Return Foomp.s_8
+								Return OsNames.Windows8
 						End Select
 				End Select
 		End Select
-		Return Localizator.SG.Tr(Foomp.g_Utilites, 2549)
+		Return Localizator.SG.Tr(OsNames.Unknown, 2549)
 	End Function
 End Class

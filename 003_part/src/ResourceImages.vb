@@ -29,9 +29,9 @@ Public Module ResourceImages
                 Return result
             End If
 
-            Throw New Exception(Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 5), 2545), 2545) & name & Localizator.SG.Tr(StringLookup.a("", 3), 2546))
+            Throw New Exception(Localizator.SG.Tr(StringLookup.a("", 5), 2545) & name & Localizator.SG.Tr(StringLookup.a("", 3), 2546))
         Catch ex As Exception
-            Throw New Exception(Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 8), 2545), 2545) & name & Localizator.SG.Tr(StringLookup.a("", 7), 2546), ex)
+            Throw New Exception(Localizator.SG.Tr(StringLookup.a("", 8), 2545) & name & Localizator.SG.Tr(StringLookup.a("", 7), 2546), ex)
         End Try
     End Function
 
@@ -59,7 +59,7 @@ Public Module ResourceImages
 
             Throw New Exception(String.Format(StringLookup.a("", 5), Localizator.SG.Tr(StringLookup.a("", 1), 2547), name, Localizator.SG.Tr(StringLookup.a("", 6), 2546)))
         Catch ex As Exception
-            Throw New Exception(Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 3), 2547), 2547) & name & Localizator.SG.Tr(StringLookup.a("", 0), 2546), ex)
+            Throw New Exception(Localizator.SG.Tr(StringLookup.a("", 3), 2547) & name & Localizator.SG.Tr(StringLookup.a("", 0), 2546), ex)
         End Try
     End Function
 

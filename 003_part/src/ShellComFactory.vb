@@ -4,25 +4,15 @@ Public Class ShellComFactory
 	Public Shared Function CreateMalloc() As Utils.Shell.IMalloc
 		Dim ppIMalloc As IntPtr
 		NativeMethods.SHGetMalloc(ppIMalloc)
-		Dim obj As Object
-		obj = Marshal.GetTypedObjectForIUnknown(ppIMalloc,
-		ResolveMallocInterfaceType())
-		Return CType(obj, Utils.Shell.IMalloc)
+		Return CType(Marshal.GetTypedObjectForIUnknown(ppIMalloc, ResolveMallocInterfaceType()), Utils.Shell.IMalloc)
 	End Function
 	Public Shared Function CreateDesktopFolder() As Utils.Shell.IShellFolder
 		Dim ppIShellFolder As IntPtr
 		NativeMethods.SHGetDesktopFolder(ppIShellFolder)
-		Dim folderType As Type
-		folderType = ResolveDesktopFolderType()
-		Dim obj As Object
-		obj = Marshal.GetTypedObjectForIUnknown(
-		ppIShellFolder, folderType)
-		Return CType(obj, Utils.Shell.IShellFolder)
+		Return CType(Marshal.GetTypedObjectForIUnknown(ppIShellFolder, ResolveDesktopFolderType()), Utils.Shell.IShellFolder)
 	End Function
 	Public Shared Function ResolveMallocType() As Type
-		Dim result As Type
-		result = GetType(Utils.Shell.IMalloc)
-		Return result
+		Return GetType(Utils.Shell.IMalloc)
 	End Function
 	Public Shared Function ResolveMallocInterfaceType() As Type
 		Return GetType(Utils.Shell.IMalloc)
@@ -35,8 +25,6 @@ Public Class ShellComFactory
 	End Function
 	' Converts an unmanaged interface pointer to a managed IShellFolder.
 	Public Shared Function WrapShellFolder(ByVal ppsf As IntPtr) As Utils.Shell.IShellFolder
-		Dim T As Type = ResolveShellFolderType()
-		Dim obj As Object = Marshal.GetTypedObjectForIUnknown(ppsf, T)
-		Return CType(obj, Utils.Shell.IShellFolder)
+		Return CType(Marshal.GetTypedObjectForIUnknown(ppsf, ResolveShellFolderType()), Utils.Shell.IShellFolder)
 	End Function
 End Class

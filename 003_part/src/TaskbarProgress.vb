@@ -2,21 +2,21 @@ Imports System.Runtime.InteropServices
 #Region "Progress Class"
 Public Module TaskbarProgress
 #Region "API Functions"
-	Private TL_ As Utils.ITaskbarList3
+	Private _taskbarList As Utils.ITaskbarList3
 	Private ReadOnly Property TaskbarList As Utils.ITaskbarList3
 		Get
-			If TL_ Is Nothing Then
+			If _taskbarList Is Nothing Then
 				SyncLock GetType(TaskbarProgress)
-					If TL_ Is Nothing Then
+					If _taskbarList Is Nothing Then
 						' Create taskbar list
-						Dim taskbarList_ As Utils.ITaskbarList3 = DirectCast(New Utils.CTaskbarList(), Utils.ITaskbarList3)
+						Dim created As Utils.ITaskbarList3 = DirectCast(New Utils.CTaskbarList(), Utils.ITaskbarList3)
 						' Initialize taskbar list
-						taskbarList_.HrInit()
-						TL_ = taskbarList_
+						created.HrInit()
+						_taskbarList = created
 					End If
 				End SyncLock
 			End If
-			Return TL_
+			Return _taskbarList
 		End Get
 	End Property
 	<DllImport("user32.dll", CharSet:=CharSet.Auto)> _

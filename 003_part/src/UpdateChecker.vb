@@ -61,7 +61,7 @@ Public Class UpdateChecker
                             Dim title As String = node(StringLookup.a("", 8)).InnerText
                             Dim dateString As String = node(StringLookup.a("", 7)).InnerText
                             Dim link As String = node(StringLookup.a("", 2)).InnerText
-                            Dim link_text As String = node(StringLookup.a("", 1)).InnerText
+                            Dim linkText As String = node(StringLookup.a("", 1)).InnerText
                             Dim message As String = node(StringLookup.a("", 6)).InnerText
                             Dim details As String = node(StringLookup.a("", 0)).InnerText
                             Dim priorityString As String = node(StringLookup.a("", 3)).InnerText
@@ -100,7 +100,7 @@ Public Class UpdateChecker
                                 End If
                             End If
 
-                            AddItem(title, dateString, link, link_text, message, details, priorityString, activeString)
+                            AddItem(title, dateString, link, linkText, message, details, priorityString, activeString)
                         End If
                     Next
                 End If

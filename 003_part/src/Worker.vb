@@ -3,5 +3,5 @@
 ''' </summary>
 Public Interface Worker
     Sub Cancel()
-    Function Waiter() As System.Threading.Thread
+    Function WorkerThread() As System.Threading.Thread
 End Interface

@@ -1,19 +1,19 @@
 Public Module WorkerRegistry
-	Private WAITERs As New Generic.List(Of Worker)
-	Public Sub Register(ByVal Waiter As Worker)
-		WAITERs.Add(Waiter)
+	Private _workers As New Generic.List(Of Worker)
+	Public Sub Register(ByVal worker As Worker)
+		_workers.Add(worker)
 	End Sub
-	Public Sub Unregister(ByVal Waiter As Worker)
-		WAITERs.Remove(Waiter)
+	Public Sub Unregister(ByVal worker As Worker)
+		_workers.Remove(worker)
 	End Sub
 	Public Sub StopAll()
 		'закрываем все потоки.
-		For Each W As Worker In WAITERs
-			W.Cancel()
+		For Each worker As Worker In _workers
+			worker.Cancel()
 		Next
 		'ждём их отключения.
-		For Each W As Worker In WAITERs
-			W.Waiter().Join(500)
+		For Each worker As Worker In _workers
+			worker.WorkerThread().Join(500)
 		Next
 	End Sub
 End Module
