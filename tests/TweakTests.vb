@@ -8,36 +8,36 @@ Public Class RegistryHelperTests
     <Fact>
     Public Sub FlagReadTakesDefaultAndInvertedForm()
         Dim hive As RegistryKey = Registry.CurrentUser
-        Assert.False(RegistryHelper.a(hive, TestKey, "Flag", 0, True))
-        Assert.True(RegistryHelper.a(hive, TestKey, "Flag", 1, True))
-        Assert.True(RegistryHelper.a(hive, TestKey, "Flag", 0, False))
-        RegistryHelper.a(hive, TestKey, "Flag", 1, RegistryValueKind.DWord)
+        Assert.False(RegistryHelper.GetBoolean(hive, TestKey, "Flag", 0, True))
+        Assert.True(RegistryHelper.GetBoolean(hive, TestKey, "Flag", 1, True))
+        Assert.True(RegistryHelper.GetBoolean(hive, TestKey, "Flag", 0, False))
+        RegistryHelper.SetValue(hive, TestKey, "Flag", 1, RegistryValueKind.DWord)
         Assert.True(RegistryHelper.GetBoolean(hive, TestKey, "Flag", 0, True))
-        Assert.False(RegistryHelper.GetValue(hive, TestKey, "Flag", 0, False))
+        Assert.False(RegistryHelper.GetBoolean(hive, TestKey, "Flag", 0, False))
     End Sub
 
     <Fact>
     Public Sub WriteStoresTheGivenKindAndCreatesTheKey()
         RegistryHelper.SetValue(Registry.CurrentUser, TestKey & "\Deep", "Text", 300, RegistryValueKind.String)
-        RegistryHelper.a(Registry.CurrentUser, TestKey & "\Deep", "Number", 7, RegistryValueKind.DWord)
-        Assert.Equal("300", RegistryHelper.a(Registry.CurrentUser, TestKey & "\Deep", "Text", Nothing))
+        RegistryHelper.SetValue(Registry.CurrentUser, TestKey & "\Deep", "Number", 7, RegistryValueKind.DWord)
+        Assert.Equal("300", RegistryHelper.GetValue(Registry.CurrentUser, TestKey & "\Deep", "Text", Nothing))
         Assert.Equal(7, RegistryHelper.GetValue(Registry.CurrentUser, TestKey & "\Deep", "Number", 0))
-        Assert.Equal("none", RegistryHelper.a(Registry.CurrentUser, TestKey & "\Absent", "Text", "none"))
+        Assert.Equal("none", RegistryHelper.GetValue(Registry.CurrentUser, TestKey & "\Absent", "Text", "none"))
     End Sub
 
     <Fact>
     Public Sub EachDeleteFormRemovesWhatItNames()
         Dim hive As RegistryKey = Registry.CurrentUser
-        RegistryHelper.a(hive, TestKey & "\Parent\Child\Leaf", "V", 1, RegistryValueKind.DWord)
-        RegistryHelper.a(hive, TestKey & "\Values", "Keep", 1, RegistryValueKind.DWord)
-        RegistryHelper.a(hive, TestKey & "\Values", "Drop", 1, RegistryValueKind.DWord)
-        RegistryHelper.b(hive, TestKey & "\Values", "Drop")
-        Assert.Null(RegistryHelper.a(hive, TestKey & "\Values", "Drop", Nothing))
-        Assert.Equal(1, RegistryHelper.a(hive, TestKey & "\Values", "Keep", Nothing))
+        RegistryHelper.SetValue(hive, TestKey & "\Parent\Child\Leaf", "V", 1, RegistryValueKind.DWord)
+        RegistryHelper.SetValue(hive, TestKey & "\Values", "Keep", 1, RegistryValueKind.DWord)
+        RegistryHelper.SetValue(hive, TestKey & "\Values", "Drop", 1, RegistryValueKind.DWord)
+        RegistryHelper.DeleteValue(hive, TestKey & "\Values", "Drop")
+        Assert.Null(RegistryHelper.GetValue(hive, TestKey & "\Values", "Drop", Nothing))
+        Assert.Equal(1, RegistryHelper.GetValue(hive, TestKey & "\Values", "Keep", Nothing))
         RegistryHelper.DeleteSubKey(hive, TestKey & "\Parent", "Child")
         Assert.Null(hive.OpenSubKey(TestKey & "\Parent\Child"))
         Assert.NotNull(hive.OpenSubKey(TestKey & "\Parent"))
-        RegistryHelper.a(hive, TestKey)
+        RegistryHelper.DeleteKey(hive, TestKey)
         Assert.Null(hive.OpenSubKey(TestKey))
         Registry.ClassesRoot.CreateSubKey("RegistryHelperTestClass\shell").Close()
         RegistryHelper.DeleteKey("RegistryHelperTestClass")
@@ -47,7 +47,7 @@ Public Class RegistryHelperTests
     <Fact>
     Public Sub OneStringFormRunsTheCommandAndWaits()
         Dim marker As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        RegistryHelper.a("touch " & marker)
+        RegistryHelper.RunCommand("touch " & marker)
         Assert.True(File.Exists(marker))
     End Sub
 End Class

@@ -18,15 +18,15 @@ Public Class ForceNoCompl
 
     Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 2), 0, True)
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 2), 0, True)
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 0), 2, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 0), 2, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.b(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 0), StringLookup.a("", 2))
-                RegistryHelper.b(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 2), StringLookup.a("", 0))
+                RegistryHelper.DeleteValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 0), StringLookup.a("", 2))
+                RegistryHelper.DeleteValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 2), StringLookup.a("", 0))
             End If
         End Set
     End Property
@@ -51,13 +51,13 @@ Public Class FS
 
     Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 4), 0, True)
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 4), 0, True)
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 2), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 2), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 2), StringLookup.a("", 1), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 2), StringLookup.a("", 1), 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -83,8 +83,8 @@ Public Class [DO]
     Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
 
-            Dim userFlag As Boolean = RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), StringLookup.a("", 4), 0, True)
-            Dim machineFlag As Boolean = RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 7), 0, True)
+            Dim userFlag As Boolean = RegistryHelper.GetBoolean(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), StringLookup.a("", 4), 0, True)
+            Dim machineFlag As Boolean = RegistryHelper.GetBoolean(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 7), 0, True)
             If userFlag And machineFlag Then
                 Return True
             End If
@@ -93,11 +93,11 @@ Public Class [DO]
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 8), StringLookup.a("", 4), 1, Microsoft.Win32.RegistryValueKind.DWord)
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 6), StringLookup.a("", 5), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 8), StringLookup.a("", 4), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 6), StringLookup.a("", 5), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 0), 0, Microsoft.Win32.RegistryValueKind.DWord)
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 1), StringLookup.a("", 8), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 3), StringLookup.a("", 0), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 1), StringLookup.a("", 8), 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -122,13 +122,13 @@ Public Class DEP
 
     Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return (System.Convert.ToString(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 2), Nothing)) = StringLookup.a("", 5))
+            Return (System.Convert.ToString(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 2), Nothing)) = StringLookup.a("", 5))
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 3), StringLookup.a("", 6), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 3), StringLookup.a("", 6), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 1), StringLookup.a("", 7), 3, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 1), StringLookup.a("", 7), 3, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -153,15 +153,15 @@ Public Class RDE
 
     Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 1), 0, True) AndAlso RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 6), StringLookup.a("", 4), 0, True)
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 1), 0, True) AndAlso RegistryHelper.GetBoolean(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 6), StringLookup.a("", 4), 0, True)
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), StringLookup.a("", 6), 1, Microsoft.Win32.RegistryValueKind.DWord)
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), StringLookup.a("", 6), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 5), StringLookup.a("", 2), 0, Microsoft.Win32.RegistryValueKind.DWord)
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 6), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 5), StringLookup.a("", 2), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 6), 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -186,13 +186,13 @@ Public Class SBC
 
     Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 4), 0, True)
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 4), 0, True)
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 4), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 4), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 6), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 6), 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -217,13 +217,13 @@ Public Class MinWinTime
 
     Public Property IsEnabled As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 2), 0, True)
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 2), 0, True)
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 1), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 1), StringLookup.a("", 1), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 0), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 0), 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property

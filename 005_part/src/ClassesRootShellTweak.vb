@@ -12,13 +12,13 @@ Public Class WarFeerNtOc
     End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return StringLookup.a("", 3) = Convert.ToString(RegistryHelper.a(Microsoft.Win32.Registry.ClassesRoot, StringLookup.a("", 4), "", 0))
+            Return StringLookup.a("", 3) = Convert.ToString(RegistryHelper.GetValue(Microsoft.Win32.Registry.ClassesRoot, StringLookup.a("", 4), "", 0))
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.ClassesRoot, StringLookup.a("", 7), "", StringLookup.a("", 4), Microsoft.Win32.RegistryValueKind.String)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.ClassesRoot, StringLookup.a("", 7), "", StringLookup.a("", 4), Microsoft.Win32.RegistryValueKind.String)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.ClassesRoot, StringLookup.a("", 4))
+                RegistryHelper.DeleteKey(Microsoft.Win32.Registry.ClassesRoot, StringLookup.a("", 4))
             End If
         End Set
     End Property

@@ -12,15 +12,15 @@ Public Class WarFeerAtOoEo
     End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, _
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.CurrentUser, _
                                     StringLookup.a("", 1), StringLookup.a("", 2), 0, True)
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), _
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 4), _
                                  StringLookup.a("", 7), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 6), StringLookup.a("", 8), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 6), StringLookup.a("", 8), 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property

@@ -12,16 +12,16 @@ Public Class WarFeerVuc
     End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, _
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.CurrentUser, _
                                     StringLookup.a("", 3), StringLookup.a("", 3), _
                                     0, True)
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 6), StringLookup.a("", 2), _
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 6), StringLookup.a("", 2), _
                                   1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 1), _
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, StringLookup.a("", 1), StringLookup.a("", 1), _
                                  0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set

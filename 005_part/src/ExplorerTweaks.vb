@@ -74,11 +74,11 @@ Public Module SystemTweaks
         End Property
         Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
             Get
-                Return RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, ClassesKey & "\" & HandlerKey & "\InprocServer32", "", Nothing) IsNot Nothing
+                Return RegistryHelper.GetValue(Microsoft.Win32.Registry.CurrentUser, ClassesKey & "\" & HandlerKey & "\InprocServer32", "", Nothing) IsNot Nothing
             End Get
             Set(ByVal value As Boolean)
                 If value Then
-                    RegistryHelper.a(Microsoft.Win32.Registry.CurrentUser, ClassesKey & "\" & HandlerKey & "\InprocServer32", "", "", Microsoft.Win32.RegistryValueKind.String)
+                    RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, ClassesKey & "\" & HandlerKey & "\InprocServer32", "", "", Microsoft.Win32.RegistryValueKind.String)
                 Else
                     RegistryHelper.DeleteSubKey(Microsoft.Win32.Registry.CurrentUser, ClassesKey, HandlerKey)
                 End If

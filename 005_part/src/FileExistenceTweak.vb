@@ -16,9 +16,9 @@ Public Class WarFeerCrtR
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a(StringLookup.a("", 3))
+                RegistryHelper.RunCommand(StringLookup.a("", 3))
             Else
-                RegistryHelper.a(StringLookup.a("", 0))
+                RegistryHelper.RunCommand(StringLookup.a("", 0))
             End If
         End Set
     End Property

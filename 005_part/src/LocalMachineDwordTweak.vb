@@ -12,14 +12,14 @@ Public Class WarFeerNtAt
     End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 7), _
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 7), _
                                     0, True)
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 8), 1, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 8), 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 7), 0, Microsoft.Win32.RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 7), 0, Microsoft.Win32.RegistryValueKind.DWord)
             End If
         End Set
     End Property

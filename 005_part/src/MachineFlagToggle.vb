@@ -12,7 +12,7 @@ Public Class ProgramOption1
     End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\Windows\CurrentVersion\Policies\System", "RestrictProfileSize", 0, True)
+            Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\Windows\CurrentVersion\Policies\System", "RestrictProfileSize", 0, True)
         End Get
         Set(ByVal Value As Boolean)
             If Value = True Then

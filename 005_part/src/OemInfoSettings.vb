@@ -5,12 +5,12 @@ Public Class OemInfoSettings
                      <Out()> ByRef instdir As String, <Out()> ByRef manufact As String, <Out()> ByRef supurl As String, _
                      <Out()> ByRef icon As Image)
 
-        uninst = DirectCast(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 2), Nothing), String)
-        uninstarg = DirectCast(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 6), Nothing), String)
-        instpath = DirectCast(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 8), Nothing), String)
-        instdir = DirectCast(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 0), Nothing), String)
-        manufact = DirectCast(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 3), StringLookup.a("", 7), Nothing), String)
-        supurl = DirectCast(RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 4), Nothing), String)
+        uninst = DirectCast(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 2), Nothing), String)
+        uninstarg = DirectCast(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 5), StringLookup.a("", 6), Nothing), String)
+        instpath = DirectCast(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 8), Nothing), String)
+        instdir = DirectCast(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 0), Nothing), String)
+        manufact = DirectCast(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 3), StringLookup.a("", 7), Nothing), String)
+        supurl = DirectCast(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 4), Nothing), String)
 
         icon = Nothing
         Try
@@ -24,16 +24,16 @@ Public Class OemInfoSettings
     End Sub
     Public Sub WriteOemInfo(ByVal uninst As String, ByVal uninstarg As String, ByVal instpath As String, _
                       ByVal instdir As String, ByVal manufact As String, ByVal supurl As String)
-        RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 0), uninst, Microsoft.Win32.RegistryValueKind.String)
-        RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 2), uninstarg, Microsoft.Win32.RegistryValueKind.String)
-        RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 7), instpath, Microsoft.Win32.RegistryValueKind.String)
-        RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 7), instdir, Microsoft.Win32.RegistryValueKind.String)
-        RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 5), manufact, Microsoft.Win32.RegistryValueKind.String)
-        RegistryHelper.a(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 7), StringLookup.a("", 1), supurl, Microsoft.Win32.RegistryValueKind.String)
+        RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 0), uninst, Microsoft.Win32.RegistryValueKind.String)
+        RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 2), uninstarg, Microsoft.Win32.RegistryValueKind.String)
+        RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 4), StringLookup.a("", 7), instpath, Microsoft.Win32.RegistryValueKind.String)
+        RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 8), StringLookup.a("", 7), instdir, Microsoft.Win32.RegistryValueKind.String)
+        RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 0), StringLookup.a("", 5), manufact, Microsoft.Win32.RegistryValueKind.String)
+        RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, StringLookup.a("", 7), StringLookup.a("", 1), supurl, Microsoft.Win32.RegistryValueKind.String)
 
         ShellNotifier.NotifyAssociationChanged()
     End Sub
     Public Sub ApplyChanges()
-        RegistryHelper.a(StringLookup.a("", 7))
+        RegistryHelper.RunCommand(StringLookup.a("", 7))
     End Sub
 End Class

@@ -7,50 +7,34 @@ Public Class RegistryHelper
     ''' <summary>
     ''' Reads a DWORD as a flag: non-zero means True, or False when nonZeroIsTrue is False
     ''' </summary>
-    Public Shared Function a(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal defaultValue As Integer, ByVal nonZeroIsTrue As Boolean) As Boolean
-        Return (Convert.ToInt32(a(hive, key, name, CObj(defaultValue))) <> 0) = nonZeroIsTrue
-    End Function
-
-    Public Shared Function GetValue(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal defaultValue As Integer, ByVal nonZeroIsTrue As Boolean) As Boolean
-        Return a(hive, key, name, defaultValue, nonZeroIsTrue)
-    End Function
-
     Public Shared Function GetBoolean(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal defaultValue As Integer, ByVal nonZeroIsTrue As Boolean) As Boolean
-        Return a(hive, key, name, defaultValue, nonZeroIsTrue)
+        Return (Convert.ToInt32(GetValue(hive, key, name, defaultValue)) <> 0) = nonZeroIsTrue
     End Function
 
     ''' <summary>
     ''' Reads a value as it is stored, or the default when the key or value is absent; an empty name reads the key's default value
     ''' </summary>
-    Public Shared Function a(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal defaultValue As Object) As Object
+    Public Shared Function GetValue(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal defaultValue As Object) As Object
         Using regKey As RegistryKey = hive.OpenSubKey(key)
             If regKey Is Nothing Then Return defaultValue
             Return regKey.GetValue(name, defaultValue)
         End Using
     End Function
 
-    Public Shared Function GetValue(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal defaultValue As Object) As Object
-        Return a(hive, key, name, defaultValue)
-    End Function
-
     ''' <summary>
     ''' Writes a value of the given kind, creating the key
     ''' </summary>
-    Public Shared Sub a(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal value As Object, ByVal kind As RegistryValueKind)
+    Public Shared Sub SetValue(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal value As Object, ByVal kind As RegistryValueKind)
         If kind = RegistryValueKind.String Then value = Convert.ToString(value)
         Using regKey As RegistryKey = hive.CreateSubKey(key)
             regKey.SetValue(name, value, kind)
         End Using
     End Sub
 
-    Public Shared Sub SetValue(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String, ByVal value As Object, ByVal kind As RegistryValueKind)
-        a(hive, key, name, value, kind)
-    End Sub
-
     ''' <summary>
     ''' Deletes a key with all its subkeys
     ''' </summary>
-    Public Shared Sub a(ByVal hive As RegistryKey, ByVal key As String)
+    Public Shared Sub DeleteKey(ByVal hive As RegistryKey, ByVal key As String)
         hive.DeleteSubKeyTree(key, False)
     End Sub
 
@@ -66,7 +50,7 @@ Public Class RegistryHelper
     ''' <summary>
     ''' Deletes a value
     ''' </summary>
-    Public Shared Sub b(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String)
+    Public Shared Sub DeleteValue(ByVal hive As RegistryKey, ByVal key As String, ByVal name As String)
         Using regKey As RegistryKey = hive.OpenSubKey(key, True)
             If regKey IsNot Nothing Then regKey.DeleteValue(name, False)
         End Using
@@ -75,7 +59,7 @@ Public Class RegistryHelper
     ''' <summary>
     ''' Runs a command line and waits for it to end
     ''' </summary>
-    Public Shared Sub a(ByVal commandLine As String)
+    Public Shared Sub RunCommand(ByVal commandLine As String)
         Shell(commandLine, AppWinStyle.Hide, True)
     End Sub
 
@@ -83,6 +67,6 @@ Public Class RegistryHelper
     ''' Deletes a key of HKEY_CLASSES_ROOT with all its subkeys
     ''' </summary>
     Public Shared Sub DeleteKey(ByVal key As String)
-        a(Registry.ClassesRoot, key)
+        DeleteKey(Registry.ClassesRoot, key)
     End Sub
 End Class

@@ -19,7 +19,7 @@ Public MustInherit Class RegistryTweakBase
     ''' True when the value exists under the key
     ''' </summary>
     Protected Function RegKeyExists(ByVal key As String, ByVal name As String) As Boolean
-        Return RegistryHelper.a(_RegistryRoot, key, name, Nothing) IsNot Nothing
+        Return RegistryHelper.GetValue(_RegistryRoot, key, name, Nothing) IsNot Nothing
     End Function
 
     ''' <summary>
@@ -27,9 +27,9 @@ Public MustInherit Class RegistryTweakBase
     ''' </summary>
     Protected Sub SetRegKey(ByVal key As String, ByVal name As String, ByVal value As Boolean)
         If value Then
-            RegistryHelper.a(_RegistryRoot, key, name, 1, RegistryValueKind.DWord)
+            RegistryHelper.SetValue(_RegistryRoot, key, name, 1, RegistryValueKind.DWord)
         Else
-            RegistryHelper.b(_RegistryRoot, key, name)
+            RegistryHelper.DeleteValue(_RegistryRoot, key, name)
         End If
     End Sub
 
@@ -54,7 +54,7 @@ Public MustInherit Class RegistryTweakBase
         End Function
 
         Public Sub SetValue(ByVal name As String, ByVal key As String, ByVal value As Boolean)
-            RegistryHelper.a(_root, key, name, If(value, 1, 0), RegistryValueKind.DWord)
+            RegistryHelper.SetValue(_root, key, name, If(value, 1, 0), RegistryValueKind.DWord)
         End Sub
     End Class
 End Class

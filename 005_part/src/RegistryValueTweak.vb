@@ -56,10 +56,10 @@ Public MustInherit Class RegistryValueTweak
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return Convert.ToString(RegistryHelper.a(_hive, _key, _valueName, Nothing)) = Convert.ToString(_onValue)
+            Return Convert.ToString(RegistryHelper.GetValue(_hive, _key, _valueName, Nothing)) = Convert.ToString(_onValue)
         End Get
         Set(ByVal value As Boolean)
-            RegistryHelper.a(_hive, _key, _valueName, If(value, _onValue, _offValue), _kind)
+            RegistryHelper.SetValue(_hive, _key, _valueName, If(value, _onValue, _offValue), _kind)
         End Set
     End Property
 End Class
@@ -96,10 +96,10 @@ Public MustInherit Class RegistryIntervalTweak
 
     Public Property Value() As Integer Implements Interfaces.IIntervalSelecter.Value
         Get
-            Return Convert.ToInt32(RegistryHelper.a(_hive, _key, _valueName, _defaultValue))
+            Return Convert.ToInt32(RegistryHelper.GetValue(_hive, _key, _valueName, _defaultValue))
         End Get
         Set(ByVal value As Integer)
-            RegistryHelper.a(_hive, _key, _valueName, value, _kind)
+            RegistryHelper.SetValue(_hive, _key, _valueName, value, _kind)
         End Set
     End Property
     Public ReadOnly Property MinimumValue() As Integer Implements Interfaces.IIntervalSelecter.Minimum
@@ -147,11 +147,11 @@ Public Class RegistryChoiceOption
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return Convert.ToString(RegistryHelper.a(_hive, _key, _valueName, _defaultValue)) = Convert.ToString(_optionValue)
+            Return Convert.ToString(RegistryHelper.GetValue(_hive, _key, _valueName, _defaultValue)) = Convert.ToString(_optionValue)
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a(_hive, _key, _valueName, _optionValue, _kind)
+                RegistryHelper.SetValue(_hive, _key, _valueName, _optionValue, _kind)
             End If
         End Set
     End Property

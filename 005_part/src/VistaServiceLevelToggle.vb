@@ -19,7 +19,7 @@
             If Value Then
                 RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "SYSTEM\CurrentControlSet\Services\Disk", "TimeOutValue", 4, Microsoft.Win32.RegistryValueKind.DWord)
             Else
-                RegistryHelper.b(Microsoft.Win32.Registry.LocalMachine, "SYSTEM\CurrentControlSet\Services\Disk", "TimeOutValue")
+                RegistryHelper.DeleteValue(Microsoft.Win32.Registry.LocalMachine, "SYSTEM\CurrentControlSet\Services\Disk", "TimeOutValue")
             End If
         End Set
     End Property

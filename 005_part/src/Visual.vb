@@ -17,7 +17,7 @@ Public Class TcpNonSackRttResiliency : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.LocalMachine, _
                 StringLookup.a("", 1), _
                 StringLookup.a("", 1), _
@@ -27,7 +27,7 @@ Public Class TcpNonSackRttResiliency : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.LocalMachine, _
                     StringLookup.a("", 0), _
                     StringLookup.a("", 1), _
@@ -35,7 +35,7 @@ Public Class TcpNonSackRttResiliency : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.LocalMachine, _
                     StringLookup.a("", 1), _
                     StringLookup.a("", 3), _
@@ -63,7 +63,7 @@ Public Class TcpLargeBuffers : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.LocalMachine, _
                 StringLookup.a("", 1), _
                 StringLookup.a("", 6), _
@@ -73,7 +73,7 @@ Public Class TcpLargeBuffers : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.LocalMachine, _
                     StringLookup.a("", 8), _
                     StringLookup.a("", 8), _
@@ -81,7 +81,7 @@ Public Class TcpLargeBuffers : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.LocalMachine, _
                     StringLookup.a("", 3), _
                     StringLookup.a("", 6), _
@@ -109,7 +109,7 @@ Public Class TcpMedBuffers : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 4), _
                 StringLookup.a("", 8), _
@@ -119,7 +119,7 @@ Public Class TcpMedBuffers : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 5), _
                     StringLookup.a("", 8), _
@@ -127,7 +127,7 @@ Public Class TcpMedBuffers : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 0), _
                     StringLookup.a("", 6), _
@@ -155,7 +155,7 @@ Public Class TcpSmallBuffers : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 6), _
                 StringLookup.a("", 5), _
@@ -165,7 +165,7 @@ Public Class TcpSmallBuffers : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 6), _
                     StringLookup.a("", 2), _
@@ -173,7 +173,7 @@ Public Class TcpSmallBuffers : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 5), _
                     StringLookup.a("", 6), _
@@ -201,7 +201,7 @@ Public Class TcpCongU : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 0), _
                 StringLookup.a("", 6), _
@@ -211,7 +211,7 @@ Public Class TcpCongU : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 0), _
                     StringLookup.a("", 1), _
@@ -219,7 +219,7 @@ Public Class TcpCongU : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 0), _
                     StringLookup.a("", 8), _
@@ -247,7 +247,7 @@ Public Class TcpDelAck : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 3), _
                 StringLookup.a("", 8), _
@@ -257,7 +257,7 @@ Public Class TcpDelAck : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 8), _
                     StringLookup.a("", 4), _
@@ -265,7 +265,7 @@ Public Class TcpDelAck : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 7), _
                     StringLookup.a("", 6), _
@@ -293,7 +293,7 @@ Public Class Nagle : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 4), _
                 StringLookup.a("", 8), _
@@ -303,7 +303,7 @@ Public Class Nagle : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 6), _
                     StringLookup.a("", 8), _
@@ -311,7 +311,7 @@ Public Class Nagle : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 3), _
                     StringLookup.a("", 2), _
@@ -339,7 +339,7 @@ Public Class Winsock : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 5), _
                 StringLookup.a("", 4), _
@@ -349,7 +349,7 @@ Public Class Winsock : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 2), _
                     StringLookup.a("", 1), _
@@ -357,7 +357,7 @@ Public Class Winsock : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 8), _
                     StringLookup.a("", 5), _
@@ -385,7 +385,7 @@ Public Class SQN : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 5), _
                 StringLookup.a("", 8), _
@@ -395,7 +395,7 @@ Public Class SQN : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 6), _
                     StringLookup.a("", 1), _
@@ -403,7 +403,7 @@ Public Class SQN : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 3), _
                     StringLookup.a("", 2), _
@@ -431,7 +431,7 @@ Public Class OpNgNet : Implements Interfaces.IBooleanTweaker
 
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
-            Return RegistryHelper.a( _
+            Return RegistryHelper.GetBoolean( _
                 Microsoft.Win32.Registry.CurrentUser, _
                 StringLookup.a("", 2), _
                 StringLookup.a("", 4), _
@@ -441,7 +441,7 @@ Public Class OpNgNet : Implements Interfaces.IBooleanTweaker
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 6), _
                     StringLookup.a("", 8), _
@@ -449,7 +449,7 @@ Public Class OpNgNet : Implements Interfaces.IBooleanTweaker
                     Microsoft.Win32.RegistryValueKind.DWord _
                     )
             Else
-                RegistryHelper.a( _
+                RegistryHelper.SetValue( _
                     Microsoft.Win32.Registry.CurrentUser, _
                     StringLookup.a("", 7), _
                     StringLookup.a("", 4), _
