@@ -1,12 +1,12 @@
 Public Class TweakControlTests
     <Fact>
     Public Sub OnOffControlWritesThroughTheTweakAndAFreshControlReadsIt()
-        Dim tweak As Interfaces.IBooleanTweaker = New ProgramSwitch()
+        Dim tweak As Interfaces.IBooleanTweaker = New StickyKeysTweak()
         tweak.Value = False
         Dim box As OptionCheckEdit = CType(ControlFactory.GenBool(tweak), OptionCheckEdit)
         box.Checked = True
         Assert.Equal(1, CInt(Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags")) And 1)
-        Assert.True(CType(ControlFactory.GenBool(New ProgramSwitch()), OptionCheckEdit).Checked)
+        Assert.True(CType(ControlFactory.GenBool(New StickyKeysTweak()), OptionCheckEdit).Checked)
         Assert.True(box.IsModified())
         box.Restore()
         box.RefreshValue()
@@ -15,9 +15,9 @@ Public Class TweakControlTests
 
     <Fact>
     Public Sub IntervalControlKeepsToTheTweakBounds()
-        Dim editor As ControlFactory.IntervalEditor = CType(ControlFactory.GenByCustomWidth(New ProgramInterval1(), 155), ControlFactory.IntervalEditor)
+        Dim editor As ControlFactory.IntervalEditor = CType(ControlFactory.GenByCustomWidth(New MenuShowDelaySetting(), 155), ControlFactory.IntervalEditor)
         editor.Number.Value = 600
-        Assert.Equal(600, New ProgramInterval1().Value)
+        Assert.Equal(600, New MenuShowDelaySetting().Value)
         RegistryHelper.SetValue(Registry.CurrentUser, "Control Panel\Desktop", "MenuShowDelay", 5000, RegistryValueKind.String)
         editor.RefreshValue()
         Assert.Equal(1000D, editor.Number.Value)
@@ -26,10 +26,10 @@ Public Class TweakControlTests
 
     <Fact>
     Public Sub ChoiceControlSelectsOneOption()
-        Dim selector As ControlFactory.OptionSelector = CType(ControlFactory.GenSelect(New SelectTweakTwo()), ControlFactory.OptionSelector)
+        Dim selector As ControlFactory.OptionSelector = CType(ControlFactory.GenSelect(New WaitToKillServiceTimeoutChoice()), ControlFactory.OptionSelector)
         Assert.Equal(2, selector.List.Items.Count)
         selector.List.SelectedIndex = 1
-        Assert.True(New SelectTweakTwo().Options(1).Value)
+        Assert.True(New WaitToKillServiceTimeoutChoice().Options(1).Value)
         Assert.Equal(1, selector.List.SelectedIndex)
     End Sub
 End Class

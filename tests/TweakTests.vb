@@ -55,7 +55,7 @@ End Class
 Public Class TweakRoundTripTests
     <Fact>
     Public Sub OnOffTweakWritesAndReadsItsValue()
-        Dim tweak As Interfaces.IBooleanTweaker = New ProgramSwitch()
+        Dim tweak As Interfaces.IBooleanTweaker = New StickyKeysTweak()
         Registry.CurrentUser.CreateSubKey("Control Panel\Accessibility\StickyKeys").SetValue("Flags", "510")
         Assert.False(tweak.Value)
         tweak.Value = True
@@ -66,7 +66,7 @@ Public Class TweakRoundTripTests
         Assert.False(tweak.Value)
         Assert.Equal("510", Registry.CurrentUser.OpenSubKey("Control Panel\Accessibility\StickyKeys").GetValue("Flags"))
         ' the disk timeout's off state is the system's default: no value
-        Dim timeout As Interfaces.IBooleanTweaker = New ProgramOption2()
+        Dim timeout As Interfaces.IBooleanTweaker = New DiskTimeOutValueTweak()
         timeout.Value = True
         timeout.Value = False
         Assert.Null(Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services\Disk").GetValue("TimeOutValue"))
@@ -74,7 +74,7 @@ Public Class TweakRoundTripTests
 
     <Fact>
     Public Sub IntervalTweakStoresTextAndGivesItsBounds()
-        Dim tweak As Interfaces.IIntervalSelecter = New ProgramInterval1()
+        Dim tweak As Interfaces.IIntervalSelecter = New MenuShowDelaySetting()
         Registry.CurrentUser.CreateSubKey("Control Panel\Desktop").DeleteValue("MenuShowDelay", False)
         Assert.Equal(400, tweak.Value)
         tweak.Value = 300
@@ -85,20 +85,20 @@ Public Class TweakRoundTripTests
 
     <Fact>
     Public Sub ChoiceOptionReadsBackAsSelected()
-        Dim choice As Interfaces.ISelectTweaker = New SelectTweakOne()
+        Dim choice As Interfaces.ISelectTweaker = New StartupDelayChoice()
         Assert.Equal(3, choice.Options.Length)
         choice.Options(1).Value = True
-        Assert.Equal(New Boolean() {False, True, False}, Array.ConvertAll(New SelectTweakOne().Options, Function(o) o.Value))
+        Assert.Equal(New Boolean() {False, True, False}, Array.ConvertAll(New StartupDelayChoice().Options, Function(o) o.Value))
     End Sub
 
     <Fact>
     Public Sub GeneralOnOffTweakReadsBackWhatItWrites()
-        Dim tweak As Interfaces.IBooleanTweaker = New BooleanTweakOne()
+        Dim tweak As Interfaces.IBooleanTweaker = New DwmCompositionTweak()
         tweak.Value = True
         Assert.True(tweak.Value)
         tweak.Value = False
         Assert.False(tweak.Value)
-        Dim daylight As Interfaces.IBooleanTweaker = New BooleanTweakTwo()
+        Dim daylight As Interfaces.IBooleanTweaker = New DynamicDaylightTimeDisabledTweak()
         daylight.Value = True
         Assert.True(daylight.Value)
         Assert.Equal(RegistryValueKind.DWord, Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Control\TimeZoneInformation").GetValueKind("DynamicDaylightTimeDisabled"))

@@ -68,7 +68,7 @@ Module TweakPageFactory
                    }),
                                 Uac.AdvancedTweaks, Localizator.SG.Tr(Uac.AdvancedSettings, 1107), Localizator.SG.Tr("", 1108), True),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.UserAccountControl, 1109), {
-                                                              ControlFactory.GenBool(New IE2()), ControlFactory.GenBool(New IE1()), ControlFactory.GenBool(New OODVT()),
+                                                              ControlFactory.GenBool(New IntranetZoneProtectedModeTweak()), ControlFactory.GenBool(New InternetZoneProtectedModeTweak()), ControlFactory.GenBool(New OODVT()),
                                                               ControlFactory.GenBool(New OODAU()), ControlFactory.GenBool(New OODNU()), ControlFactory.GenBool(New OODIO()),
                                                               ControlFactory.GenBool(New CasclOSS()), ControlFactory.GenBool(New Transud()), ControlFactory.GenBool(New UacExtra())
                             }),
@@ -102,9 +102,9 @@ Module TweakPageFactory
         Dim programsPage As New ToolRibbonPage(Localizator.SG.Tr(Uac.Tweaker.TabPrograms, 1133), {
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.Binaries, 1134), {ControlFactory.GenSelect(New Binary())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.Binaries64, 1135), {ControlFactory.GenSelect(New Binary64())})}), Uac.Tweaker.Binaries, Localizator.SG.Tr(Uac.Tweaker.BinariesTp, 1136), "", False),
-                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1137), {ControlFactory.GenBool(New PmDebug()), ControlFactory.GenBool(New StDbg()), ControlFactory.GenBool(New StPrGrp()), ControlFactory.GenBool(New DsblNprf()), ControlFactory.GenBool(New ProgramOption1()), ControlFactory.GenBool(New ProgramOption2())}),
-                                                 New ConfigEntry(Localizator.SG.Tr("", 1138), {ControlFactory.GenBool(New ProgramSwitch()), ControlFactory.GenByCustomWidth(New ProgramInterval1(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval2(), 200), ControlFactory.GenByCustomWidth(New ProgramInterval3(), 200)})}), "", Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1139), "", False),
-                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1140), 2, {ControlFactory.GenBool(New PrOptimize()), ControlFactory.GenBool(New PrOptimize2()), ControlFactory.GenBool(New PrOptimize3())}),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1137), {ControlFactory.GenBool(New PmDebug()), ControlFactory.GenBool(New StDbg()), ControlFactory.GenBool(New StPrGrp()), ControlFactory.GenBool(New DsblNprf()), ControlFactory.GenBool(New RestrictProfileSizeTweak()), ControlFactory.GenBool(New DiskTimeOutValueTweak())}),
+                                                 New ConfigEntry(Localizator.SG.Tr("", 1138), {ControlFactory.GenBool(New StickyKeysTweak()), ControlFactory.GenByCustomWidth(New MenuShowDelaySetting(), 200), ControlFactory.GenByCustomWidth(New UserWaitToKillAppTimeoutSetting(), 200), ControlFactory.GenByCustomWidth(New MachineWaitToKillAppTimeoutSetting(), 200)})}), "", Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1139), "", False),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1140), 2, {ControlFactory.GenBool(New FlashPlayerUpdateTweak()), ControlFactory.GenBool(New GoogleToolbarInstallStateTweak()), ControlFactory.GenBool(New ThirdPartyCookiesTweak())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.NotResponding, 1141), {ControlFactory.GenSelect(New PrChck())})}), Uac.Tweaker.Processes, Localizator.SG.Tr(Uac.Tweaker.ProcessesTp, 1142), "", False),
                 New ToolEntry(New StackPanel({New TweakPage(), New ConfigEntry("", New TweakInfoPanel(New AppInfo(Application.ProductName, Application.CompanyName, Application.ProductVersion)))}), Uac.Performance, Localizator.SG.Tr(Uac.Tweaker.Tw3D, 1099), "", True)
             })

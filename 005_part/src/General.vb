@@ -1,4 +1,4 @@
-Public Class PrOptimize
+Public Class FlashPlayerUpdateTweak
 	Inherits RegistryTweakBase
 	Implements Interfaces.IBooleanTweaker
 
@@ -27,7 +27,7 @@ Public Class PrOptimize
 	#End Region
 End Class
 
-Public Class PrOptimize2
+Public Class GoogleToolbarInstallStateTweak
 	Inherits RegistryTweakBase
 	Implements Interfaces.IBooleanTweaker
 
@@ -56,7 +56,7 @@ Public Class PrOptimize2
 	#End Region
 End Class
 
-Public Class PrOptimize3
+Public Class ThirdPartyCookiesTweak
 	Inherits RegistryTweakBase
 	Implements Interfaces.IBooleanTweaker
 
@@ -86,7 +86,7 @@ Public Class PrOptimize3
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class BooleanTweakOne
+Public Class DwmCompositionTweak
 	Implements Interfaces.IBooleanTweaker
 
 	#Region "IBooleanTweaker Members"
@@ -119,7 +119,7 @@ Public Class BooleanTweakOne
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class BooleanTweakTwo
+Public Class DynamicDaylightTimeDisabledTweak
 	Implements Interfaces.IBooleanTweaker
 
 	#Region "IBooleanTweaker Members"
@@ -153,7 +153,7 @@ Public Class BooleanTweakTwo
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class SelectTweakOne
+Public Class StartupDelayChoice
 	Implements Interfaces.ISelectTweaker
 
 	Private list As Interfaces.IBooleanTweaker() = New Interfaces.IBooleanTweaker() {New TwoValueOption(), _
@@ -288,7 +288,7 @@ Public Class SelectTweakOne
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class BooleanTweakThree
+Public Class WaitToKillServiceTimeoutTweak
 	Implements Interfaces.IBooleanTweaker
 
 	#Region "IBooleanTweaker Members"
@@ -321,7 +321,7 @@ Public Class BooleanTweakThree
 End Class
 
 <Interfaces.VistaOnly()> _
-Public Class SelectTweakTwo
+Public Class WaitToKillServiceTimeoutChoice
 	Implements Interfaces.ISelectTweaker
 
 	Private list As Interfaces.IBooleanTweaker() = New Interfaces.IBooleanTweaker() {New ZeroOption(), _

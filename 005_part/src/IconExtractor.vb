@@ -53,7 +53,7 @@ Public Module IconExtractor
        ByVal dwFileAttributes As Integer, _
        ByRef psfi As ShellFileInfo, _
        ByVal cbFileInfo As Integer, _
-       ByVal uFlagsn As FileInfoFlags) As Integer
+       ByVal uFlags As FileInfoFlags) As Integer
     Private Declare Function ExtractIconExA Lib "shell32.dll" ( _
         ByVal lpszFile As String, _
         ByVal nIconIndex As Integer, _
@@ -62,25 +62,22 @@ Public Module IconExtractor
         ByVal nIcons As Integer _
     ) As Integer
 
-    Public Declare Unicode Function ReadIconPath Lib "shell32.dll" Alias "#62" (ByVal hWnd As IntPtr, ByVal iconPath As StringBuilder, ByVal bufferSize As Integer, ByRef iconIndex As Integer) As Integer
+    Public Declare Unicode Function PickIconDlg Lib "shell32.dll" Alias "#62" (ByVal hWnd As IntPtr, ByVal iconPath As StringBuilder, ByVal bufferSize As Integer, ByRef iconIndex As Integer) As Integer
 
     ''' <summary>
     ''' Extracts an icon from a file and returns it as a bitmap
     ''' </summary>
     ''' <param name="Path">Full file or resource path</param>
-    ''' <param name="i">Icon Index 0+</param>
+    ''' <param name="iconIndex">Icon Index 0+</param>
     ''' <returns></returns>
-    Public Function LoadIconBitmap(ByVal Path As String, ByVal i As Integer) As Bitmap
+    Public Function LoadIconBitmap(ByVal Path As String, ByVal iconIndex As Integer) As Bitmap
         Try
-            Dim m As Reflection.Module = Assembly.GetExecutingAssembly.GetModules()(0)
+            Dim exeModule As Reflection.Module = Assembly.GetExecutingAssembly.GetModules()(0)
             Dim instance As IntPtr = _
-            System.Runtime.InteropServices.Marshal.GetHINSTANCE(m)
+            System.Runtime.InteropServices.Marshal.GetHINSTANCE(exeModule)
 
-            Dim hIcon As IntPtr = ExtractIcon(instance, Path, i)
-            Dim bmp As Bitmap = _
-                Bitmap.FromHicon(hIcon)
-
-            Return bmp
+            Dim hIcon As IntPtr = ExtractIcon(instance, Path, iconIndex)
+            Return Bitmap.FromHicon(hIcon)
         Catch ex As Exception
 
         End Try
@@ -91,21 +88,19 @@ Public Module IconExtractor
     ''' Extracts an icon from a file and returns it as an icon object.
     ''' </summary>
     ''' <param name="Path">Full file or resource path</param>
-    ''' <param name="i">Icon Index 0+</param>
+    ''' <param name="iconIndex">Icon Index 0+</param>
     ''' <returns></returns>
-    Public Function LoadIcon(ByVal Path As String, ByVal i As Integer) As Icon
+    Public Function LoadIcon(ByVal Path As String, ByVal iconIndex As Integer) As Icon
         Try
-            Dim m As Reflection.Module = Assembly.GetExecutingAssembly.GetModules()(0)
+            Dim exeModule As Reflection.Module = Assembly.GetExecutingAssembly.GetModules()(0)
             Dim instance As IntPtr = _
-            System.Runtime.InteropServices.Marshal.GetHINSTANCE(m)
-            Dim hIcon As IntPtr = ExtractIcon(instance, Path, i)
+            System.Runtime.InteropServices.Marshal.GetHINSTANCE(exeModule)
+            Dim hIcon As IntPtr = ExtractIcon(instance, Path, iconIndex)
 
             If hIcon.ToInt64 = 0 OrElse hIcon.ToInt64 = 1 Then
                 Return Nothing
             End If
-            Dim MyIcon As Icon = _
-                Icon.FromHandle(hIcon)
-            Return MyIcon
+            Return Icon.FromHandle(hIcon)
         Catch ex As Exception
 
         End Try
@@ -118,23 +113,23 @@ Public Module IconExtractor
     ''' Optionally saves the icon to a specified file name.
     ''' </summary>
     ''' <param name="FileName">Full file path</param>
-    ''' <param name="Ident">Either Large or Small</param>
+    ''' <param name="size">Either Large or Small</param>
     ''' <param name="SaveToFile">If not empty, the icon is saved to this file.</param>
     ''' <returns></returns>
-    Public Function GetFileIcon(ByVal FileName As String, ByVal Ident As IconSize, ByVal SaveToFile As String) As Icon
+    Public Function GetFileIcon(ByVal FileName As String, ByVal size As IconSize, ByVal SaveToFile As String) As Icon
         Try
 
-            Dim nfo As New ShellFileInfo(True)
-            Dim cbFileInfo As Integer = Marshal.SizeOf(nfo)
+            Dim info As New ShellFileInfo(True)
+            Dim cbFileInfo As Integer = Marshal.SizeOf(info)
             Dim flags As FileInfoFlags
             flags = FileInfoFlags.Icon Or FileInfoFlags.UseFileAttributes
-            flags = flags + Ident
-            SHGetFileInfo(FileName, 256, nfo, cbFileInfo, flags)
-            Dim ico As Icon = Icon.FromHandle(nfo.IconHandle)
+            flags = flags + size
+            SHGetFileInfo(FileName, 256, info, cbFileInfo, flags)
+            Dim ico As Icon = Icon.FromHandle(info.IconHandle)
             If Not String.IsNullOrEmpty(SaveToFile) Then
-                Using tFS As System.IO.FileStream = _
+                Using stream As System.IO.FileStream = _
                     New System.IO.FileStream(SaveToFile, IO.FileMode.Create)
-                    ico.Save(tFS)
+                    ico.Save(stream)
                 End Using
             End If
             IconStash.Add(ico)
@@ -220,33 +215,6 @@ Public Module IconExtractor
         Return IconEntry
     End Function
 
-    ''' <summary>
-    ''' The shell's icon picker (PickIconDlg): forwards to ReadIconPath
-    ''' </summary>
-    Public Function PickIconDlg(ByVal hWnd As IntPtr, ByVal iconPath As StringBuilder, ByVal bufferSize As Integer, ByRef iconIndex As Integer) As Integer
-        Return ReadIconPath(hWnd, iconPath, bufferSize, iconIndex)
-    End Function
-
-    ''' <summary>
-    ''' Icon number i of a file: forwards to LoadIcon
-    ''' </summary>
-    Public Function GetIcon(ByVal Path As String, ByVal i As Integer) As Icon
-        Return LoadIcon(Path, i)
-    End Function
-
-    ''' <summary>
-    ''' The icon the shell shows for a file: forwards to GetFileIcon
-    ''' </summary>
-    Public Function ExtractIcon(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
-        Return GetFileIcon(file, size, saveTo)
-    End Function
-
-    ''' <summary>
-    ''' The icon the shell shows for a file: forwards to GetFileIcon
-    ''' </summary>
-    Public Function GetIconForFile(ByVal file As String, ByVal size As IconSize, ByVal saveTo As String) As Icon
-        Return GetFileIcon(file, size, saveTo)
-    End Function
 
     Private ReadOnly IconStash As New List(Of Icon)
 

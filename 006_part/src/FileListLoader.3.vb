@@ -79,7 +79,7 @@ Partial Public Class FileListLoader
                     End If
                     Application.DoEvents()
 
-                    Dim ic As System.Drawing.Icon = IconExtractor.GetIconForFile(SR(7), IconExtractor.IconSize.Small, "")
+                    Dim ic As System.Drawing.Icon = IconExtractor.GetFileIcon(SR(7), IconExtractor.IconSize.Small, "")
                     If ic IsNot Nothing Then
                         ImgList.Images.Add(ic)
                         tl.ImageIndex = ImgList.Images.Count - 1

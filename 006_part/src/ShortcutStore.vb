@@ -27,7 +27,7 @@ Public Module ShortcutStore
                 Dim row As New ListViewItem(New String() {item, name, location, section, CStr(iconKey.GetValue(BackupName, ""))})
                 Try
                     Dim parts As String() = IconExtractor.ParseIconLocation(Environment.ExpandEnvironmentVariables(location))
-                    Dim icon As Icon = IconExtractor.GetIcon(parts(0), CInt(parts(1)))
+                    Dim icon As Icon = IconExtractor.LoadIcon(parts(0), CInt(parts(1)))
                     If icon IsNot Nothing Then
                         images.Images.Add(icon)
                         row.ImageIndex = images.Images.Count - 1

@@ -69,7 +69,7 @@ Public Class ShortcutsPage
             Dim result As Integer = IconExtractor.PickIconDlg(Me.Handle, buf, buf.Capacity, iconIndex)
             fs = buf.ToString()
             If Not (result = 0) Then
-                Dim newIcon As Icon = IconExtractor.GetIcon(fs, iconIndex)
+                Dim newIcon As Icon = IconExtractor.LoadIcon(fs, iconIndex)
                 shortcutsList.SelectedItems(0).SubItems(2).Text = fs & "," & iconIndex
                 iconImages.Images.Add(newIcon)
                 System.Windows.Forms.Application.DoEvents()
@@ -123,7 +123,7 @@ Public Class ShortcutsPage
             Dim ifo As String = shortcutsList.SelectedItems(0).SubItems(2).Text
             Dim fs As String = IconExtractor.ParseIconLocation(ifo)(0)
             Dim iconIndex As Integer = CInt(IconExtractor.ParseIconLocation(ifo)(1))
-            Dim newIcon As Icon = IconExtractor.GetIcon(fs, iconIndex)
+            Dim newIcon As Icon = IconExtractor.LoadIcon(fs, iconIndex)
             iconImages.Images.Add(newIcon)
             System.Windows.Forms.Application.DoEvents()
             shortcutsList.SelectedItems(0).ImageIndex = -1

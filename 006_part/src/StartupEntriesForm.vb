@@ -166,7 +166,7 @@ Partial Public Class StartupEntriesForm
 
                     Dim fileImage As Image = Nothing
                     Try
-                        fileImage = IconExtractor.ExtractIcon(itemName, IconExtractor.IconSize.Large, "").ToBitmap()
+                        fileImage = IconExtractor.GetFileIcon(itemName, IconExtractor.IconSize.Large, "").ToBitmap()
                     Catch ex As Exception
                         ErrorLogger.LogToEventLog(ex)
                     End Try

@@ -36,7 +36,7 @@ Public Class StartupItemStore
         For Each item As ListViewItem In execCollection
             Dim icon As Icon = Nothing
             Try
-                icon = IconExtractor.ExtractIcon(item.SubItems(5).Text, IconExtractor.IconSize.Small, "")
+                icon = IconExtractor.GetFileIcon(item.SubItems(5).Text, IconExtractor.IconSize.Small, "")
             Catch ex As Exception
                 ErrorLogger.IgnoreError(ex)
             End Try

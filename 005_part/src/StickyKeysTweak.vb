@@ -1,4 +1,4 @@
-Public Class ProgramSwitch
+Public Class StickyKeysTweak
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

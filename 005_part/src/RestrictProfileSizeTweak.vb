@@ -1,4 +1,4 @@
-Public Class ProgramOption1
+Public Class RestrictProfileSizeTweak
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

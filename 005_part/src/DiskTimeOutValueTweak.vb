@@ -1,4 +1,4 @@
-<Interfaces.VistaOnly()> Public Class ProgramOption2
+<Interfaces.VistaOnly()> Public Class DiskTimeOutValueTweak
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get
