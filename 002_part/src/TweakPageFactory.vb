@@ -1,5 +1,4 @@
 Imports Interfaces
-Imports INT
 
 Module TweakPageFactory
     Function BuildPages(splash As SplashForm) As ToolRibbonPage()

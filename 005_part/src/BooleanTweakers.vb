@@ -1,5 +1,3 @@
-Imports INT
-
 Public Class ForceNoCompl
 
     Implements Interfaces.IBooleanTweaker

@@ -13,7 +13,7 @@
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Dim level As Integer = Convert.ToInt32(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, "SYSTEM\CurrentControlSet\Services\Disk", "TimeOutValue", 0))
-            Return (level = 4) OrElse ((level = 2) AndAlso False)
+            Return level = 4
         End Get
         Set(ByVal Value As Boolean)
             If Value Then

@@ -104,7 +104,7 @@ Public Class DwmCompositionTweak
 		Get
 			Using regkey As Microsoft.Win32.RegistryKey = _
 			Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\DWM")
-				Return regkey.GetValue("Composition", CObj(1)).ToString() = "1"
+				Return regkey.GetValue("Composition", 1).ToString() = "1"
 			End Using
 		End Get
 		Set(ByVal value As Boolean)
@@ -137,8 +137,7 @@ Public Class DynamicDaylightTimeDisabledTweak
 		Get
 			Using regkey As Microsoft.Win32.RegistryKey = _
 			Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control\TimeZoneInformation")
-				Dim regvalue As Object = regkey.GetValue("DynamicDaylightTimeDisabled")
-				Return System.Convert.ToBoolean(System.Convert.ToInt32(regvalue))
+				Return System.Convert.ToBoolean(System.Convert.ToInt32(regkey.GetValue("DynamicDaylightTimeDisabled")))
 			End Using
 		End Get
 		Set(ByVal value As Boolean)
@@ -196,9 +195,7 @@ Public Class StartupDelayChoice
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
 					   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Serialize")
-					Dim regvalue As Object = "3"
-					regvalue = regkey.GetValue("Startupdelayinmsec", regvalue)
-					Return System.Convert.ToInt32(regvalue) = 2
+					Return System.Convert.ToInt32(regkey.GetValue("Startupdelayinmsec", "3")) = 2
 				End Using
 			End Get
 			Set(ByVal value As Boolean)
@@ -232,9 +229,7 @@ Public Class StartupDelayChoice
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
 					   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Serialize")
-					Dim regvalue As Object = "3"
-					regvalue = regkey.GetValue("Startupdelayinmsec", regvalue)
-					Return System.Convert.ToInt32(regvalue) = 1
+					Return System.Convert.ToInt32(regkey.GetValue("Startupdelayinmsec", "3")) = 1
 				End Using
 			End Get
 			Set(ByVal value As Boolean)
@@ -268,9 +263,7 @@ Public Class StartupDelayChoice
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
 						Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Explorer\Serialize")
-					Dim regvalue As Object = "3"
-					regvalue = regkey.GetValue("Startupdelayinmsec", regvalue)
-					Return System.Convert.ToInt32(regvalue) = 0
+					Return System.Convert.ToInt32(regkey.GetValue("Startupdelayinmsec", "3")) = 0
 				End Using
 			End Get
 			Set(ByVal value As Boolean)
@@ -306,7 +299,7 @@ Public Class WaitToKillServiceTimeoutTweak
 		Get
 			Using regkey As Microsoft.Win32.RegistryKey = _
 			Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control")
-				Return System.Convert.ToBoolean(System.Convert.ToInt32(regkey.GetValue("WaitToKillServiceTimeout", CObj("0"))))
+				Return System.Convert.ToBoolean(System.Convert.ToInt32(regkey.GetValue("WaitToKillServiceTimeout", "0")))
 			End Using
 		End Get
 		Set(ByVal value As Boolean)
@@ -364,9 +357,7 @@ Public Class WaitToKillServiceTimeoutChoice
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
 					  Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control")
-					Dim regvalue As Object = "0"
-					regvalue = regkey.GetValue("WaitToKillServiceTimeout", regvalue)
-					Return System.Convert.ToInt32(regvalue) = 0
+					Return System.Convert.ToInt32(regkey.GetValue("WaitToKillServiceTimeout", "0")) = 0
 				End Using
 			End Get
 			Set(ByVal value As Boolean)
@@ -400,9 +391,7 @@ Public Class WaitToKillServiceTimeoutChoice
 			Get
 				Using regkey As Microsoft.Win32.RegistryKey = _
 					   Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SYSTEM\CurrentControlSet\Control")
-					Dim regvalue As Object = "0"
-					regvalue = regkey.GetValue("WaitToKillServiceTimeout", regvalue)
-					Return System.Convert.ToInt32(regvalue) = 1
+					Return System.Convert.ToInt32(regkey.GetValue("WaitToKillServiceTimeout", "0")) = 1
 				End Using
 			End Get
 			Set(ByVal value As Boolean)

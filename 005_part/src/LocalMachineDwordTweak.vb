@@ -2,12 +2,12 @@ Public Class WarFeerNtAt
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.IBooleanTweaker.Name
         Get
-            Return Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 5), 2296), 2296)
+            Return Localizator.SG.Tr(StringLookup.a("", 5), 2296)
         End Get
     End Property
     Public ReadOnly Property Description() As String Implements Interfaces.IBooleanTweaker.Description
         Get
-            Return Localizator.SG.Tr(Localizator.SG.Tr(StringLookup.a("", 1), 2296), 2296)
+            Return Localizator.SG.Tr(StringLookup.a("", 1), 2296)
         End Get
     End Property
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value

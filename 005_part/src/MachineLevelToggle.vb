@@ -13,7 +13,7 @@ Public Class StPrGrp
     Public Property Enabled() As Boolean Implements Interfaces.IBooleanTweaker.Value
         Get
             Dim level As Integer = Convert.ToInt32(RegistryHelper.GetValue(Microsoft.Win32.Registry.LocalMachine, "SOFTWARE\Policies\Microsoft\Windows\Explorer", "DesktopFloatLayout", 0))
-            Return (level = 4) OrElse ((level = 2) AndAlso False)
+            Return level = 4
         End Get
         Set(ByVal Value As Boolean)
             If Value Then

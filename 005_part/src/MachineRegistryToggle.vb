@@ -15,7 +15,7 @@ Public Class PmDebug
             Return RegistryHelper.GetBoolean(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\OLE", "EnableDCOM", 0, True)
         End Get
         Set(ByVal Value As Boolean)
-            If Value = True Then
+            If Value Then
                 RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\OLE", "EnableDCOM", 1, Microsoft.Win32.RegistryValueKind.DWord)
             Else
                 RegistryHelper.SetValue(Microsoft.Win32.Registry.LocalMachine, "Software\Microsoft\OLE", "EnableDCOM", 0, Microsoft.Win32.RegistryValueKind.DWord)

@@ -19,15 +19,15 @@ Public Class OST
 
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
-            Dim cortanaState As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.WindowsSearch}", "AllowCortana", 0))
+            Dim cortanaState As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.WindowsSearch}", "AllowCortana", 0))
             If cortanaState = 4 Then Return True
             If cortanaState = 2 Then Return False
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.WindowsSearch}", "AllowCortana", 4, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.WindowsSearch}", "AllowCortana", 4, RegistryValueKind.DWord)
             Else
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.WindowsSearch}", "AllowCortana", 2, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.WindowsSearch}", "AllowCortana", 2, RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -50,15 +50,15 @@ Public Class EMTL
 
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
-            Dim allowTelemetry As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.DataCollection}", "AllowTelemetry", 0))
+            Dim allowTelemetry As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.DataCollection}", "AllowTelemetry", 0))
             If allowTelemetry = 4 Then Return True
             If allowTelemetry = 2 Then Return False
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.DataCollection}", "AllowTelemetry", 4, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.DataCollection}", "AllowTelemetry", 4, RegistryValueKind.DWord)
             Else
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.DataCollection}", "AllowTelemetry", 2, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.DataCollection}", "AllowTelemetry", 2, RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -81,15 +81,15 @@ Public Class RSTCR
 
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
-            Dim allowTelemetry As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 0))
-            If allowTelemetry = 4 Then Return True
-            If allowTelemetry = 2 Then Return False
+            Dim disableLocation As Integer = Convert.ToInt32(RegistryHelper.GetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.LocationAndSensors}", "DisableLocation", 0))
+            If disableLocation = 4 Then Return True
+            If disableLocation = 2 Then Return False
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 4, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.LocationAndSensors}", "DisableLocation", 4, RegistryValueKind.DWord)
             Else
-                RegistryHelper.SetValue(Registry.LocalMachine, $"{K.Policies}{K.Backslash}{K.Microsoft}{K.Backslash}{K.Windows}{K.Backslash}{K.LocationAndSensors}", "DisableLocation", 2, RegistryValueKind.DWord)
+                RegistryHelper.SetValue(Registry.LocalMachine, $"{PrivacyKeyParts.Policies}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Microsoft}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.Windows}{PrivacyKeyParts.Backslash}{PrivacyKeyParts.LocationAndSensors}", "DisableLocation", 2, RegistryValueKind.DWord)
             End If
         End Set
     End Property
@@ -116,11 +116,11 @@ Public Class EP
         End Get
         Set(value As Boolean)
             If value Then
-                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, $"{K.EmfFile}", K.Openwith)
-                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, $"{K.lnkfile}", K.shellex)
+                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, PrivacyKeyParts.EmfFile, PrivacyKeyParts.OpenWithProgids)
+                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, PrivacyKeyParts.lnkfile, PrivacyKeyParts.shellex)
             Else
-                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, $"{K.lnkfile}", K.shell)
-                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, $"{K.lnkfile}", K.shellex)
+                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, PrivacyKeyParts.lnkfile, PrivacyKeyParts.shell)
+                RegistryHelper.DeleteSubKey(Registry.ClassesRoot, PrivacyKeyParts.lnkfile, PrivacyKeyParts.shellex)
             End If
         End Set
     End Property

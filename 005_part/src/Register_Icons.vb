@@ -30,11 +30,11 @@ Public Class DWM_Light
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("DontUsePowerOptions", "1")
+            Return Flags.GetValue("DontUsePowerOptions", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("DontUsePowerOptions", "", value)
+            Flags.SetValue("DontUsePowerOptions", "", value)
         End Set
     End Property
 End Class
@@ -59,11 +59,11 @@ Public Class GdiEnh
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("IconsOnly", "0")
+            Return Flags.GetValue("IconsOnly", "0")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("IconsOnly", "", Not value)
+            Flags.SetValue("IconsOnly", "", Not value)
         End Set
     End Property
 End Class
@@ -88,11 +88,11 @@ Public Class UGE
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("ShowRTPreviewPane", "1")
+            Return Flags.GetValue("ShowRTPreviewPane", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("ShowRTPreviewPane", "", value)
+            Flags.SetValue("ShowRTPreviewPane", "", value)
         End Set
     End Property
 End Class
@@ -116,11 +116,11 @@ Public Class UpWinF
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("ListviewAlphaSelect", "1")
+            Return Flags.GetValue("ListviewAlphaSelect", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("ListviewAlphaSelect", "", value)
+            Flags.SetValue("ListviewAlphaSelect", "", value)
         End Set
     End Property
 End Class
@@ -144,11 +144,11 @@ Public Class UGEA
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("ListviewShadow", "1")
+            Return Flags.GetValue("ListviewShadow", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("ListviewShadow", "", value)
+            Flags.SetValue("ListviewShadow", "", value)
         End Set
     End Property
 End Class
@@ -172,11 +172,11 @@ Public Class UPCNetP
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("Start_ShowOverlays", "1")
+            Return Flags.GetValue("Start_ShowOverlays", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("Start_ShowOverlays", "", value)
+            Flags.SetValue("Start_ShowOverlays", "", value)
         End Set
     End Property
 End Class
@@ -200,11 +200,11 @@ Public Class UPIM
     Public Property IsEnabled() As Boolean Implements IBooleanTweaker.Value
         Get
             _RegistryRoot = Registry.CurrentUser
-            Return _RegKey.GetValue("Start_TaskGroups_Enable", "1")
+            Return Flags.GetValue("Start_TaskGroups_Enable", "1")
         End Get
         Set(ByVal value As Boolean)
             _RegistryRoot = Registry.CurrentUser
-            _RegKey.SetValue("Start_TaskGroups_Enable", "", value)
+            Flags.SetValue("Start_TaskGroups_Enable", "", value)
         End Set
     End Property
 End Class

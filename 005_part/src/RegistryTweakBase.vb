@@ -33,7 +33,7 @@ Public MustInherit Class RegistryTweakBase
         End If
     End Sub
 
-    Protected ReadOnly Property _RegKey As FlagValues
+    Protected ReadOnly Property Flags As FlagValues
         Get
             Return New FlagValues(_RegistryRoot)
         End Get

@@ -16,7 +16,7 @@ Public Class StickyKeysTweak
         End Get
         Set(ByVal Value As Boolean)
             Dim flags As Integer = Convert.ToInt32(RegistryHelper.GetValue(Microsoft.Win32.Registry.CurrentUser, "Control Panel\Accessibility\StickyKeys", "Flags", 0))
-            If Value = True Then
+            If Value Then
                 RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, "Control Panel\Accessibility\StickyKeys", "Flags", flags Or 1, Microsoft.Win32.RegistryValueKind.String)
             Else
                 RegistryHelper.SetValue(Microsoft.Win32.Registry.CurrentUser, "Control Panel\Accessibility\StickyKeys", "Flags", flags And Not 1, Microsoft.Win32.RegistryValueKind.String)

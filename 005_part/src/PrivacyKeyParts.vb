@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Registry path parts of the privacy tweaks
 ''' </summary>
-Public Class K
+Public Class PrivacyKeyParts
     Public Const Policies As String = "SOFTWARE\Policies"
     Public Const Backslash As String = "\"
     Public Const Microsoft As String = "Microsoft"
@@ -10,7 +10,7 @@ Public Class K
     Public Const DataCollection As String = "DataCollection"
     Public Const LocationAndSensors As String = "LocationAndSensors"
     Public Const EmfFile As String = "emffile"
-    Public Const Openwith As String = "OpenWithProgids"
+    Public Const OpenWithProgids As String = "OpenWithProgids"
     Public Const lnkfile As String = "lnkfile"
     Public Const shellex As String = "shellex"
     Public Const shell As String = "shell"
