@@ -3,27 +3,27 @@ Public Class FactoryTweakTests
     ''' The on-off classes TweakPageFactory creates (ControlFactory.GenBool), page by page
     ''' </summary>
     Private Shared ReadOnly FactoryOnOffClasses As String() = {
-        "DWM_Light", "GdiEnh", "UGE", "UpWinF", "UGEA", "UPCNetP", "UPIM",
+        "DontUsePowerOptionsTweak", "ThumbnailsTweak", "PreviewPaneTweak", "ListviewAlphaSelectTweak", "ListviewShadowTweak", "StartShowOverlaysTweak", "TaskGroupsTweak",
         "ForceNoCompl", "FS", "DO", "DEP", "RDE", "SBC", "MinWinTime",
-        "OST", "EMTL", "RSTCR", "EP", "OPMS", "FC", "STA", "PF", "WD", "SWQds",
-        "PagFNE", "NTFS30", "_8DTN", "_8dot3",
+        "CortanaPolicyTweak", "TelemetryPolicyTweak", "LocationPolicyTweak", "EP", "OPMS", "FC", "STA", "PF", "WD", "SWQds",
+        "DisablePagingExecutiveTweak", "NtfsLastAccessTweak", "Win95TruncatedExtensionsTweak", "No8dot3NamesTweak",
         "TcpNonSackRttResiliency", "TcpLargeBuffers", "TcpMedBuffers", "TcpSmallBuffers", "TcpCongU", "TcpDelAck", "Nagle",
         "Winsock", "SQN", "OpNgNet",
-        "ProjectorP", "ProjectorLimit", "Turbo3",
-        "IntranetZoneProtectedModeTweak", "InternetZoneProtectedModeTweak", "OODVT", "OODAU", "OODNU", "OODIO", "CasclOSS", "Transud", "UacExtra",
-        "SvcHostSPLTRST", "AppCRTDCTT", "LockScrBull", "FaultRprtDtlt", "DFRGST", "MailCrshAT", "DWMSRVM", "ORCAST", "VDSM",
-        "AOUNBOA", "CECSSM", "ProtThirPartSoftDetAPI", "TPCDPM", "OCTADIPAFOL", "DisSmartB", "DisOfrUpd",
-        "PmDebug", "StDbg", "StPrGrp", "DsblNprf", "RestrictProfileSizeTweak", "DiskTimeOutValueTweak", "StickyKeysTweak",
+        "CoreParkingSettingTweak", "FrequencyLimitSettingTweak", "BoostModeSettingTweak",
+        "IntranetZoneProtectedModeTweak", "InternetZoneProtectedModeTweak", "UacVirtualizationTweak", "AdminConsentPromptTweak", "UserConsentPromptTweak", "InstallerDetectionTweak", "SecureDesktopPromptTweak", "UIAccessDesktopToggleTweak", "UacExtra",
+        "SvcHostSplitThresholdTweak", "AppTelemetryTweak", "LockScreenTipsTweak", "ErrorReportingTweak", "BootOptimizeTweak", "CrashAlertTweak", "DwmServiceTweak", "GameDvrTweak", "VirtualDiskServiceTweak",
+        "NoAutoRebootTweak", "CeipTweak", "InventoryCollectorTweak", "HandwritingSharingTweak", "CompatibilityAssistantTweak", "SmartScreenTweak", "OsUpgradeOfferTweak",
+        "EnableDcomTweak", "StDbg", "DesktopFloatLayoutTweak", "MapAllLocalTweak", "RestrictProfileSizeTweak", "DiskTimeOutValueTweak", "StickyKeysTweak",
         "FlashPlayerUpdateTweak", "GoogleToolbarInstallStateTweak", "ThirdPartyCookiesTweak",
-        "DisCache",
-        "WarFeer", "WarFeerM", "WarFeerSm", "WarFeerS", "WarFeerCockLP", "WarFeerCockra", "WarFeerCockrac", "WarFeerCockrat", "WarFeerCockPr",
+        "LargeSystemCacheTweak",
+        "GameModeTweak", "MouseAccelerationTweak", "SystemResponsivenessTweak", "GamesSchedulingCategoryTweak", "GamesLatencySensitiveTweak", "GamesClockRateTweak", "GamesGpuPriorityTweak", "GamesSfioPriorityTweak", "GamesPriorityTweak",
         "WarFeerNtCoA", "WarFeerAtOoEo", "WarFeerCrtR", "WarFeerVuc", "WarFeerNtOc", "WarFeerNtAt"}
 
     ''' <summary>
     ''' The SystemTweaks functions whose on-off tweaks TweakPageFactory shows on the Explorer page
     ''' </summary>
     Private Shared ReadOnly SystemTweakFunctions As String() = {
-        "ExplorerDetailSaver", "NoCacheThumbPhoto", "FullScreenContMenu_NoHook", "AdblanWidth", "WinVerEx"}
+        "ExplorerDetailSaver", "NoCacheThumbPhoto", "FullScreenContMenu_NoHook", "NoBorderPadding", "WinVerEx"}
 
     ''' <summary>
     ''' Classes whose getter cannot read back what the setter did, by design

@@ -29,9 +29,9 @@ Module TweakPageFactory
         Dim optimizationPage As New ToolRibbonPage(Localizator.SG.Tr(NStrings.Tweaker.TabOptimization, 2550), {
                 New ToolEntry(New StackPanel({
                                  New ConfigEntry(Localizator.SG.Tr(NStrings.Tweaker.GraphicsAndWindows, 1098), {
-                                              ControlFactory.GenBool(New DWM_Light()), ControlFactory.GenBool(New GdiEnh()), ControlFactory.GenBool(New UGE()),
-                                              ControlFactory.GenBool(New UpWinF()), ControlFactory.GenBool(New UGEA()), ControlFactory.GenBool(New UPCNetP()),
-                                              ControlFactory.GenBool(New UPIM()), ControlFactory.GenByCustomWidth(New FW(), 150)
+                                              ControlFactory.GenBool(New DontUsePowerOptionsTweak()), ControlFactory.GenBool(New ThumbnailsTweak()), ControlFactory.GenBool(New PreviewPaneTweak()),
+                                              ControlFactory.GenBool(New ListviewAlphaSelectTweak()), ControlFactory.GenBool(New ListviewShadowTweak()), ControlFactory.GenBool(New StartShowOverlaysTweak()),
+                                              ControlFactory.GenBool(New TaskGroupsTweak()), ControlFactory.GenByCustomWidth(New ForegroundFlashCountSetting(), 150)
                     }),
                                  New ConfigEntry(Localizator.SG.Tr(Uac.TabImage, 1099), {
                                               ControlFactory.GenBool(New ForceNoCompl()), ControlFactory.GenBool(New FS()), ControlFactory.GenBool(New [DO]()),
@@ -39,20 +39,20 @@ Module TweakPageFactory
                                               ControlFactory.GenBool(New MinWinTime())
                     }),
                                  New ConfigEntry(155, Localizator.SG.Tr(Uac.Timeouts, 1100), {
-                                              ControlFactory.GenByCustomWidth(New UPTT(), 155), ControlFactory.GenByCustomWidth(New DVF(), 155),
+                                              ControlFactory.GenByCustomWidth(New HungAppTimeoutSetting(), 155), ControlFactory.GenByCustomWidth(New AutoChkTimeoutSetting(), 155),
                                               ControlFactory.GenByCustomWidth(New BFTimeOut(), 155), ControlFactory.GenByCustomWidth(New BFResetCount(), 155)
                             })
                                  }),
                                 "", Localizator.SG.Tr(Uac.Performance, 1101), Localizator.SG.Tr(Uac.PerformanceTp, 1102), True),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Windows, 1103), {
-                                                              ControlFactory.GenBool(New OST()), ControlFactory.GenBool(New EMTL()), ControlFactory.GenBool(New RSTCR()),
+                                                              ControlFactory.GenBool(New CortanaPolicyTweak()), ControlFactory.GenBool(New TelemetryPolicyTweak()), ControlFactory.GenBool(New LocationPolicyTweak()),
                                                               ControlFactory.GenBool(New EP()), ControlFactory.GenBool(New OPMS()), ControlFactory.GenBool(New FC()),
                                                               ControlFactory.GenBool(New STA()), ControlFactory.GenBool(New PF()), ControlFactory.GenBool(New WD()),
                                                               ControlFactory.GenBool(New SWQds())
                             }),
                         New ConfigEntry(Localizator.SG.Tr(Uac.TabSystem, 1104), {
-                                     ControlFactory.GenBool(New PagFNE()), ControlFactory.GenBool(New NTFS30()), ControlFactory.GenBool(New _8DTN()),
-                                     ControlFactory.GenBool(New _8dot3())
+                                     ControlFactory.GenBool(New DisablePagingExecutiveTweak()), ControlFactory.GenBool(New NtfsLastAccessTweak()), ControlFactory.GenBool(New Win95TruncatedExtensionsTweak()),
+                                     ControlFactory.GenBool(New No8dot3NamesTweak())
                             }),
                         New ConfigEntry(Localizator.SG.Tr(Uac.Network, 1105), {
                                      ControlFactory.GenBool(New TcpNonSackRttResiliency()), ControlFactory.GenBool(New TcpLargeBuffers()),
@@ -61,23 +61,23 @@ Module TweakPageFactory
                                      ControlFactory.GenBool(New Winsock()), ControlFactory.GenBool(New SQN()), ControlFactory.GenBool(New OpNgNet())
                             }),
                        New ConfigEntry(Localizator.SG.Tr(NStrings.Tweaker.Processor, 1106), {
-                                    ControlFactory.GenBool(New ProjectorP()), ControlFactory.GenBool(New ProjectorLimit()),
-                                    ControlFactory.GenBool(New Turbo3())
+                                    ControlFactory.GenBool(New CoreParkingSettingTweak()), ControlFactory.GenBool(New FrequencyLimitSettingTweak()),
+                                    ControlFactory.GenBool(New BoostModeSettingTweak())
                             })
                    }),
                                 Uac.AdvancedTweaks, Localizator.SG.Tr(Uac.AdvancedSettings, 1107), Localizator.SG.Tr("", 1108), True),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.UserAccountControl, 1109), {
-                                                              ControlFactory.GenBool(New IntranetZoneProtectedModeTweak()), ControlFactory.GenBool(New InternetZoneProtectedModeTweak()), ControlFactory.GenBool(New OODVT()),
-                                                              ControlFactory.GenBool(New OODAU()), ControlFactory.GenBool(New OODNU()), ControlFactory.GenBool(New OODIO()),
-                                                              ControlFactory.GenBool(New CasclOSS()), ControlFactory.GenBool(New Transud()), ControlFactory.GenBool(New UacExtra())
+                                                              ControlFactory.GenBool(New IntranetZoneProtectedModeTweak()), ControlFactory.GenBool(New InternetZoneProtectedModeTweak()), ControlFactory.GenBool(New UacVirtualizationTweak()),
+                                                              ControlFactory.GenBool(New AdminConsentPromptTweak()), ControlFactory.GenBool(New UserConsentPromptTweak()), ControlFactory.GenBool(New InstallerDetectionTweak()),
+                                                              ControlFactory.GenBool(New SecureDesktopPromptTweak()), ControlFactory.GenBool(New UIAccessDesktopToggleTweak()), ControlFactory.GenBool(New UacExtra())
                             }),
                         New ConfigEntry(Localizator.SG.Tr(Uac.StopAppInfo, 1110), {
-                                     ControlFactory.GenBool(New SvcHostSPLTRST()), ControlFactory.GenBool(New AppCRTDCTT()), ControlFactory.GenBool(New LockScrBull()),
-                                     ControlFactory.GenBool(New FaultRprtDtlt()), ControlFactory.GenBool(New DFRGST()), ControlFactory.GenBool(New MailCrshAT()),
-                                     ControlFactory.GenBool(New DWMSRVM()), ControlFactory.GenBool(New ORCAST()), ControlFactory.GenBool(New VDSM()),
-                                     ControlFactory.GenBool(New AOUNBOA()), ControlFactory.GenBool(New CECSSM()), ControlFactory.GenBool(New ProtThirPartSoftDetAPI()),
-                                     ControlFactory.GenBool(New TPCDPM()), ControlFactory.GenBool(New OCTADIPAFOL()), ControlFactory.GenBool(New DisSmartB()),
-                                     ControlFactory.GenBool(New DisOfrUpd())
+                                     ControlFactory.GenBool(New SvcHostSplitThresholdTweak()), ControlFactory.GenBool(New AppTelemetryTweak()), ControlFactory.GenBool(New LockScreenTipsTweak()),
+                                     ControlFactory.GenBool(New ErrorReportingTweak()), ControlFactory.GenBool(New BootOptimizeTweak()), ControlFactory.GenBool(New CrashAlertTweak()),
+                                     ControlFactory.GenBool(New DwmServiceTweak()), ControlFactory.GenBool(New GameDvrTweak()), ControlFactory.GenBool(New VirtualDiskServiceTweak()),
+                                     ControlFactory.GenBool(New NoAutoRebootTweak()), ControlFactory.GenBool(New CeipTweak()), ControlFactory.GenBool(New InventoryCollectorTweak()),
+                                     ControlFactory.GenBool(New HandwritingSharingTweak()), ControlFactory.GenBool(New CompatibilityAssistantTweak()), ControlFactory.GenBool(New SmartScreenTweak()),
+                                     ControlFactory.GenBool(New OsUpgradeOfferTweak())
                             })
                         }),
                          "", Localizator.SG.Tr(Uac.Security,
@@ -90,7 +90,7 @@ Module TweakPageFactory
                 New ToolEntry(New StackPanel({New ShortcutsPage()}), Uac.Tweaker.ExplorerIcons, Localizator.SG.Tr(Uac.Tweaker.ExplorerIconsTp, 1125), "", False),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.General, 1126), ControlFactory.GenBool(SystemTweaks.ExplorerDetailSaver())), New ConfigEntry(Localizator.SG.Tr(Uac.Other, 1127), ControlFactory.GenBool(SystemTweaks.NoCacheThumbPhoto()))}), Uac.AeroPeek, Localizator.SG.Tr(Uac.AeroPeekTp, 1128), "", False),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.FastContextMenu, 1129), ControlFactory.GenBool(SystemTweaks.FullScreenContMenu_NoHook())),
-                                            New ConfigEntry(Localizator.SG.Tr(Uac.Other, 1109), ControlFactory.GenBool(SystemTweaks.AdblanWidth())),
+                                            New ConfigEntry(Localizator.SG.Tr(Uac.Other, 1109), ControlFactory.GenBool(SystemTweaks.NoBorderPadding())),
                                             New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.WinVerEx, 1107), ControlFactory.GenBool(SystemTweaks.WinVerEx()))
                                             }), Uac.ContextMenuTweaks, Localizator.SG.Tr(Uac.Tweaker.ContextMenuTweaksTp, 1130), "", True),
                 New ToolEntry(New StackPanel({New ItemListHost()}), Uac.NewFolder, Localizator.SG.Tr(Uac.NewFolderTp, 1131), Localizator.SG.Tr(Uac.Tweaker.FolderTweaks, 1132), True)
@@ -101,7 +101,7 @@ Module TweakPageFactory
         Dim programsPage As New ToolRibbonPage(Localizator.SG.Tr(Uac.Tweaker.TabPrograms, 1133), {
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.Binaries, 1134), {ControlFactory.GenSelect(New Binary())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.Binaries64, 1135), {ControlFactory.GenSelect(New Binary64())})}), Uac.Tweaker.Binaries, Localizator.SG.Tr(Uac.Tweaker.BinariesTp, 1136), "", False),
-                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1137), {ControlFactory.GenBool(New PmDebug()), ControlFactory.GenBool(New StDbg()), ControlFactory.GenBool(New StPrGrp()), ControlFactory.GenBool(New DsblNprf()), ControlFactory.GenBool(New RestrictProfileSizeTweak()), ControlFactory.GenBool(New DiskTimeOutValueTweak())}),
+                New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1137), {ControlFactory.GenBool(New EnableDcomTweak()), ControlFactory.GenBool(New StDbg()), ControlFactory.GenBool(New DesktopFloatLayoutTweak()), ControlFactory.GenBool(New MapAllLocalTweak()), ControlFactory.GenBool(New RestrictProfileSizeTweak()), ControlFactory.GenBool(New DiskTimeOutValueTweak())}),
                                                  New ConfigEntry(Localizator.SG.Tr("", 1138), {ControlFactory.GenBool(New StickyKeysTweak()), ControlFactory.GenByCustomWidth(New MenuShowDelaySetting(), 200), ControlFactory.GenByCustomWidth(New UserWaitToKillAppTimeoutSetting(), 200), ControlFactory.GenByCustomWidth(New MachineWaitToKillAppTimeoutSetting(), 200)})}), "", Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1139), "", False),
                 New ToolEntry(New StackPanel({New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.ProgramSettings, 1140), 2, {ControlFactory.GenBool(New FlashPlayerUpdateTweak()), ControlFactory.GenBool(New GoogleToolbarInstallStateTweak()), ControlFactory.GenBool(New ThirdPartyCookiesTweak())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.Tweaker.NotResponding, 1141), {ControlFactory.GenSelect(New PrChck())})}), Uac.Tweaker.Processes, Localizator.SG.Tr(Uac.Tweaker.ProcessesTp, 1142), "", False),
@@ -112,8 +112,8 @@ Module TweakPageFactory
 
         Dim gamesPage As New ToolRibbonPage(Localizator.SG.Tr(Uac.TabGames, 1145), {
                 New ToolEntry(New StackPanel({New ConfigEntry(Uac.General, {New Noblink(),
-                                                                                        ControlFactory.GenBool(New DisCache())}),
-                                                 New ConfigEntry(Localizator.SG.Tr(Uac.GameTweaks, 1154), {ControlFactory.GenBool(New WarFeer()), ControlFactory.GenBool(New WarFeerM()), ControlFactory.GenBool(New WarFeerSm()), ControlFactory.GenBool(New WarFeerS()), ControlFactory.GenBool(New WarFeerCockLP()), ControlFactory.GenBool(New WarFeerCockra()), ControlFactory.GenBool(New WarFeerCockrac()), ControlFactory.GenBool(New WarFeerCockrat()), ControlFactory.GenBool(New WarFeerCockPr())}),
+                                                                                        ControlFactory.GenBool(New LargeSystemCacheTweak())}),
+                                                 New ConfigEntry(Localizator.SG.Tr(Uac.GameTweaks, 1154), {ControlFactory.GenBool(New GameModeTweak()), ControlFactory.GenBool(New MouseAccelerationTweak()), ControlFactory.GenBool(New SystemResponsivenessTweak()), ControlFactory.GenBool(New GamesSchedulingCategoryTweak()), ControlFactory.GenBool(New GamesLatencySensitiveTweak()), ControlFactory.GenBool(New GamesClockRateTweak()), ControlFactory.GenBool(New GamesGpuPriorityTweak()), ControlFactory.GenBool(New GamesSfioPriorityTweak()), ControlFactory.GenBool(New GamesPriorityTweak())}),
                                                  New ConfigEntry(Localizator.SG.Tr(Uac.MoreGameTweaks, 1155), {ControlFactory.GenBool(New WarFeerNtCoA()),
                                          ControlFactory.GenBool(New WarFeerAtOoEo()), ControlFactory.GenBool(New WarFeerCrtR()), ControlFactory.GenBool(New _
                         WarFeerVuc()), ControlFactory.GenBool(New WarFeerNtOc()), ControlFactory.GenBool(New WarFeerNtAt())})}),

@@ -14,8 +14,8 @@ Public Module SystemTweaks
         Return New FullScreenContMenuNoHookTweak()
     End Function
 
-    Public Function AdblanWidth() As Interfaces.IBooleanTweaker
-        Return New AdblanWidthTweak()
+    Public Function NoBorderPadding() As Interfaces.IBooleanTweaker
+        Return New NoBorderPaddingTweak()
     End Function
 
     Public Function WinVerEx() As Interfaces.IBooleanTweaker
@@ -38,7 +38,7 @@ Public Module SystemTweaks
         End Sub
     End Class
 
-    Private Class AdblanWidthTweak
+    Private Class NoBorderPaddingTweak
         Inherits RegistryValueTweak
         Public Sub New()
             MyBase.New("No padding around window borders", 2710, "Window borders get no added blank width", 2711, _

@@ -2,7 +2,7 @@ Imports Interfaces
 Imports Microsoft.Win32
 Imports Localizator
 
-Public Class OST
+Public Class CortanaPolicyTweak
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -33,7 +33,7 @@ Public Class OST
     End Property
 End Class
 
-Public Class EMTL
+Public Class TelemetryPolicyTweak
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name
@@ -64,7 +64,7 @@ Public Class EMTL
     End Property
 End Class
 
-Public Class RSTCR
+Public Class LocationPolicyTweak
     Implements IBooleanTweaker
 
     Public ReadOnly Property Title As String Implements IBooleanTweaker.Name

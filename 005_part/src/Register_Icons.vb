@@ -10,7 +10,7 @@ Imports System.Drawing.Imaging
 Imports System.IO
 Imports System.Drawing
 
-Public Class DWM_Light
+Public Class DontUsePowerOptionsTweak
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -39,7 +39,7 @@ Public Class DWM_Light
     End Property
 End Class
 
-Public Class GdiEnh
+Public Class ThumbnailsTweak
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -69,7 +69,7 @@ Public Class GdiEnh
 End Class
 
 <VistaOnly()> _
-Public Class UGE
+Public Class PreviewPaneTweak
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -97,7 +97,7 @@ Public Class UGE
     End Property
 End Class
 
-Public Class UpWinF
+Public Class ListviewAlphaSelectTweak
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -125,7 +125,7 @@ Public Class UpWinF
     End Property
 End Class
 
-Public Class UGEA
+Public Class ListviewShadowTweak
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -153,7 +153,7 @@ Public Class UGEA
     End Property
 End Class
 
-Public Class UPCNetP
+Public Class StartShowOverlaysTweak
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 
@@ -181,7 +181,7 @@ Public Class UPCNetP
     End Property
 End Class
 
-Public Class UPIM
+Public Class TaskGroupsTweak
     Inherits RegistryTweakBase
     Implements IBooleanTweaker
 

@@ -1,4 +1,4 @@
-Public Class DisCache
+Public Class LargeSystemCacheTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("Turn off the large system cache", 2686, "Windows keeps memory for programs instead of the file cache", 2687, _
@@ -6,7 +6,7 @@ Public Class DisCache
     End Sub
 End Class
 
-Public Class WarFeer
+Public Class GameModeTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("Game Mode", 2688, "Windows gives games priority while they run", 2689, _
@@ -14,7 +14,7 @@ Public Class WarFeer
     End Sub
 End Class
 
-Public Class WarFeerM
+Public Class MouseAccelerationTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("Turn off mouse acceleration", 2690, "The pointer moves by the same distance as the mouse at any speed", 2691, _
@@ -22,7 +22,7 @@ Public Class WarFeerM
     End Sub
 End Class
 
-Public Class WarFeerSm
+Public Class SystemResponsivenessTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("Give multimedia all processor time", 2692, "The multimedia scheduler keeps no processor time back for background tasks", 2693, _
@@ -30,7 +30,7 @@ Public Class WarFeerSm
     End Sub
 End Class
 
-Public Class WarFeerS
+Public Class GamesSchedulingCategoryTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("High scheduling category for games", 2694, "The multimedia scheduler runs game threads in the high category", 2695, _
@@ -38,7 +38,7 @@ Public Class WarFeerS
     End Sub
 End Class
 
-Public Class WarFeerCockLP
+Public Class GamesLatencySensitiveTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("Games are latency sensitive", 2696, "The multimedia scheduler treats game threads as latency sensitive", 2697, _
@@ -46,7 +46,7 @@ Public Class WarFeerCockLP
     End Sub
 End Class
 
-Public Class WarFeerCockra
+Public Class GamesClockRateTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("Faster clock rate for games", 2698, "The multimedia scheduler ticks every 0.5 ms for games instead of 1 ms", 2699, _
@@ -54,7 +54,7 @@ Public Class WarFeerCockra
     End Sub
 End Class
 
-Public Class WarFeerCockrac
+Public Class GamesGpuPriorityTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("High graphics priority for games", 2700, "Games get the highest graphics processor priority", 2701, _
@@ -62,7 +62,7 @@ Public Class WarFeerCockrac
     End Sub
 End Class
 
-Public Class WarFeerCockrat
+Public Class GamesSfioPriorityTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("High file input and output priority for games", 2702, "Games read and write files at high priority", 2703, _
@@ -70,7 +70,7 @@ Public Class WarFeerCockrat
     End Sub
 End Class
 
-Public Class WarFeerCockPr
+Public Class GamesPriorityTweak
     Inherits RegistryValueTweak
     Public Sub New()
         MyBase.New("High processor priority for games", 2704, "Game threads run at a higher priority", 2705, _

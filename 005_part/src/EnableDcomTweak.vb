@@ -1,4 +1,4 @@
-Public Class PmDebug
+Public Class EnableDcomTweak
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get

@@ -1,4 +1,4 @@
-<Interfaces.VistaOnly()> Public Class DsblNprf
+<Interfaces.VistaOnly()> Public Class MapAllLocalTweak
     Implements Interfaces.IBooleanTweaker
     Public ReadOnly Property Title() As String Implements Interfaces.ITweak.Name
         Get
