@@ -4,7 +4,7 @@ Public Class ActionRowControl
     Public Event PrimaryAction As EventHandler
     Public Event SecondaryAction As EventHandler
 
-    Private _groupControlTag As RowInfo
+    Private _row As RowInfo
 
     Public Sub New(header As RowInfo)
         InitializeComponent()
@@ -22,18 +22,18 @@ Public Class ActionRowControl
 
     Public Property Caption As RowInfo
         Get
-            Return _groupControlTag
+            Return _row
         End Get
         Set(value As RowInfo)
-            _groupControlTag = value
-            Me.grCaption.Text = _groupControlTag.Caption
-            Me.lbl_Description.Text = _groupControlTag.Description
-            Me.btnState.Visible = _groupControlTag.IsTogglable
-            If Not _groupControlTag.IsTogglable Then
+            _row = value
+            Me.grCaption.Text = _row.Caption
+            Me.lbl_Description.Text = _row.Description
+            Me.btnState.Visible = _row.IsTogglable
+            If Not _row.IsTogglable Then
                 Me.btnActionButton.Location = New Point(Me.btnState.Right - Me.btnActionButton.Width, Me.btnState.Top)
             End If
-            Me.btnActionButton.Text = _groupControlTag.ActionButtonCaption
-            If _groupControlTag.PerformActionButtonAction Is Nothing AndAlso _groupControlTag.PerformActionButtonActionWithArgs Is Nothing Then
+            Me.btnActionButton.Text = _row.ActionButtonCaption
+            If _row.PerformActionButtonAction Is Nothing AndAlso _row.PerformActionButtonActionWithArgs Is Nothing Then
                 Me.btnActionButton.Visible = False
                 Me.btnState.Visible = True
             End If
@@ -42,7 +42,7 @@ Public Class ActionRowControl
     End Property
 
     Private Function GetPropertyColor() As Color
-        Select Case _groupControlTag.ComponentType
+        Select Case _row.ComponentType
             Case RowSeverity.Neutral
                 Return Color.LightBlue
             Case RowSeverity.Inactive
@@ -65,18 +65,18 @@ Public Class ActionRowControl
 
 
     Private Sub btnActionButton_Click(sender As Object, e As EventArgs)
-        If _groupControlTag Is Nothing Then
+        If _row Is Nothing Then
             Return
         End If
 
-        If _groupControlTag.IsRebootRequired Then
+        If _row.IsRebootRequired Then
             RaiseEvent SecondaryAction(Me, EventArgs.Empty)
         End If
 
-        If _groupControlTag.PerformActionButtonAction IsNot Nothing Then
-            _groupControlTag.PerformActionButtonAction.Invoke()
+        If _row.PerformActionButtonAction IsNot Nothing Then
+            _row.PerformActionButtonAction.Invoke()
         Else
-            _groupControlTag.PerformActionButtonActionWithArgs.Invoke(_groupControlTag.PerformActionButtonActionArgs)
+            _row.PerformActionButtonActionWithArgs.Invoke(_row.PerformActionButtonActionArgs)
         End If
     End Sub
 

@@ -37,7 +37,7 @@ Public Class AppConstants
     ''' <param name="workClass">The page's mode</param>
     ''' <param name="serviceName">Service name or display name</param>
     ''' <returns>The success text (id 1752), or what went wrong</returns>
-    Public Shared Function QueryServiceStatus(ByVal workClass As String, ByVal serviceName As String, ByVal action As ServiceAction, ByVal scope As ServiceScope) As String
+    Public Shared Function RunServiceAction(ByVal workClass As String, ByVal serviceName As String, ByVal action As ServiceAction, ByVal scope As ServiceScope) As String
         Try
             Using service As New ServiceController(serviceName)
                 Select Case action

@@ -12,15 +12,15 @@ Public Class AppInfo
         _version = version
     End Sub
 
-    Public Function a() As String
+    Public Function Name() As String
         Return _name
     End Function
 
-    Public Function b() As String
+    Public Function Publisher() As String
         Return _publisher
     End Function
 
-    Public Function d() As String
+    Public Function Version() As String
         Return _version
     End Function
 End Class

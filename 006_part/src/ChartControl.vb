@@ -33,10 +33,10 @@ Public Class ChartControl
         Dim gr As Graphics = e.Graphics
         Dim useFahrenheit As Boolean = RegistrySettings.Read(Of Boolean)("configF", False)
         Dim index As Integer = 0
-        While index < source.q().Length
+        While index < source.Sensors().Length
             Dim origin As Point = New Point(30 + SensorSpacing * index, 40)
             Dim threshold As Integer = source.GetThreshold()
-            Dim reading As Single = source.q()(index).b()
+            Dim reading As Single = source.Sensors()(index).Value()
             If scaleTop < reading OrElse scaleTop <= 0 Then
                 scaleTop = reading - reading Mod 500 + 500
             End If
@@ -48,8 +48,8 @@ Public Class ChartControl
             gr.DrawString(Localizator.SG.Tr("Sensor", 1385) & "" & (index + 1), boldFont, textBrush, origin.X, origin.Y - 35)
             Dim label As String = If(useFahrenheit, ToFahrenheit(reading), reading) & ""
             Dim alarmText As String
-            If Not (source.q()(index).d() Is Nothing) Then
-                alarmText = If(useFahrenheit, ToFahrenheit(source.q()(index).d().e()) & "", CInt(Fix(source.q()(index).d().e())) & "")
+            If Not (source.Sensors()(index).Limits() Is Nothing) Then
+                alarmText = If(useFahrenheit, ToFahrenheit(source.Sensors()(index).Limits().Peak()) & "", CInt(Fix(source.Sensors()(index).Limits().Peak())) & "")
                 label &= "(" & alarmText
             End If
             Dim labelWidth As Integer = TextMeasure.MeasureTextWidth(smallFont, label)
@@ -84,15 +84,15 @@ Public Class ChartControl
             lineY = CInt(Fix(origin.Y + imageHeight - reading * imageHeight / scaleTop))
             Dim barX As Integer = origin.X + imageWidth \ 2 + 2
             gr.DrawLine(New Global.System.Drawing.Pen(Color.Black, 6), barX, origin.Y + imageHeight, barX, lineY)
-            If Not (source.q()(index).d() Is Nothing) Then
-                Dim alarmValue As Single = source.q()(index).d().e()
-                lineY = origin.Y + imageHeight - source.q()(index).d().g() * imageHeight / ScaleMax
+            If Not (source.Sensors()(index).Limits() Is Nothing) Then
+                Dim alarmValue As Single = source.Sensors()(index).Limits().Peak()
+                lineY = origin.Y + imageHeight - source.Sensors()(index).Limits().Highest() * imageHeight / ScaleMax
                 gr.DrawLine(New Global.System.Drawing.Pen(Color.Red, 1), origin.X + imageWidth \ 2 + 5, lineY, origin.X + imageWidth - 4, lineY)
-                Dim upperValue As Single = If(useFahrenheit, ToFahrenheit(source.q()(index).d().g()), source.q()(index).d().g())
+                Dim upperValue As Single = If(useFahrenheit, ToFahrenheit(source.Sensors()(index).Limits().Highest()), source.Sensors()(index).Limits().Highest())
                 gr.DrawString(upperValue.ToString(), smallFont, New SolidBrush(Color.Red), origin.X + imageWidth - 4, lineY - 12)
-                lineY = origin.Y + imageHeight - source.q()(index).d().f() * imageHeight / ScaleMax
+                lineY = origin.Y + imageHeight - source.Sensors()(index).Limits().Lowest() * imageHeight / ScaleMax
                 gr.DrawLine(New Global.System.Drawing.Pen(Color.Green, 1), origin.X + imageWidth \ 2 + 5, lineY, origin.X + imageWidth - 4, lineY)
-                Dim lowerValue As Single = If(useFahrenheit, ToFahrenheit(source.q()(index).d().f()), source.q()(index).d().f())
+                Dim lowerValue As Single = If(useFahrenheit, ToFahrenheit(source.Sensors()(index).Limits().Lowest()), source.Sensors()(index).Limits().Lowest())
                 gr.DrawString(lowerValue.ToString(), smallFont, New SolidBrush(Color.Green), origin.X + imageWidth - 4, lineY)
                 Dim clampedValue As Single = If(alarmValue <= ScaleMax, alarmValue, ScaleMax)
                 lineY = CInt(Fix(origin.Y + imageHeight - clampedValue * imageHeight / ScaleMax))

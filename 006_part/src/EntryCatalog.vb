@@ -116,7 +116,7 @@ Public Class Section
         _disk = disk
     End Sub
 
-    Public Function _Name() As String
+    Public Function Name() As String
         Return _disk.Model()
     End Function
 
@@ -233,18 +233,18 @@ Public Class ReadingSource
 
     ''' <summary>The first sensor's reading, else the temperature attribute (°C)</summary>
     Public Function TemperatureInCelsius() As Single
-        If _sensors.Length > 0 Then Return _sensors(0).b()
+        If _sensors.Length > 0 Then Return _sensors(0).Value()
         Return Temperatures().DefaultIfEmpty(0).First()
     End Function
 
     ''' <summary>The highest of the sensor readings and the temperature attributes (°C)</summary>
     Public Function MaxTemperature() As Single
-        Return _sensors.Select(Function(s) s.b()).Concat(Temperatures()).DefaultIfEmpty(0).Max()
+        Return _sensors.Select(Function(s) s.Value()).Concat(Temperatures()).DefaultIfEmpty(0).Max()
     End Function
 
     ''' <summary>The lowest sensor reading (°C)</summary>
     Public Function MinTemperature() As Single
-        Return _sensors.Select(Function(s) s.b()).Concat(Temperatures()).DefaultIfEmpty(0).Min()
+        Return _sensors.Select(Function(s) s.Value()).Concat(Temperatures()).DefaultIfEmpty(0).Min()
     End Function
 
     Public Function PowerCycleCount() As Long
@@ -291,14 +291,14 @@ Public Class ReadingSource
     End Function
 
     ''' <summary>The temperature sensors</summary>
-    Public Function q() As SensorReading()
+    Public Function Sensors() As SensorReading()
         Return _sensors
     End Function
 
     ''' <summary>The first sensor's highest operating temperature (°C)</summary>
     Public Function GetThreshold() As Integer
-        If _sensors.Length = 0 OrElse _sensors(0).d() Is Nothing Then Return 0
-        Return CInt(_sensors(0).d().g())
+        If _sensors.Length = 0 OrElse _sensors(0).Limits() Is Nothing Then Return 0
+        Return CInt(_sensors(0).Limits().Highest())
     End Function
 End Class
 
@@ -314,17 +314,17 @@ Public Class SensorReading
         _limits = limits
     End Sub
 
-    Public Function b() As Single
+    Public Function Value() As Single
         Return _value
     End Function
 
-    Public Function d() As SensorLimits
+    Public Function Limits() As SensorLimits
         Return _limits
     End Function
 End Class
 
 ''' <summary>
-''' The highest temperature seen (e), the lowest (f) and the highest (g) operating temperature (°C)
+''' The highest temperature seen (Peak), the lowest (Lowest) and the highest (Highest) operating temperature (°C)
 ''' </summary>
 Public Class SensorLimits
     Private ReadOnly _peak, _lowest, _highest As Single
@@ -335,15 +335,15 @@ Public Class SensorLimits
         _highest = highest
     End Sub
 
-    Public Function e() As Single
+    Public Function Peak() As Single
         Return _peak
     End Function
 
-    Public Function f() As Single
+    Public Function Lowest() As Single
         Return _lowest
     End Function
 
-    Public Function g() As Single
+    Public Function Highest() As Single
         Return _highest
     End Function
 End Class

@@ -146,7 +146,7 @@ Partial Public Class FileListLoader
         ElseIf startType = Localizator.SG.Tr("Вручную", 1778) Then
             scope = AppConstants.ServiceScope.Manual
         End If
-        AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, serviceName, AppConstants.ServiceAction.ChangeStartType, scope)
+        AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, serviceName, AppConstants.ServiceAction.ChangeStartType, scope)
     End Sub
 
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The page of environment-variable folders that TransferForm works on (wm: description, path, value name, hive):
+''' The page of environment-variable folders that TransferForm works on (FolderList: description, path, value name, hive):
 ''' double-click a folder to move it or to restore its default place
 ''' </summary>
 Public Class ItemListHost
@@ -9,25 +9,25 @@ Public Class ItemListHost
     ''' <summary>
     ''' The variables list, filled by TransferForm.PopulateList
     ''' </summary>
-    Public ReadOnly wm As New ListView()
+    Public ReadOnly FolderList As New ListView()
 
     Public Property IsInitialized As Boolean Implements IIconEditor.IsInitialized
 
     Public Sub New()
-        wm.View = View.Details
-        wm.FullRowSelect = True
-        wm.MultiSelect = False
-        wm.Columns.Add("", 200)
-        wm.Columns.Add("", 250)
-        wm.Columns.Add("", 120)
-        wm.Columns.Add("", 120)
-        wm.Location = New Point(0, HeaderLabel.Bottom)
-        wm.Size = New Size(Width, Height - HeaderLabel.Bottom)
-        wm.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-        Controls.Add(wm)
+        FolderList.View = View.Details
+        FolderList.FullRowSelect = True
+        FolderList.MultiSelect = False
+        FolderList.Columns.Add("", 200)
+        FolderList.Columns.Add("", 250)
+        FolderList.Columns.Add("", 120)
+        FolderList.Columns.Add("", 120)
+        FolderList.Location = New Point(0, HeaderLabel.Bottom)
+        FolderList.Size = New Size(Width, Height - HeaderLabel.Bottom)
+        FolderList.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        Controls.Add(FolderList)
         FillsPanel = True
         TransferForm._listHost = Me
-        AddHandler wm.DoubleClick, AddressOf OnFolderDoubleClick
+        AddHandler FolderList.DoubleClick, AddressOf OnFolderDoubleClick
     End Sub
 
     ''' <summary>
@@ -35,7 +35,7 @@ Public Class ItemListHost
     ''' </summary>
     Public Sub Init() Implements IIconEditor.Init
         Using dialog As New TransferForm()
-            dialog.PopulateList(wm)
+            dialog.PopulateList(FolderList)
         End Using
     End Sub
 
@@ -43,7 +43,7 @@ Public Class ItemListHost
     End Sub
 
     Private Sub OnFolderDoubleClick(ByVal sender As Object, ByVal e As EventArgs)
-        If wm.SelectedItems.Count = 0 Then Return
+        If FolderList.SelectedItems.Count = 0 Then Return
         Using dialog As New TransferForm()
             dialog.ShowDialog(FindForm())
         End Using

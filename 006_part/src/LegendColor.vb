@@ -14,11 +14,11 @@ End Enum
 ''' <summary>
 ''' The colour of each partition kind in the legend
 ''' </summary>
-Public Class ColorConverter
+Public Class LegendColors
     Private Shared ReadOnly Colors As Color() = {Color.SteelBlue, Color.SeaGreen, Color.Goldenrod, Color.IndianRed,
                                                  Color.MediumPurple, Color.Gray, Color.White}
 
-    Public Shared Function a(ByVal kind As LegendColor) As Color
+    Public Shared Function ColorOf(ByVal kind As LegendColor) As Color
         Return Colors(kind)
     End Function
 End Class

@@ -38,7 +38,7 @@ Public Class LegendDialog
 
     Private Shared Sub DrawLegendBox(g As Graphics, label As Label, partitionType As LegendColor)
         Dim m_pen As New Pen(Color.Black)
-        Dim brush = (New Pen(ColorConverter.a(partitionType))).Brush
+        Dim brush = (New Pen(LegendColors.ColorOf(partitionType))).Brush
         g.FillRectangle(brush, label.Location.X - 30, label.Location.Y + 3, 20, 10)
         g.DrawRectangle(m_pen, label.Location.X - 30, label.Location.Y + 3, 20, 10)
     End Sub

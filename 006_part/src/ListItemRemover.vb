@@ -5,7 +5,7 @@ Public Module ListItemRemover
     ''' <summary>
     ''' Removes the selected rows
     ''' </summary>
-    Public Sub DeleteProcessias(ByVal list As ListView)
+    Public Sub RemoveSelected(ByVal list As ListView)
         For Each item As ListViewItem In list.SelectedItems.Cast(Of ListViewItem)().ToList()
             list.Items.Remove(item)
         Next

@@ -77,7 +77,7 @@ Public Class ReadingGroupPanel
                               ByVal phydata As EntryCatalog)
 
         Dim _group As New DevExpress.XtraEditors.GroupControl
-        _group.Text = data._Name().Replace("\", Localizator.SG.Tr(StringTable.Get("", 7), 2561))
+        _group.Text = data.Name().Replace("\", Localizator.SG.Tr(StringTable.Get("", 7), 2561))
         _group.Size = New Size(430, 10)
         Dim _index As Integer
         For _index = 0 To (data.attr().Length - 1)

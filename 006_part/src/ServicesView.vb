@@ -253,7 +253,7 @@ Public Class ServicesView
     Private Sub menOperProc1ReStart_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Start, AppConstants.ServiceScope.None)
+            Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Start, AppConstants.ServiceScope.None)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(1).Text = FileListLoader.GetStatusText(ServiceControllerStatus.Running)
             Else
@@ -268,7 +268,7 @@ Public Class ServicesView
     Private Sub menOperProc1Pause_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Stop, AppConstants.ServiceScope.None)
+            Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Stop, AppConstants.ServiceScope.None)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(1).Text = FileListLoader.GetStatusText(ServiceControllerStatus.Stopped)
             Else
@@ -283,7 +283,7 @@ Public Class ServicesView
     Private Sub menOperProc1Stop_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Automatic)
+            Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Automatic)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1786), 1786)
                 menOperProc1Start_EnabledChanged(sender, e)
@@ -313,7 +313,7 @@ Public Class ServicesView
     Private Sub menOperProc2Pause_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Manual)
+            Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Manual)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Delete$", 1778), 1778)
                 menOperProc1Start_EnabledChanged(sender, e)
@@ -329,7 +329,7 @@ Public Class ServicesView
     Private Sub menOperProc2Stop_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Disabled)
+            Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Disabled)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1779), 1779)
                 menOperProc1Start_EnabledChanged(sender, e)
@@ -353,9 +353,9 @@ Public Class ServicesView
                 If System.Windows.Forms.MessageBox.Show(Localizator.SG.Tr("$PreStopProcessandDeleteit$", 1817) & "$ShortSpace$" & slvwMain.SelectedItems(0).Text & "$Condition$", Localizator.SG.Tr("$AttentionQuestion$", 1818), System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No Then Exit Sub
             End If
             ' Удаляем
-            Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Delete, AppConstants.ServiceScope.None)
+            Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Delete, AppConstants.ServiceScope.None)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
-                ListItemRemover.DeleteProcessias(slvwMain)
+                ListItemRemover.RemoveSelected(slvwMain)
             Else
                 System.Windows.Forms.MessageBox.Show(rez & "$ShortSpace$", Localizator.SG.Tr("$Error$", 1527), System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
             End If
@@ -416,7 +416,7 @@ Public Class ServicesView
     Private Sub menOperProc2ReStart_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            Dim rez As String = AppConstants.QueryServiceStatus(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Stop, AppConstants.ServiceScope.None)
+            Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Stop, AppConstants.ServiceScope.None)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(1).Text = FileListLoader.GetStatusText(ServiceControllerStatus.Stopped)
             Else

@@ -15,10 +15,10 @@ Public Class TransferForm
 
         InitializeComponent()
         PictureEdit1.Image = ResourceImages.GetImage("key-add-48.ico")
-        If _listHost.wm.SelectedItems.Count <> 0 Then
-            Lb_SourceValue.Text = _listHost.wm.SelectedItems(0).Text
-            Lb_SourceArg.Text = _listHost.wm.SelectedItems(0).SubItems(1).Text
-            But_OK.Enabled = Not IsDefaultLocation(_listHost.wm.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
+        If _listHost.FolderList.SelectedItems.Count <> 0 Then
+            Lb_SourceValue.Text = _listHost.FolderList.SelectedItems(0).Text
+            Lb_SourceArg.Text = _listHost.FolderList.SelectedItems(0).SubItems(1).Text
+            But_OK.Enabled = Not IsDefaultLocation(_listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
         End If
         ApplyLocalizedText()
     End Sub
@@ -56,7 +56,7 @@ Public Class TransferForm
             If Lb_SourceArg.Text <> "" Then
                 Tx_Destination.Text = ret & Path.GetFileName(Lb_SourceArg.Text)
             Else
-                Tx_Destination.Text = ret & _listHost.wm.SelectedItems(0).Text
+                Tx_Destination.Text = ret & _listHost.FolderList.SelectedItems(0).Text
             End If
         End If
     End Sub
@@ -78,15 +78,15 @@ Public Class TransferForm
             Cursor = Cursors.WaitCursor
             Try
                 If Rg_KeyValueType.SelectedIndex.ToString() = "1" Then
-                    ExecuteTransfer("HKEY_CURRENT_USER", _listHost.wm.SelectedItems(0).SubItems(3).Text, _listHost.wm.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
+                    ExecuteTransfer("HKEY_CURRENT_USER", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
                 ElseIf Rg_KeyValueType.SelectedIndex.ToString() = "3" Then
-                    ExecuteTransfer("HKEY_LOCAL_MACHINE", _listHost.wm.SelectedItems(0).SubItems(3).Text, _listHost.wm.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
+                    ExecuteTransfer("HKEY_LOCAL_MACHINE", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
                 Else
-                    ExecuteTransfer("HKEY_CLASSES_ROOT", _listHost.wm.SelectedItems(0).SubItems(3).Text, _listHost.wm.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
+                    ExecuteTransfer("HKEY_CLASSES_ROOT", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
                 End If
                 Application.DoEvents()
-                _listHost.wm.Items.Clear()
-                PopulateList(_listHost.wm)
+                _listHost.FolderList.Items.Clear()
+                PopulateList(_listHost.FolderList)
                 ShellNotifier.NotifyAssociationChanged()
             Catch ex As Exception
                 ErrorLogger.LogToEventLog(ex)
@@ -467,14 +467,14 @@ Public Class TransferForm
         If MessageBox.Show(SG.Tr("Уверены, что хотите удалить переменную '", 1641) + Lb_SourceValue.Text + SG.Tr("'?", 1642), SG.Tr(SG.Tr("Удаление переменной", 1035), 1035), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.No Then
             Try
                 If Rg_KeyValueType.SelectedIndex.ToString() = "2" Then
-                    SaveRegistryEntry("HKEY_CURRENT_USER", _listHost.wm.SelectedItems(0).SubItems(3).Text, _listHost.wm.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
+                    SaveRegistryEntry("HKEY_CURRENT_USER", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
                 ElseIf Rg_KeyValueType.SelectedIndex.ToString() = "1" Then
-                    SaveRegistryEntry("HKEY_LOCAL_MACHINE", _listHost.wm.SelectedItems(0).SubItems(3).Text, _listHost.wm.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
+                    SaveRegistryEntry("HKEY_LOCAL_MACHINE", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
                 Else
-                    SaveRegistryEntry("HKEY_CURRENT_USER", _listHost.wm.SelectedItems(0).SubItems(3).Text, _listHost.wm.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
+                    SaveRegistryEntry("HKEY_CURRENT_USER", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
                 End If
-                _listHost.wm.Items.Clear()
-                PopulateList(_listHost.wm)
+                _listHost.FolderList.Items.Clear()
+                PopulateList(_listHost.FolderList)
                 ShellNotifier.NotifyAssociationChanged()
             Catch ex As Exception
                 ErrorLogger.LogToEventLog(ex)
