@@ -85,7 +85,7 @@ Partial Class ActionRowControl
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(223, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.BackColor = System.Drawing.Color.FromArgb(223, 240, 248)
         Me.Controls.Add(Me.grCaption)
         Me.ForeColor = System.Drawing.SystemColors.ActiveBorder
         Me.Name = "ComponentGroupControl"

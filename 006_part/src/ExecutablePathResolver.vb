@@ -28,17 +28,17 @@ Friend NotInheritable Class ExecutablePathResolver
         Else
           Return ""
         End If
-        Dim text2 As String = Trim(command.Split(New Char(0) {","c})(0))
-        If text2.StartsWith(StringTable.a(16, 1)) AndAlso text2.EndsWith(StringTable.a(9, 2)) Then
-          text2 = text2.Split(New Char(0) {""""c})(1)
+        Dim path As String = Trim(command.Split(New Char(0) {","c})(0))
+        If path.StartsWith(StringTable.a(16, 1)) AndAlso path.EndsWith(StringTable.a(9, 2)) Then
+          path = path.Split(New Char(0) {""""c})(1)
         End If
-        If text2.StartsWith(StringTable.a(56, 8)) Then
-          text2 = ExecutablePathResolver.GetSystemRoot()(0) & text2
+        If path.StartsWith(StringTable.a(56, 8)) Then
+          path = ExecutablePathResolver.GetSystemDriveRoot()(0) & path
         End If
-        If InStr(text2, StringTable.a(54, 8)) = 0 Then
-          text2 &= StringTable.a(44, 1)
+        If InStr(path, StringTable.a(54, 8)) = 0 Then
+          path &= StringTable.a(44, 1)
         End If
-        Return text2
+        Return path
       End If
     Catch
     End Try
@@ -62,22 +62,22 @@ Friend NotInheritable Class ExecutablePathResolver
         pathVariable = CStr(entry.Value)
       End If
     Next
-    For Each text As String In pathVariable.Split(New Char(0) {";"c})
-      Dim text2 As String
-      If text.EndsWith(StringTable.a(58, 0)) Then
-        text2 = text & fileName
+    For Each folder As String In pathVariable.Split(New Char(0) {";"c})
+      Dim candidate As String
+      If folder.EndsWith(StringTable.a(58, 0)) Then
+        candidate = folder & fileName
       Else
-        text2 = text & StringTable.a(54, 8) & fileName
+        candidate = folder & StringTable.a(54, 8) & fileName
       End If
-      If ExecutablePathResolver.PathExists(text2) Then
-        Return text2
+      If ExecutablePathResolver.PathExists(candidate) Then
+        Return candidate
       End If
     Next
     Return ""
   End Function
 
-  Private Shared Function GetSystemRoot() As String
-    Return IO.Directory.GetParent(IO.Directory.GetParent(Environment.SystemDirectory.ToString()).ToString()).ToString()
+  Private Shared Function GetSystemDriveRoot() As String
+    Return IO.Directory.GetParent(IO.Directory.GetParent(Environment.SystemDirectory).ToString()).ToString()
   End Function
 
   Public Shared Function ResolveExecutablePath(ByVal command As String) As String
@@ -111,8 +111,7 @@ Friend NotInheritable Class ExecutablePathResolver
       End If
       If Regex.IsMatch(command, StringTable.a(30, 7)) Then
         If command.EndsWith(StringTable.a(58, 0)) OrElse Not IO.Path.HasExtension(command) Then
-          command = command.Split(New Char(0) {";"c})(0)
-          Return command
+          Return command.Split(New Char(0) {";"c})(0)
         End If
       End If
     End If

@@ -417,12 +417,12 @@ Partial Public Class FileListLoader
                 item.SubItems.Add(StringTable.GetString("", 8))
                 item.SubItems.Add(Localizator.SG.Tr(StringTable.GetString("", 2), 1792))
             Else
-                Dim path As String = CStr(Registry.GetValue(StringTable.GetString("", 3) & service.ServiceName, StringTable.GetString("", 3), Localizator.SG.Tr(Localizator.SG.Tr(StringTable.GetString("", 6), 1664), 1664)))
+                Dim path As String = CStr(Registry.GetValue(StringTable.GetString("", 3) & service.ServiceName, StringTable.GetString("", 3), Localizator.SG.Tr(StringTable.GetString("", 6), 1664)))
                 item.SubItems.Add(path)
                 item.SubItems.Add(Localizator.SG.Tr(StringTable.GetString("", 0), 1792))
             End If
             If ProductInfo.Enabled Then
-                Dim extraValue As String = CStr(Registry.GetValue(StringTable.GetString("", 8) & service.ServiceName, StringTable.GetString("", 6), Localizator.SG.Tr(Localizator.SG.Tr(StringTable.GetString("", 6), 1664), 1664)))
+                Dim extraValue As String = CStr(Registry.GetValue(StringTable.GetString("", 8) & service.ServiceName, StringTable.GetString("", 6), Localizator.SG.Tr(StringTable.GetString("", 6), 1664)))
                 item.SubItems(5).Text = extraValue
             End If
         Catch ex As Exception

@@ -1,8 +1,4 @@
 Imports System.Management
-Imports System.Security.Principal
-Imports Microsoft.Win32
-Imports System.Runtime.InteropServices
-Imports System.ComponentModel
 Imports System.IO
 Imports System.Drawing
 Imports System.Windows.Forms
@@ -18,74 +14,74 @@ Partial Public Class FileListLoader
     End Sub
 
 
-    Public Sub PopulateListView(ByVal d As ListView, ByVal ImgList As ImageList)
+    Public Sub PopulateListView(ByVal list As ListView, ByVal images As ImageList)
 
         Try
             Application.DoEvents()
 
-            Dim SC As New List(Of ListViewItem) ' To hold the pre-built ListView Items
+            Dim rows As New List(Of ListViewItem) ' To hold the pre-built ListView Items
 
-            d.SmallImageList = ImgList
-            Dim SR(8) As String 'To hold the sub-items
+            list.SmallImageList = images
+            Dim columns(8) As String 'To hold the sub-items
 
 
-            d.Items.Clear()
+            list.Items.Clear()
             Application.DoEvents()
             _sourceItems = _host.GetInstances(Smart.Consts.DRTP + AppConstants.D_DEV)
 
-            For Each ll In _sourceItems
+            For Each instance In _sourceItems
                 Application.DoEvents()
-                _currentItem = ll
+                _currentItem = instance
                 Try
-                    SR(0) = _currentItem.Status.ToString()
-                    SR(1) = _currentItem.Name.ToString()
+                    columns(0) = _currentItem.Status.ToString()
+                    columns(1) = _currentItem.Name.ToString()
                     Application.DoEvents()
-                    SR(2) = _currentItem.Caption.ToString()
-                    SR(3) = _currentItem.PNPDeviceID.ToString()
-                    If InStr(SR(3).ToLower, Smart.Consts.IDESCSIDev & "\") > 0 AndAlso InStr(SR(3).ToLower, Smart.Consts.IDEDev) = 0 Then
-                        SR(3) = SR(3).Replace("\", Smart.Consts.IDEDev)
+                    columns(2) = _currentItem.Caption.ToString()
+                    columns(3) = _currentItem.PNPDeviceID.ToString()
+                    If InStr(columns(3).ToLower, Smart.Consts.IDESCSIDev & "\") > 0 AndAlso InStr(columns(3).ToLower, Smart.Consts.IDEDev) = 0 Then
+                        columns(3) = columns(3).Replace("\", Smart.Consts.IDEDev)
                     End If
-                    SR(7) = ExecutablePathResolver.GetPNPDeviceDriveLetter(SR(3))
+                    columns(7) = ExecutablePathResolver.GetPNPDeviceDriveLetter(columns(3))
 
                     Application.DoEvents()
 
-                    If SR(7) <> "" Then
-                        If ExecutablePathResolver.IsSystemDriveLetter(SR(7)) Then
-                            SR(4) = Localizator.SG.Tr(Localizator.SG.Tr(Smart.Consts.D_YES, 1034), 1034)
+                    If columns(7) <> "" Then
+                        If ExecutablePathResolver.IsSystemDriveLetter(columns(7)) Then
+                            columns(4) = Localizator.SG.Tr(Smart.Consts.D_YES, 1034)
                         Else
-                            SR(4) = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Smart.Consts.IDEDev, 1237), 1237), 1237), 1237), 1237), 1237)
+                            columns(4) = Localizator.SG.Tr(Smart.Consts.IDEDev, 1237)
                         End If
                     Else
-                        SR(4) = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Smart.Consts.D_YES, 1237), 1237), 1237), 1237), 1237), 1237)
+                        columns(4) = Localizator.SG.Tr(Smart.Consts.D_YES, 1237)
                     End If
 
                     Try
-                        SR(5) = GetFileDate(SR(7))
+                        columns(5) = GetFileDate(columns(7))
                         Application.DoEvents()
                     Catch ex As Exception
                         ErrorLogger.LogToEventLog(ex)
 
                     End Try
-                    SR(6) = ""
+                    columns(6) = ""
                     Application.DoEvents()
-                    SR(8) = _currentItem.PNPDeviceID.ToString()
+                    columns(8) = _currentItem.PNPDeviceID.ToString()
 
 
-                    Dim tl As New ListViewItem(SR)
+                    Dim item As New ListViewItem(columns)
 
 
-                    If SR(4) = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Smart.Consts.D_YES, 1237), 1237), 1237), 1237), 1237), 1237) Then
-                        tl.ForeColor = Color.Maroon
+                    If columns(4) = Localizator.SG.Tr(Smart.Consts.D_YES, 1237) Then
+                        item.ForeColor = Color.Maroon
                     End If
                     Application.DoEvents()
 
-                    Dim ic As System.Drawing.Icon = IconExtractor.GetFileIcon(SR(7), IconExtractor.IconSize.Small, "")
-                    If ic IsNot Nothing Then
-                        ImgList.Images.Add(ic)
-                        tl.ImageIndex = ImgList.Images.Count - 1
+                    Dim icon As System.Drawing.Icon = IconExtractor.GetFileIcon(columns(7), IconExtractor.IconSize.Small, "")
+                    If icon IsNot Nothing Then
+                        images.Images.Add(icon)
+                        item.ImageIndex = images.Images.Count - 1
                     End If
 
-                    SC.Add(tl)
+                    rows.Add(item)
                     Application.DoEvents()
                 Catch ex As Exception
                     ErrorLogger.LogToEventLog(ex)
@@ -94,23 +90,23 @@ Partial Public Class FileListLoader
             Next
 
 
-            d.BeginUpdate()
+            list.BeginUpdate()
 
-            For Each li As ListViewItem In SC
-                d.Items.Add(li)
+            For Each item As ListViewItem In rows
+                list.Items.Add(item)
             Next
 
-            d.EndUpdate()
+            list.EndUpdate()
 
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
-    Private Shared Function GetFileDate(ByVal f As String) As String
+    Private Shared Function GetFileDate(ByVal path As String) As String
         Try
-            Dim fi As New FileInfo(f)
-            Return fi.LastWriteTime.Date.ToShortDateString
+            Dim file As New FileInfo(path)
+            Return file.LastWriteTime.Date.ToShortDateString
         Catch
         End Try
         Return ""

@@ -116,15 +116,15 @@ Partial Public Class FileListLoader
         Next
         If vulnerable Then
             If noRisk Then
-                AddServiceRow(secondList, Localizator.SG.Tr(Localizator.SG.Tr("History", 1784), 1784), Localizator.SG.Tr("Uncertain", 1779), "uncertain", "risk")
+                AddServiceRow(secondList, Localizator.SG.Tr("History", 1784), Localizator.SG.Tr("Uncertain", 1779), "uncertain", "risk")
             Else
-                AddServiceRow(secondList, Localizator.SG.Tr(Localizator.SG.Tr("Uncertain", 1784), 1784), Localizator.SG.Tr("medium", 1779), "medium", "uncertain")
+                AddServiceRow(secondList, Localizator.SG.Tr("Uncertain", 1784), Localizator.SG.Tr("medium", 1779), "medium", "uncertain")
             End If
         Else
             If noRisk Then
-                AddServiceRow(secondList, Localizator.SG.Tr(Localizator.SG.Tr("risk", 1784), 1784), "risk", "risk", "Uncertain")
+                AddServiceRow(secondList, Localizator.SG.Tr("risk", 1784), "risk", "risk", "Uncertain")
             Else
-                AddServiceRow(secondList, Localizator.SG.Tr(Localizator.SG.Tr("History", 1784), 1784), "safe", "not found", "safe")
+                AddServiceRow(secondList, Localizator.SG.Tr("History", 1784), "safe", "not found", "safe")
             End If
         End If
     End Sub

@@ -30,27 +30,27 @@ Partial Public Class FileListLoader
         columns(2) = state
         columns(3) = description
 
-        Dim d As New System.Windows.Forms.ListViewItem(columns)
+        Dim item As New System.Windows.Forms.ListViewItem(columns)
 
         If startType = Localizator.SG.Tr("Автоматически", 1779) Then
-            d.Checked = True
-            d.SubItems.Item(4).Text = ""
+            item.Checked = True
+            item.SubItems.Item(4).Text = ""
         Else
-            d.SubItems.Item(4).Text = ""
+            item.SubItems.Item(4).Text = ""
         End If
 
         If state = "" Then
-            d.ForeColor = Color.Maroon
+            item.ForeColor = Color.Maroon
         Else
-            d.ForeColor = Color.Navy
+            item.ForeColor = Color.Navy
         End If
 
-        list.Items.Add(d)
+        list.Items.Add(item)
     End Sub
 
     Public Sub PopulateServiceList(ByVal list As ListView, ByVal images As ImageList)
         Dim services() As System.ServiceProcess.ServiceController
-        Dim li As System.Windows.Forms.ListViewItem
+        Dim item As System.Windows.Forms.ListViewItem
 
         services = System.ServiceProcess.ServiceController.GetServices
         list.SmallImageList = images
@@ -63,35 +63,35 @@ Partial Public Class FileListLoader
         For Each service In services
             Try
 
-                li = New ListViewItem(service.DisplayName, 0)     'building list of services
-                li.SubItems.Add(FileListLoader.GetStatusText(service.Status))        'state of service
+                item = New ListViewItem(service.DisplayName, 0)     'building list of services
+                item.SubItems.Add(FileListLoader.GetStatusText(service.Status))        'state of service
                 Dim StartUpType As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "Start", 3))
 
                 If Math.Abs(CDbl(StartUpType) - 2) < 0.01 Then
 
-                    li.SubItems.Add(Localizator.SG.Tr("Автоматически", 1777))
+                    item.SubItems.Add(Localizator.SG.Tr("Автоматически", 1777))
 
                 Else
 
                     If Math.Abs(CDbl(StartUpType) - 4) < 0.01 Then
-                        li.SubItems.Add(Localizator.SG.Tr("Отключена", 1779))
+                        item.SubItems.Add(Localizator.SG.Tr("Отключена", 1779))
                     Else
 
                         If Math.Abs(CDbl(StartUpType) - 3) < 0.01 Then
-                            li.SubItems.Add(Localizator.SG.Tr("Вручную", 1778))
+                            item.SubItems.Add(Localizator.SG.Tr("Вручную", 1778))
                         Else
-                            li.SubItems.Add(StartUpType)
+                            item.SubItems.Add(StartUpType)
                         End If
                     End If
                 End If
-                Dim ServiceDescription As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "ImagePath", Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("Описание отсутствует", 1237), 1237), 1237), 1237), 1237), 1237)))
-                li.SubItems.Add(ServiceDescription)        ' getting the service's binary path
-                li.SubItems.Add(FileListLoader.GetFileDate(ExecutablePathResolver.ResolveExecutablePath(ServiceDescription)))
+                Dim imagePath As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Services\" & service.ServiceName, "ImagePath", Localizator.SG.Tr("Описание отсутствует", 1237)))
+                item.SubItems.Add(imagePath)        ' getting the service's binary path
+                item.SubItems.Add(FileListLoader.GetFileDate(ExecutablePathResolver.ResolveExecutablePath(imagePath)))
 
-                Me.AddServiceSubItems(li, service)
-                li.SubItems.Add("")
-                li.ImageIndex = images.Images.Count - 1
-                list.Items.Add(li)
+                Me.AddServiceSubItems(item, service)
+                item.SubItems.Add("")
+                item.ImageIndex = images.Images.Count - 1
+                list.Items.Add(item)
 
             Catch ex As Exception
                 ErrorLogger.LogToEventLog(ex)

@@ -86,8 +86,8 @@ Public Class ItemDetailsPanel
 			lb38.Enabled = False
 			te44.Text = String.Format(Localizator.SG.Tr("", 1411), info.VideoInfo.AdapterLabel)
 			te43.Text = String.Format(Localizator.SG.Tr("", 1411), info.VideoInfo.CurrentRefresh)
-			te37.Text = String.Format(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("", 1411), 1411), 1411), 1411), info.VideoInfo.CurrentResolution)
-			te38.Text = String.Format(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("", 1411), 1411), 1411), 1411), info.VideoInfo.FileSystem)
+			te37.Text = String.Format(Localizator.SG.Tr("", 1411), info.VideoInfo.CurrentResolution)
+			te38.Text = String.Format(Localizator.SG.Tr("", 1411), info.VideoInfo.FileSystem)
 			te41.Enabled = False
 			lb31.Enabled = False
 			te42.Text = String.Format("", info.VideoInfo.DriverName)

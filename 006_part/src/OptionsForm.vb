@@ -104,8 +104,8 @@ Public Class OptionsForm
 
             For Each m_item As ListViewItem In CheckedList.Items
                 If (m_item.Checked.ToString.ToLower <> m_item.SubItems(4).Text.ToLower) Then
-                    If (m_item.Text = SG.Tr(SG.Tr(SG.cEventsViewerNameApp, 1784), 1784)) Then
-                        Me.m_lblCurrentName.Caption = SG.Tr(SG.Tr(SG.cEventsViewerNameApp, 1785), 1785)
+                    If (m_item.Text = SG.Tr(SG.cEventsViewerNameApp, 1784)) Then
+                        Me.m_lblCurrentName.Caption = SG.Tr(SG.cEventsViewerNameApp, 1785)
                         Application.DoEvents()
                         If (m_item.Checked) Then
                             m_browserMng.SetRun(SG.cBrowserIE, SG.cBrowserIE)
@@ -140,8 +140,8 @@ Public Class OptionsForm
             Next
 
             For Each m_item As ListViewItem In CheckedList.Items
-                If (m_item.Text = SG.Tr(SG.Tr(SG.cEventsViewerNameApp, 1784), 1784)) Then
-                    Me.m_lblCurrentName.Caption = SG.Tr(SG.Tr(SG.cEventsViewerNameApp, 1785), 1785)
+                If (m_item.Text = SG.Tr(SG.cEventsViewerNameApp, 1784)) Then
+                    Me.m_lblCurrentName.Caption = SG.Tr(SG.cEventsViewerNameApp, 1785)
                     Application.DoEvents()
                     m_browserMng.SetRun(SG.cBrowserOP, SG.Tr(SG.cBrowserText, 1777))
                     m_browserMng.SetRun(SG.cBrowserGO, SG.Tr(SG.cBrowserIE, 1777))
@@ -164,11 +164,11 @@ Public Class OptionsForm
 
     ' This text is shown if checked/unchecked
     Private Sub SecondaryList_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
-        If Not SecondaryList.Items(e.Index).Checked Then SecondaryList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.cEventsViewerNameApp, 1779) Else SecondaryList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.Tr(SG.cEventsViewer, 1786), 1786)
+        If Not SecondaryList.Items(e.Index).Checked Then SecondaryList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.cEventsViewerNameApp, 1779) Else SecondaryList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.cEventsViewer, 1786)
     End Sub
 
     Private Sub CheckedList_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
-        If Not CheckedList.Items(e.Index).Checked Then CheckedList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.cBrowserMF, 1779) Else CheckedList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.Tr(SG.cBrowserIE, 1786), 1786)
+        If Not CheckedList.Items(e.Index).Checked Then CheckedList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.cBrowserMF, 1779) Else CheckedList.Items(e.Index).SubItems(1).Text = SG.Tr(SG.cBrowserIE, 1786)
     End Sub
 
 

@@ -41,9 +41,9 @@ Public Class ServicesView
             popmenListProcess.Items.Add(Localizator.SG.Tr("$GoogleThis$", 1694), ResourceImages.GetImage("$GoogleImage$"), AddressOf menOperProc1Start_ItemClick)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$DisableProperty$", 1814), ResourceImages.GetImage("$DisablePropertyImage$"), AddressOf popmenStart)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$EnableProperty$", 1815), ResourceImages.GetImage("$EnablePropertyImage$"), AddressOf popmenStop)
-            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$Delete$", 1786), 1786), ResourceImages.GetImage("$DeleteImage$"), AddressOf popmenStartTypeAuto)
-            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$StartTypeManual$", 1778), 1778), ResourceImages.GetImage("$StartTypeManualImage$"), AddressOf popmenStartTypeManual)
-            popmenListProcess.Items.Add(Localizator.SG.Tr(Localizator.SG.Tr("$StartTypeDisabled$", 1779), 1779), ResourceImages.GetImage("$StartTypeDisabledImage$"), AddressOf popmenStartTypeDisabled)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$Delete$", 1786), ResourceImages.GetImage("$DeleteImage$"), AddressOf popmenStartTypeAuto)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$StartTypeManual$", 1778), ResourceImages.GetImage("$StartTypeManualImage$"), AddressOf popmenStartTypeManual)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$StartTypeDisabled$", 1779), ResourceImages.GetImage("$StartTypeDisabledImage$"), AddressOf popmenStartTypeDisabled)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$DeleteService$", 1307), ResourceImages.GetImage("$DeleteServiceImage$"), AddressOf barbtnStart_ItemClick)
             slvwMain.ContextMenuStrip = popmenListProcess
             barbtnRefresh.Glyph = ResourceImages.GetImage("$RunImage$")
@@ -86,27 +86,27 @@ Public Class ServicesView
         ColHeadParameters.Text = Localizator.SG.Tr("$Parameters$", 1825)
         ColHeadCaption.Text = Localizator.SG.Tr("$Description$", 1741)
         ColHeadId.Text = Localizator.SG.Tr("$Id$", 1826)
-        barMainMenu.BarName = Localizator.SG.Tr(Localizator.SG.Tr("$Menus$", 1081), 1081)
-        barMainMenu.Text = Localizator.SG.Tr(Localizator.SG.Tr("$WindowMenu$", 1081), 1081)
+        barMainMenu.BarName = Localizator.SG.Tr("$Menus$", 1081)
+        barMainMenu.Text = Localizator.SG.Tr("$WindowMenu$", 1081)
         barbtnRefresh.Caption = Localizator.SG.Tr("$RefreshTweaks$", 1243)
         barbtnFindInGoogle.Caption = Localizator.SG.Tr("$RunTweaksfromMenu$", 1694)
         barbtnOpenFolder.Caption = Localizator.SG.Tr("$DisableTweaksfromMenu$", 1827)
         barbtnRun.Caption = Localizator.SG.Tr("$EnableTweaks$", 1814)
-        barbutStop.Caption = Localizator.SG.Tr(Localizator.SG.Tr("$DeleteTweaksfromMenu$", 1815), 1815)
+        barbutStop.Caption = Localizator.SG.Tr("$DeleteTweaksfromMenu$", 1815)
         menStartTypeAuto.Caption = Localizator.SG.Tr("$Pause$", 1786)
         menStartTypeManual.Caption = Localizator.SG.Tr("$StopTweaks$", 1778)
         menStartTypeDisabled.Caption = Localizator.SG.Tr("$RestartMe$", 1779)
         barbtnDelete.Caption = Localizator.SG.Tr("$ListofFiles$", 1307)
         barsubTweaks.Caption = Localizator.SG.Tr("$Tweaks$", 1828)
-        barbtnRefreshStates.Caption = Localizator.SG.Tr(Localizator.SG.Tr("$BasicClassMode$", 1829), 1829)
-        barbtnRefreshSelected.Caption = Localizator.SG.Tr(Localizator.SG.Tr("$AdvancedClassMode$", 1813), 1813)
-        barToolBar.BarName = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Toolbar$", 1252), 1252), 1252)
-        barToolBar.Text = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$FileMenu$", 1252), 1252), 1252)
+        barbtnRefreshStates.Caption = Localizator.SG.Tr("$BasicClassMode$", 1829)
+        barbtnRefreshSelected.Caption = Localizator.SG.Tr("$AdvancedClassMode$", 1813)
+        barToolBar.BarName = Localizator.SG.Tr("$Toolbar$", 1252)
+        barToolBar.Text = Localizator.SG.Tr("$FileMenu$", 1252)
         menModeBasic.Caption = Localizator.SG.Tr("$Options$", 1099)
         menModeAdvanced.Caption = Localizator.SG.Tr("$Advanced$", 1830)
-        barbtnPause.Caption = Localizator.SG.Tr(Localizator.SG.Tr("$Delete$", 1815), 1815)
+        barbtnPause.Caption = Localizator.SG.Tr("$Delete$", 1815)
         menInfoAboutTool.Caption = Localizator.SG.Tr("$About$", 1264)
-        barbtnProperties.Caption = Localizator.SG.Tr(Localizator.SG.Tr("$PropertiesTweaks$", 1829), 1829)
+        barbtnProperties.Caption = Localizator.SG.Tr("$PropertiesTweaks$", 1829)
         barbtnProps.Caption = Localizator.SG.Tr("$Props$", 1813)
         barMainMenuBasic.BarName = Localizator.SG.Tr("$Main$", 1252)
         barMainMenuBasic.Text = Localizator.SG.Tr("$View$", 1252)
@@ -146,7 +146,7 @@ Public Class ServicesView
 
     Private Sub menOperProc1Start_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If slvwMain.SelectedItems.Count = 0 Then Exit Sub
-        If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1034), 1034), 1034) Then
+        If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr("$Pause$", 1034) Then
             Try
                 System.Diagnostics.Process.Start("$Process$", "$Explorer$" & ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
             Catch
@@ -231,7 +231,7 @@ Public Class ServicesView
 
     Private Sub menWindowErrorMessage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If slvwMain.SelectedItems.Count = 0 Then Exit Sub
-        If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Running$", 1034), 1034), 1034) Then
+        If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr("$Running$", 1034) Then
             Try
                 System.Diagnostics.Process.Start("$Running$", "$Media$" & ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
             Catch ex As Exception
@@ -285,7 +285,7 @@ Public Class ServicesView
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Automatic)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
-                slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1786), 1786)
+                slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr("$Pause$", 1786)
                 menOperProc1Start_EnabledChanged(sender, e)
             Else
                 System.Windows.Forms.MessageBox.Show(rez)
@@ -315,7 +315,7 @@ Public Class ServicesView
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Manual)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
-                slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Delete$", 1778), 1778)
+                slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr("$Delete$", 1778)
                 menOperProc1Start_EnabledChanged(sender, e)
             Else
                 System.Windows.Forms.MessageBox.Show(rez)
@@ -331,7 +331,7 @@ Public Class ServicesView
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Disabled)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
-                slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr(Localizator.SG.Tr("$Pause$", 1779), 1779)
+                slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr("$Pause$", 1779)
                 menOperProc1Start_EnabledChanged(sender, e)
             Else
                 System.Windows.Forms.MessageBox.Show(rez)
@@ -347,8 +347,8 @@ Public Class ServicesView
         Dim ItemIndex As Short
         ItemIndex = slvwMain.SelectedItems.Item(0).Index
         Try
-            If slvwMain.SelectedItems(0).SubItems(4).Text = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$TweaksisnotstopedDeleteProcessias$", 1034), 1034), 1034) Then
-                If System.Windows.Forms.MessageBox.Show(Localizator.SG.Tr("$StopProcessandDeleteit$", 1817) & "$LongSpace$" & slvwMain.SelectedItems(0).Text & "$Condition$", Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$AttentionQuestion$", 1818), 1818), 1818), System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No Then Exit Sub
+            If slvwMain.SelectedItems(0).SubItems(4).Text = Localizator.SG.Tr("$TweaksisnotstopedDeleteProcessias$", 1034) Then
+                If System.Windows.Forms.MessageBox.Show(Localizator.SG.Tr("$StopProcessandDeleteit$", 1817) & "$LongSpace$" & slvwMain.SelectedItems(0).Text & "$Condition$", Localizator.SG.Tr("$AttentionQuestion$", 1818), System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No Then Exit Sub
             Else
                 If System.Windows.Forms.MessageBox.Show(Localizator.SG.Tr("$PreStopProcessandDeleteit$", 1817) & "$ShortSpace$" & slvwMain.SelectedItems(0).Text & "$Condition$", Localizator.SG.Tr("$AttentionQuestion$", 1818), System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.No Then Exit Sub
             End If
@@ -399,7 +399,7 @@ Public Class ServicesView
         Try
             If AppConstants.ProcessWorkClass <> "$MSConfig$" Then
                 AppConstants.ProcessWorkClass = "$MSConfig$"
-                System.Windows.Forms.MessageBox.Show(Localizator.SG.Tr("$StopTweaksControls$", 1820) & System.Environment.NewLine & Localizator.SG.Tr("$SuperTweaksControls$", 1821), Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("$Warning$", 1818), 1818), 1818), System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning)
+                System.Windows.Forms.MessageBox.Show(Localizator.SG.Tr("$StopTweaksControls$", 1820) & System.Environment.NewLine & Localizator.SG.Tr("$SuperTweaksControls$", 1821), Localizator.SG.Tr("$Warning$", 1818), System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning)
                 RefreshList()
             End If
             menModeBasic.Border = BorderStyles.NoBorder

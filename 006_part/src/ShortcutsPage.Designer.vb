@@ -85,12 +85,12 @@ Partial Class ShortcutsPage
         '
         'toolsBar
         '
-        Me.toolsBar.BarName = Localizator.SG.Tr(Localizator.SG.Tr("Check", 1081), 1081)
+        Me.toolsBar.BarName = Localizator.SG.Tr("Check", 1081)
         Me.toolsBar.DockCol = 0
         Me.toolsBar.DockRow = 1
         Me.toolsBar.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
         Me.toolsBar.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(DevExpress.XtraBars.BarLinkUserDefines.PaintStyle, Me.changeIconItem, DevExpress.XtraBars.BarItemPaintStyle.CaptionInMenu), New DevExpress.XtraBars.LinkPersistInfo(DevExpress.XtraBars.BarLinkUserDefines.PaintStyle, Me.revertIconItem, "", True, True, True, 0, Nothing, DevExpress.XtraBars.BarItemPaintStyle.CaptionInMenu)})
-        Me.toolsBar.Text = Localizator.SG.Tr(Localizator.SG.Tr("Повреждения", 1081), 1081)
+        Me.toolsBar.Text = Localizator.SG.Tr("Повреждения", 1081)
         '
         'changeIconItem
         '
@@ -110,13 +110,13 @@ Partial Class ShortcutsPage
         '
         'mainMenuBar
         '
-        Me.mainMenuBar.BarName = Localizator.SG.Tr(Localizator.SG.Tr("Menu", 1252), 1252)
+        Me.mainMenuBar.BarName = Localizator.SG.Tr("Menu", 1252)
         Me.mainMenuBar.DockCol = 0
         Me.mainMenuBar.DockRow = 0
         Me.mainMenuBar.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
         Me.mainMenuBar.OptionsBar.MultiLine = True
         Me.mainMenuBar.OptionsBar.UseWholeRow = True
-        Me.mainMenuBar.Text = Localizator.SG.Tr(Localizator.SG.Tr("Проверить", 1252), 1252)
+        Me.mainMenuBar.Text = Localizator.SG.Tr("Проверить", 1252)
         '
         'shortcutsList
         '

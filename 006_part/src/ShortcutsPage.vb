@@ -20,12 +20,12 @@ Public Class ShortcutsPage
     ''' Локализация элементов управления
     ''' </summary>
     Public Sub ApplyLocalization() Implements IIconEditor.ApplyLocalization
-        toolsBar.BarName = Localizator.SG.Tr(Localizator.SG.Tr("Check", 1081), 1081)
-        toolsBar.Text = Localizator.SG.Tr(Localizator.SG.Tr("Повреждения", 1081), 1081)
+        toolsBar.BarName = Localizator.SG.Tr("Check", 1081)
+        toolsBar.Text = Localizator.SG.Tr("Повреждения", 1081)
         changeIconItem.Caption = Localizator.SG.Tr("&Восстановить", 1565)
         revertIconItem.Caption = Localizator.SG.Tr("&Починить сразу", 1608)
-        mainMenuBar.BarName = Localizator.SG.Tr(Localizator.SG.Tr("Menu", 1252), 1252)
-        mainMenuBar.Text = Localizator.SG.Tr(Localizator.SG.Tr("Проверить", 1252), 1252)
+        mainMenuBar.BarName = Localizator.SG.Tr("Menu", 1252)
+        mainMenuBar.Text = Localizator.SG.Tr("Проверить", 1252)
         keyColumn.Text = Localizator.SG.Tr("Ключ", 1610)
         valueColumn.Text = Localizator.SG.Tr("Значение", 1611)
         pathColumn.Text = Localizator.SG.Tr("Путь", 1612)

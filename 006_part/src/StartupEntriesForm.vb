@@ -49,12 +49,12 @@ Partial Public Class StartupEntriesForm
     Public Sub BuildColumns() Implements IIconEditor.Init
         Try
             ' Create table
-            dt.Columns.Add(Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238), GetType(Integer))
+            dt.Columns.Add(Localizator.SG.Tr("№", 1238), GetType(Integer))
             dt.Columns.Add(Localizator.SG.Tr("fItemExecute_btnPath", 1239), GetType(String))
             dt.Columns.Add(Localizator.SG.Tr("fItemExecute_btnLocation", 1240), GetType(Boolean))
             dt.Columns.Add(Localizator.SG.Tr("fItemExecute_lblName", 1241), GetType(String))
             dt.Columns.Add(Localizator.SG.Tr("fItemExecute_btnState", 1020), GetType(Boolean))
-            dt.Columns.Add(Localizator.SG.Tr(Localizator.SG.Tr("State", 1242), 1242), GetType(Boolean))
+            dt.Columns.Add(Localizator.SG.Tr("State", 1242), GetType(Boolean))
             dt.Columns.Add(Localizator.SG.Tr("fItemExecute_btnLastTime", 1221), GetType(String))
 
             LoadTable()
@@ -98,26 +98,26 @@ Partial Public Class StartupEntriesForm
         state.Name = Localizator.SG.Tr("fItemExecute_btnState", 1020)
 
         filePath.Caption = Localizator.SG.Tr("fItemExecute_btnPath", 1241)
-        filePath.FieldName = Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_lblName", 1241), 1241)
+        filePath.FieldName = Localizator.SG.Tr("fItemExecute_lblName", 1241)
 
         stateStatus.Caption = Localizator.SG.Tr("State", 1222)
         stateStatus.FieldName = Localizator.SG.Tr("State", 1242)
         stateStatus.Name = Localizator.SG.Tr("State", 1242)
 
-        action.Caption = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_msgActionForSelected", 1221), 1221), 1221)
-        action.FieldName = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_btnLastTime", 1221), 1221), 1221)
-        action.Name = Localizator.SG.Tr(Localizator.SG.Tr(Localizator.SG.Tr("fItemExecute_msgActionForSelected", 1221), 1221), 1221)
+        action.Caption = Localizator.SG.Tr("fItemExecute_msgActionForSelected", 1221)
+        action.FieldName = Localizator.SG.Tr("fItemExecute_btnLastTime", 1221)
+        action.Name = Localizator.SG.Tr("fItemExecute_msgActionForSelected", 1221)
         ' Set popup menu items states
-        bar1.BarName = Localizator.SG.Tr(Localizator.SG.Tr("fItemAutorun_popupMenu", 1081), 1081)
-        bar1.Text = Localizator.SG.Tr(Localizator.SG.Tr("fItemAutorun_popupMenu", 1081), 1081)
+        bar1.BarName = Localizator.SG.Tr("fItemAutorun_popupMenu", 1081)
+        bar1.Text = Localizator.SG.Tr("fItemAutorun_popupMenu", 1081)
 
         btnGoTo.Caption = Localizator.SG.Tr("aPopUp_gotoAutorunItem", 1243)
         btnShowProperties.Caption = Localizator.SG.Tr("fItemAutorun_showProperties", 1236)
         btnDelete.Caption = Localizator.SG.Tr("aPopUp_uninstallSelectedPrograms", 1221)
         header.Caption = Localizator.SG.Tr("fItemAutorun_btnAutorunManager", 1247)
 
-        mainMenuBar.BarName = Localizator.SG.Tr(Localizator.SG.Tr("fItemAutorun_mainMenu", 1252), 1252)
-        mainMenuBar.Text = Localizator.SG.Tr(Localizator.SG.Tr("fItemAutorun_mainMenu", 1252), 1252)
+        mainMenuBar.BarName = Localizator.SG.Tr("fItemAutorun_mainMenu", 1252)
+        mainMenuBar.Text = Localizator.SG.Tr("fItemAutorun_mainMenu", 1252)
 
         MyBase.pageTitle = Localizator.SG.Tr("fItemExecute_lblAutorunMngr", 1094)
     End Sub
@@ -185,7 +185,7 @@ Partial Public Class StartupEntriesForm
     Private Sub DeleteAutorunItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Dim itemName As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemExecute_btnPath", 1239)))
-            Dim itemINT As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(CInt(gridView.GetSelectedRows().GetValue(0)), Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238))))
+            Dim itemINT As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(CInt(gridView.GetSelectedRows().GetValue(0)), Localizator.SG.Tr("№", 1238))))
 
             Dim dialogRes As DialogResult = MessageBoxHelper.ShowQuestion(String.Format(Localizator.SG.Tr("fItemAutorun_delAutorunElementQuestion", 1216), itemName))
 
@@ -237,7 +237,7 @@ Partial Public Class StartupEntriesForm
         Try
             Cursor = Cursors.WaitCursor
             Dim rowHandle As Integer = DirectCast(args, DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs).RowHandle
-            Dim item As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(rowHandle, Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238))))
+            Dim item As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(rowHandle, Localizator.SG.Tr("№", 1238))))
             Dim itemState As String = gridView.GetRowCellDisplayText(rowHandle, stateStatus)
             Dim isItemOn As Boolean = (itemState = Boolean.TrueString)
             autorunBase.ChangeStateAutorun(item, isItemOn)
@@ -258,7 +258,7 @@ Partial Public Class StartupEntriesForm
 
     Private Sub gridView_CustomUnboundColumnData(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs)
         If e.Column.FieldName = Localizator.SG.Tr("aPopUp_fileIcon", 1250) AndAlso e.IsGetData Then
-            Dim unid As Integer = DirectCast(gridView.GetRowCellValue(e.RowHandle, Localizator.SG.Tr(Localizator.SG.Tr("№", 1238), 1238)), Integer)
+            Dim unid As Integer = DirectCast(gridView.GetRowCellValue(e.RowHandle, Localizator.SG.Tr("№", 1238)), Integer)
 
             If Me.autorunBase.iconCollection(unid) Is Nothing Then
                 Return

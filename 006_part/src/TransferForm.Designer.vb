@@ -119,12 +119,12 @@ Partial Class TransferForm
         '
         'Rg_KeyValueType
         '
-        Me.Rg_KeyValueType.EditValue = Localizator.SG.Tr(Localizator.SG.Tr("Обычный тип строки", 1646), 1646)
+        Me.Rg_KeyValueType.EditValue = Localizator.SG.Tr("Обычный тип строки", 1646)
         Me.Rg_KeyValueType.Location = New System.Drawing.Point(154, 125)
         Me.Rg_KeyValueType.Name = "Rg_KeyValueType"
         Me.Rg_KeyValueType.Properties.Appearance.ForeColor = System.Drawing.Color.Navy
         Me.Rg_KeyValueType.Properties.Appearance.Options.UseForeColor = True
-        Me.Rg_KeyValueType.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(Localizator.SG.Tr(Localizator.SG.Tr("Обычный тип строки", 1646), 1646), Localizator.SG.Tr("REG_SZ", 1647)), New DevExpress.XtraEditors.Controls.RadioGroupItem(Localizator.SG.Tr("Расширяемая строка", 1648), Localizator.SG.Tr("REG_EXPAND_SZ", 1649)), New DevExpress.XtraEditors.Controls.RadioGroupItem(Localizator.SG.Tr(Localizator.SG.Tr("Многострочное значение", 1650), 1650), Localizator.SG.Tr(Localizator.SG.Tr("REG_MULTI_SZ", 1650), 1650))})
+        Me.Rg_KeyValueType.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem(Localizator.SG.Tr("Обычный тип строки", 1646), Localizator.SG.Tr("REG_SZ", 1647)), New DevExpress.XtraEditors.Controls.RadioGroupItem(Localizator.SG.Tr("Расширяемая строка", 1648), Localizator.SG.Tr("REG_EXPAND_SZ", 1649)), New DevExpress.XtraEditors.Controls.RadioGroupItem(Localizator.SG.Tr("Многострочное значение", 1650), Localizator.SG.Tr("REG_MULTI_SZ", 1650))})
         Me.Rg_KeyValueType.Size = New System.Drawing.Size(352, 96)
         Me.Rg_KeyValueType.TabIndex = 7
         '

@@ -31,7 +31,7 @@ Public Class TransferForm
         Lb_Source.Text = SG.Tr("Исходный каталог:", 1643)
         Lb_Root.Text = SG.Tr("Имя переменной:", 1644)
         Lb_Destination.Text = SG.Tr("Новый целевой каталог:", 1645)
-        Rg_KeyValueType.EditValue = SG.Tr(SG.Tr("Обычный тип строки", 1646), 1646)
+        Rg_KeyValueType.EditValue = SG.Tr("Обычный тип строки", 1646)
         But_OK.Text = SG.Tr("RegEdit", 1608)
         Bt_MoveKeyValue.Text = SG.Tr("Переместить", 1269)
         Bt_Cancel.Text = SG.Tr("Отмена", 1016)
@@ -181,23 +181,23 @@ Public Class TransferForm
 
     Private Function Check_Destination() As Boolean
         If Tx_Destination.Text = "" Then
-            MessageBox.Show(SG.Tr("", 1616), SG.Tr(SG.Tr(SG.Tr(SG.Tr("", 1002), 1002), 1002), 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(SG.Tr("", 1616), SG.Tr("", 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Tx_Destination.Focus()
             Return False
         End If
         If Tx_Destination.Text.Length <= 3 Then
-            MessageBox.Show(SG.Tr("", 1617), SG.Tr(SG.Tr(SG.Tr(SG.Tr("", 1002), 1002), 1002), 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(SG.Tr("", 1617), SG.Tr("", 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Tx_Destination.Focus()
             Return False
         End If
         If Lb_SourceArg.Text <> "" Then
             Dim Destination_Drive As Char = Tx_Destination.Text(0)
             Dim Source_Drive As Char = Lb_SourceArg.Text(0)
-            If Destination_Drive.ToString().ToLower() = Source_Drive.ToString().ToLower() AndAlso MessageBox.Show(SG.Tr("", 1618), SG.Tr(SG.Tr("", 1035), 1035), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+            If Destination_Drive.ToString().ToLower() = Source_Drive.ToString().ToLower() AndAlso MessageBox.Show(SG.Tr("", 1618), SG.Tr("", 1035), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 Return False
             End If
             If Tx_Destination.Text.ToLower() = Lb_SourceArg.Text.ToLower() Then
-                MessageBox.Show(SG.Tr("", 1619), SG.Tr(SG.Tr(SG.Tr(SG.Tr("", 1002), 1002), 1002), 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(SG.Tr("", 1619), SG.Tr("", 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Tx_Destination.Focus()
                 Return False
             End If
@@ -461,10 +461,10 @@ Public Class TransferForm
 
     Private Sub ButtonDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Lb_SourceArg.Text = "" Then
-            MessageBox.Show(SG.Tr("Не выбрана переменная", 1640), SG.Tr(SG.Tr(SG.Tr(SG.Tr("Ошибка", 1002), 1002), 1002), 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(SG.Tr("Не выбрана переменная", 1640), SG.Tr("Ошибка", 1002), MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        If MessageBox.Show(SG.Tr("Уверены, что хотите удалить переменную '", 1641) + Lb_SourceValue.Text + SG.Tr("'?", 1642), SG.Tr(SG.Tr("Удаление переменной", 1035), 1035), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.No Then
+        If MessageBox.Show(SG.Tr("Уверены, что хотите удалить переменную '", 1641) + Lb_SourceValue.Text + SG.Tr("'?", 1642), SG.Tr("Удаление переменной", 1035), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.No Then
             Try
                 If Rg_KeyValueType.SelectedIndex.ToString() = "2" Then
                     SaveRegistryEntry("HKEY_CURRENT_USER", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
