@@ -91,7 +91,7 @@ Public Class FolderToolsTests
         File.WriteAllText(Path.Combine(temp, "d", "f.tmp"), "x")
         File.WriteAllText(Path.Combine(temp, "g.tmp"), "x")
         Environment.SetEnvironmentVariable("TEMP", temp)
-        Call New ShellIntegration().c()
+        Call New ShellIntegration().CleanUserTemp()
         Assert.Empty(Directory.GetFiles(temp, "*", SearchOption.AllDirectories))
     End Sub
 
@@ -117,7 +117,7 @@ Public Class FolderToolsTests
             host.Controls.Add(panel)
             host.Show()
             Dim tree As DevExpress.XtraTreeList.TreeList = Field(Of DevExpress.XtraTreeList.TreeList)(panel, "SmartLauncherApplication")
-            Field(Of ShellIntegration)(panel, "chm").se(tree, "", 4, Nothing)
+            Field(Of ShellIntegration)(panel, "chm").AddStartupValues(tree, "", 4, Nothing)
             tree.FocusedNode = Nothing
             TestWindow.Click(panel, "DeleteApplicationBarButtonItem_ItemClick")
             tree.FocusedNode = tree.FindNodeByFieldValue("ProgramFriendlyName", "TestDeleted")

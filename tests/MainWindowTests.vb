@@ -99,8 +99,8 @@ Public Class MainWindowTests
     Private Shared Function SwitchOf(ByVal window As Form, ByVal pages As ToolRibbonPage(), ByRef tweak As Interfaces.IBooleanTweaker) As OptionCheckEdit
         Dim entry As ToolEntry = pages(4).Entries(1)
         pages(4).RaiseItemSelected(entry)
-        Dim box As OptionCheckEdit = TestWindow.Find(Of OptionCheckEdit)(entry.Provider).First(Function(b) TypeOf b.b Is StickyKeysTweak)
-        tweak = box.b
+        Dim box As OptionCheckEdit = TestWindow.Find(Of OptionCheckEdit)(entry.Provider).First(Function(b) TypeOf b.Tweaker Is StickyKeysTweak)
+        tweak = box.Tweaker
         Return box
     End Function
 

@@ -10,7 +10,7 @@ Public Class ControlFactory
     Public Shared Function GenBool(ByVal tweak As Interfaces.IBooleanTweaker) As Control
         Dim box As New OptionCheckEdit()
         box.Text = tweak.Name
-        box.b = tweak
+        box.Tweaker = tweak
         Tips.SetToolTip(box, tweak.Description)
         SettingsPersistence.RegisterRestorable(box)
         Return box

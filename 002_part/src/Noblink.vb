@@ -7,7 +7,7 @@ Public Class Noblink
     Public Sub New()
         Dim tweak As New CursorBlinkOff()
         Text = tweak.Title
-        b = tweak
+        Tweaker = tweak
         SettingsPersistence.RegisterRestorable(Me)
     End Sub
 

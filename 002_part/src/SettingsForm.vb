@@ -7,11 +7,11 @@ Public Class SettingsForm
     Public Sub New()
         Dim confirmExit As New OptionCheckEdit()
         confirmExit.Text = Localizator.SG.Tr("Ask before exit", 2716)
-        confirmExit.b = New ConfirmExitSetting()
+        confirmExit.Tweaker = New ConfirmExitSetting()
         confirmExit.Dock = DockStyle.Top
         Dim fahrenheit As New OptionCheckEdit()
         fahrenheit.Text = Localizator.SG.Tr("BT_CF_FC", 1387)
-        fahrenheit.b = New NamedBooleanTweaker("configF", False)
+        fahrenheit.Tweaker = New NamedBooleanTweaker("configF", False)
         fahrenheit.Dock = DockStyle.Top
         Dim okButton As New Button()
         okButton.Text = Localizator.SG.Tr("OK", 1011)

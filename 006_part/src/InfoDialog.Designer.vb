@@ -45,7 +45,7 @@ Partial Class InfoDialog
         '
         'booleanCheckedComboBoxEdit1
         '
-        Me.optionCheckEdit.c = False
+        Me.optionCheckEdit.Inverted = False
         Me.optionCheckEdit.Location = New Global.System.Drawing.Point(12, 275)
         Me.optionCheckEdit.MaximumSize = New Global.System.Drawing.Size(1000, 30)
         Me.optionCheckEdit.Name = "BT_CF_FC"
@@ -59,8 +59,8 @@ Partial Class InfoDialog
         Me.optionCheckEdit.Properties.LookAndFeel.UseDefaultLookAndFeel = False
         Me.optionCheckEdit.Size = New Global.System.Drawing.Size(300, 19)
         Me.optionCheckEdit.TabIndex = 2
-        Me.optionCheckEdit.b = Nothing
-        Me.optionCheckEdit.a = True
+        Me.optionCheckEdit.Tweaker = Nothing
+        Me.optionCheckEdit.AppliesChanges = True
         '
         'TemperatureSettings
         '

@@ -6,7 +6,7 @@ Public Class InfoDialog
         If ProductInfo.IsDemoMode Then
             pictureBox.Image = ResourceImages.GetImage("AI_old.jpg")
         End If
-        optionCheckEdit.b = New NamedBooleanTweaker("configF", False)
+        optionCheckEdit.Tweaker = New NamedBooleanTweaker("configF", False)
         ApplyLocalization()
     End Sub
 

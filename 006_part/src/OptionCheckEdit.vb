@@ -6,15 +6,15 @@ Public Class OptionCheckEdit
     Implements Interfaces.IRefreshable, Interfaces.IRestorable
 
     ''' <summary>Writes the tweak when the box changes</summary>
-    Public a As Boolean = True
+    Public AppliesChanges As Boolean = True
     ''' <summary>Shows the tweak inverted: checked when its Value is False</summary>
-    Public c As Boolean
+    Public Inverted As Boolean
 
     Private _tweak As Interfaces.IBooleanTweaker
     Private _original As Boolean
     Private _loading As Boolean
 
-    Public Property b As Interfaces.IBooleanTweaker
+    Public Property Tweaker As Interfaces.IBooleanTweaker
         Get
             Return _tweak
         End Get
@@ -30,15 +30,15 @@ Public Class OptionCheckEdit
         If _tweak Is Nothing Then Return
         _loading = True
         Try
-            Checked = _tweak.Value Xor c
+            Checked = _tweak.Value Xor Inverted
         Finally
             _loading = False
         End Try
     End Sub
 
     Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
-        If Not _loading AndAlso a AndAlso _tweak IsNot Nothing Then
-            _tweak.Value = Checked Xor c
+        If Not _loading AndAlso AppliesChanges AndAlso _tweak IsNot Nothing Then
+            _tweak.Value = Checked Xor Inverted
             RefreshValue()
         End If
         MyBase.OnCheckedChanged(e)

@@ -5,7 +5,7 @@ Public Class OptionsForm
     Implements IIconEditor
 
     Private m_browserMng As FileListLoader
-    Private m_isIn As Boolean
+    Private m_isLoaded As Boolean
     Private m_itemList As ContextMenuStrip
 
 #Region " Windows Forms Designer generated code "
@@ -63,13 +63,13 @@ Public Class OptionsForm
         AppState.RunWithMessage(FindForm(), SG.Tr(SG.cBrowserText, 1781), New MethodInvoker(AddressOf View))
     End Sub
 
-    Public Property IsUpdating() As Boolean Implements IIconEditor.IsInitialized
+    Public Property IsLoaded() As Boolean Implements IIconEditor.IsInitialized
         Get
-            Return m_isIn
+            Return m_isLoaded
         End Get
 
         Set(ByVal Value As Boolean)
-            m_isIn = Value
+            m_isLoaded = Value
         End Set
     End Property
 

@@ -63,15 +63,15 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Public Property IsBusy() As Boolean Implements IIconEditor.IsInitialized
+    Public Property IsLoaded() As Boolean Implements IIconEditor.IsInitialized
         Get
-            Return mySpecialDemonstration
+            Return m_isLoaded
         End Get
         Set(ByVal value As Boolean)
-            mySpecialDemonstration = value
+            m_isLoaded = value
         End Set
     End Property
-    Private mySpecialDemonstration As Boolean
+    Private m_isLoaded As Boolean
 #End Region
 
 #Region "Локализация"

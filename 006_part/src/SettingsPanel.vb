@@ -167,21 +167,21 @@ Public NotInheritable Class SettingsPanel
                                              "\Documents and Settings"}
 
             'ДОБАВЛЯЕМ СЕМЕЙСТВО ПО ИМЕНИ ПАПКИ ДОЛЖНОГО ХРАНИТЬСЯ ПРИЛОЖЕНИЕ
-            chm.se(SmartLauncherApplication, "AppPath", "ProgramFolder", "ProgramFriendlyName", ProgramsPaths, 0)
+            chm.AddProgramFolders(SmartLauncherApplication, "AppPath", "ProgramFolder", "ProgramFriendlyName", ProgramsPaths, 0)
 
             'ДОБАВЛЯЕМ СЕМЕЙСТВО ПО ИМЕНИ ПАПКИ ДОЛЖНОГО ХРАНИТЬСЯ ПРИЛОЖЕНИЕ: ПЕРЕЙДИ К ПУТИ В РЕЕСТРЕ
-            chm.se(SmartLauncherApplication, "AppPath", "ProgramFolder", "ProgramFriendlyName", ProgramsPaths, 10)
+            chm.AddProgramFolders(SmartLauncherApplication, "AppPath", "ProgramFolder", "ProgramFriendlyName", ProgramsPaths, 10)
 
-            chm.se(SmartLauncherApplication, "", "", "", ProgramsPaths, 2)
-            chm.se(SmartLauncherApplication, "", "", "", ProgramsPaths, 2)
-            chm.se(SmartLauncherApplication, "", "", "", ProgramsPaths, 1)
-            chm.se(SmartLauncherApplication, "", Localizator.SG.Tr("", 1516), 4)
+            chm.AddProgramFolders(SmartLauncherApplication, "", "", "", ProgramsPaths, 2)
+            chm.AddProgramFolders(SmartLauncherApplication, "", "", "", ProgramsPaths, 2)
+            chm.AddProgramFolders(SmartLauncherApplication, "", "", "", ProgramsPaths, 1)
+            chm.AddRegisteredApplications(SmartLauncherApplication, "", Localizator.SG.Tr("", 1516), 4)
 
             'ДОБАВЛЯЕМ СЕМЕЙСТВО ПРИЛОЖЕНИЙ ПО РАСШИРЕНИЮ: СКРИПТ
-            chm.se(SmartLauncherApplication, Localizator.SG.Tr("", 1517), 5, DirectoryImageList)
+            chm.AddStartupValues(SmartLauncherApplication, Localizator.SG.Tr("", 1517), 5, DirectoryImageList)
 
             'ДОБАВЛЯЕМ СЕМЕЙСТВО ПРИЛОЖЕНИЙ ПО РАСШИРЕНИЮ: СКРИПТ ИЗ ПАПКИ РАСПОЛОЖЕНИЯ
-            chm.se(SmartLauncherApplication, "", Localizator.SG.Tr("", 1518), 6, DirectoryImageList)
+            chm.AddStartupValues(SmartLauncherApplication, "", Localizator.SG.Tr("", 1518), 6, DirectoryImageList)
 
             SmartLauncherApplication.ExpandAll()
             SmartLauncherApplication.EndUpdate()
@@ -205,13 +205,13 @@ Public NotInheritable Class SettingsPanel
                     Select Case SmartLauncherApplication.FocusedNode.GetValue("ProgramKeySubKey").ToString
 
                         Case "HKEY_CLASSES_ROOT"
-                            chm.se(Microsoft.Win32.Registry.ClassesRoot, SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyName"))
+                            chm.DeleteRegistration(Microsoft.Win32.Registry.ClassesRoot, SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyName"))
                         Case "HKEY_CURRENT_USER"
-                            chm.se(Microsoft.Win32.Registry.CurrentUser, SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyValueName"))
+                            chm.DeleteRegistration(Microsoft.Win32.Registry.CurrentUser, SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyValueName"))
 
                     End Select
 
-                Else : chm.c(SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyName"))
+                Else : chm.DeleteUnregisteredEntry(SmartLauncherApplication.FocusedNode.GetValue("ProgramKeyName"))
 
 
                 End If
@@ -236,18 +236,18 @@ Public NotInheritable Class SettingsPanel
             SmartLauncherApplication.Enabled = False
 
             EnableTroubleshootingToolsAutorunButton.Enabled = Not IsInFavorites("explorer.exe")
-            EnableSmartLauncherAutorunButton.Enabled = Not chm.b()
+            EnableSmartLauncherAutorunButton.Enabled = Not chm.IsInStartup()
             DisableWinPCareCenterOnSystemStartButton.Enabled = Not IsInFavorites("%windir%\Temp")
             DisableWinPCareCenterButton.Enabled = Not IsInFavorites("%appdata%\Mozilla\Firefox")
-            AvoidFakeAlertsProcessesControl.Enabled = Not chm.b("")
-            AvoidFakeAlertsButton.Enabled = Not chm.b("birthdayreminder")
+            AvoidFakeAlertsProcessesControl.Enabled = Not chm.IsInStartup("")
+            AvoidFakeAlertsButton.Enabled = Not chm.IsInStartup("birthdayreminder")
 
-            If chm.act Then
+            If chm.IsTaskbarLocked Then
                 EnableToolbarsLockButton.Text = Localizator.SG.Tr("", 1522)
             Else : EnableToolbarsLockButton.Text = Localizator.SG.Tr("", 1523)
             End If
 
-            If chm.b Then
+            If chm.IsInStartup Then
                 EnableQuickLaunchButton.Text = Localizator.SG.Tr("", 1524)
             Else : EnableQuickLaunchButton.Text = Localizator.SG.Tr("", 1525)
             End If
@@ -285,33 +285,33 @@ Public NotInheritable Class SettingsPanel
 #Region " Windows Events "
 
     Private Sub CleanRecyclersButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        chm.d()
+        chm.CleanRecycleBin()
         MessageBox.Show(Localizator.SG.Tr("", 1529), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub CleanTempFoldersButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        chm.c()
-        chm.e()
+        chm.CleanUserTemp()
+        chm.CleanWindowsTemp()
         MessageBox.Show(Localizator.SG.Tr("", 1528), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub CleanIECachesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        chm.g()
+        chm.CleanInternetCache()
         MessageBox.Show(Localizator.SG.Tr("", 1531), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub CleanBrowserHistoriesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        chm.f()
+        chm.CleanHistory()
         MessageBox.Show(Localizator.SG.Tr("", 1530), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub CleanFileRecentHistoriesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        chm.h()
+        chm.CleanRecentFiles()
         MessageBox.Show(Localizator.SG.Tr("", 1526), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub EnableTroubleshootingToolsAutorunButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If chm.se("", Localizator.SG.Tr("", 1532), "", "") = True Then
+        If chm.AddStartupEntry("", Localizator.SG.Tr("", 1532), "", "") = True Then
             OpenApplicationFolder()
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
             sender.Checked = False
@@ -320,7 +320,7 @@ Public NotInheritable Class SettingsPanel
     End Sub
 
     Private Sub AvoidFakeAlertsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If chm.se("") = True Then
+        If chm.AddStartupEntry("") = True Then
             OpenApplicationFolder()
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
             sender.Checked = False
@@ -328,7 +328,7 @@ Public NotInheritable Class SettingsPanel
     End Sub
 
     Private Sub DisableWinPCareCenterButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If chm.se("", Localizator.SG.Tr("", 1535), "", "") = True Then
+        If chm.AddStartupEntry("", Localizator.SG.Tr("", 1535), "", "") = True Then
             OpenApplicationFolder()
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
             sender.Checked = False
@@ -337,7 +337,7 @@ Public NotInheritable Class SettingsPanel
     End Sub
 
     Private Sub DisableWinPCareCenterOnSystemStartButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If chm.se("", Localizator.SG.Tr("", 1534), "", "") = True Then
+        If chm.AddStartupEntry("", Localizator.SG.Tr("", 1534), "", "") = True Then
             OpenApplicationFolder()
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
             sender.Checked = False
@@ -345,7 +345,7 @@ Public NotInheritable Class SettingsPanel
     End Sub
 
     Private Sub AvoidFakeAlertsProcessesControl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If chm.se("wpcsvc") = True Then
+        If chm.AddStartupEntry("wpcsvc") = True Then
             OpenApplicationFolder()
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
             sender.Checked = False
@@ -354,7 +354,7 @@ Public NotInheritable Class SettingsPanel
     End Sub
 
     Private Sub EnableSmartLauncherAutorunButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If chm.se() = True Then
+        If chm.AddStartupEntry() = True Then
             OpenApplicationFolder()
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
             sender.Checked = False
@@ -395,11 +395,11 @@ Public NotInheritable Class SettingsPanel
     Private Sub EnableToolbarsLockButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         If EnableToolbarsLockButton.Text = Localizator.SG.Tr("", 1523) Then
-            chm.act = True
+            chm.IsTaskbarLocked = True
             EnableToolbarsLockButton.Text = Localizator.SG.Tr("", 1522)
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            chm.act = False
+            chm.IsTaskbarLocked = False
             EnableToolbarsLockButton.Text = Localizator.SG.Tr("", 1523)
             MessageBox.Show(Localizator.SG.Tr("", 1538), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -408,11 +408,11 @@ Public NotInheritable Class SettingsPanel
 
     Private Sub EnableQuickLaunchButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If EnableQuickLaunchButton.Text = Localizator.SG.Tr("", 1525) Then
-            chm.b = True
+            chm.IsInStartup = True
             EnableQuickLaunchButton.Text = Localizator.SG.Tr("", 1524)
             MessageBox.Show(Localizator.SG.Tr("", 1533), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            chm.b = False
+            chm.IsInStartup = False
             EnableQuickLaunchButton.Text = Localizator.SG.Tr("", 1525)
             MessageBox.Show(Localizator.SG.Tr("", 1538), Localizator.SG.Tr("", 1527), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

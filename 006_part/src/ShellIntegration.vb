@@ -17,7 +17,7 @@ Public Class ShellIntegration
     ''' <summary>
     ''' A group of the program folders found under the given roots
     ''' </summary>
-    Public Sub se(ByVal tree As TreeList, ByVal pathField As String, ByVal folderField As String, ByVal nameField As String, ByVal roots As String(), ByVal kind As Integer)
+    Public Sub AddProgramFolders(ByVal tree As TreeList, ByVal pathField As String, ByVal folderField As String, ByVal nameField As String, ByVal roots As String(), ByVal kind As Integer)
         Dim group As Nodes.TreeListNode = AddGroup(tree, nameField, kind)
         For Each root As String In roots.Distinct()
             Dim folder As String = Environment.ExpandEnvironmentVariables(root)
@@ -31,7 +31,7 @@ Public Class ShellIntegration
     ''' <summary>
     ''' A group of the applications registered under HKCR\Applications
     ''' </summary>
-    Public Sub se(ByVal tree As TreeList, ByVal keyName As String, ByVal caption As String, ByVal kind As Integer)
+    Public Sub AddRegisteredApplications(ByVal tree As TreeList, ByVal keyName As String, ByVal caption As String, ByVal kind As Integer)
         Dim group As Nodes.TreeListNode = AddGroup(tree, caption, kind)
         Using apps As RegistryKey = Registry.ClassesRoot.OpenSubKey("Applications")
             If apps Is Nothing Then Return
@@ -45,14 +45,14 @@ Public Class ShellIntegration
     ''' <summary>
     ''' A group of the programs started with the user's session (HKCU Run values)
     ''' </summary>
-    Public Sub se(ByVal tree As TreeList, ByVal caption As String, ByVal kind As Integer, ByVal images As ImageList)
-        se(tree, RunKey, caption, kind, images)
+    Public Sub AddStartupValues(ByVal tree As TreeList, ByVal caption As String, ByVal kind As Integer, ByVal images As ImageList)
+        AddStartupValues(tree, RunKey, caption, kind, images)
     End Sub
 
     ''' <summary>
     ''' A group of the values of an HKCU key, each a program's command line
     ''' </summary>
-    Public Sub se(ByVal tree As TreeList, ByVal key As String, ByVal caption As String, ByVal kind As Integer, ByVal images As ImageList)
+    Public Sub AddStartupValues(ByVal tree As TreeList, ByVal key As String, ByVal caption As String, ByVal kind As Integer, ByVal images As ImageList)
         Dim group As Nodes.TreeListNode = AddGroup(tree, caption, kind)
         If key = "" Then key = RunKey
         Using values As RegistryKey = Registry.CurrentUser.OpenSubKey(key)
@@ -66,7 +66,7 @@ Public Class ShellIntegration
     ''' <summary>
     ''' Deletes an entry's registration: a key under HKCR, or a startup value under HKCU
     ''' </summary>
-    Public Sub se(ByVal hive As RegistryKey, ByVal name As Object)
+    Public Sub DeleteRegistration(ByVal hive As RegistryKey, ByVal name As Object)
         If hive Is Registry.ClassesRoot Then
             hive.DeleteSubKeyTree(CStr(name), False)
         Else
@@ -104,7 +104,7 @@ Public Class ShellIntegration
     ''' <summary>
     ''' Adds a program to the user's startup values (name, caption, command, arguments); True when written
     ''' </summary>
-    Public Function se(ByVal name As String, ByVal caption As String, ByVal command As String, ByVal arguments As String) As Boolean
+    Public Function AddStartupEntry(ByVal name As String, ByVal caption As String, ByVal command As String, ByVal arguments As String) As Boolean
         Try
             Using values As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKey)
                 values.SetValue(If(name = "", caption, name), (command & " " & arguments).Trim())
@@ -119,30 +119,30 @@ Public Class ShellIntegration
     ''' <summary>
     ''' Adds a program by name to the user's startup values
     ''' </summary>
-    Public Function se(ByVal name As String) As Boolean
-        Return se(name, name, name, "")
+    Public Function AddStartupEntry(ByVal name As String) As Boolean
+        Return AddStartupEntry(name, name, name, "")
     End Function
 
     ''' <summary>
     ''' Adds this program to the user's startup values
     ''' </summary>
-    Public Function se() As Boolean
-        Return se(Path.GetFileNameWithoutExtension(Application.ExecutablePath), "", Application.ExecutablePath, "")
+    Public Function AddStartupEntry() As Boolean
+        Return AddStartupEntry(Path.GetFileNameWithoutExtension(Application.ExecutablePath), "", Application.ExecutablePath, "")
     End Function
 
     ''' <summary>
     ''' Whether a program is among the user's startup values (this program when no name is given); setting it adds or removes this program
     ''' </summary>
-    Public Property b(Optional ByVal name As String = Nothing) As Boolean
+    Public Property IsInStartup(Optional ByVal name As String = Nothing) As Boolean
         Get
             If name Is Nothing Then name = Path.GetFileNameWithoutExtension(Application.ExecutablePath)
             Return Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, name, Nothing) IsNot Nothing
         End Get
         Set(ByVal value As Boolean)
             If value Then
-                se()
+                AddStartupEntry()
             Else
-                se(Registry.CurrentUser, If(name, Path.GetFileNameWithoutExtension(Application.ExecutablePath)))
+                DeleteRegistration(Registry.CurrentUser, If(name, Path.GetFileNameWithoutExtension(Application.ExecutablePath)))
             End If
         End Set
     End Property
@@ -150,7 +150,7 @@ Public Class ShellIntegration
     ''' <summary>
     ''' Whether the taskbar is locked (Explorer's TaskbarSizeMove = 0)
     ''' </summary>
-    Public Property act As Boolean
+    Public Property IsTaskbarLocked As Boolean
         Get
             Return CInt(Registry.GetValue("HKEY_CURRENT_USER\" & AdvancedKey, "TaskbarSizeMove", 1)) = 0
         End Get
@@ -166,48 +166,48 @@ Public Class ShellIntegration
     ''' <summary>
     ''' Empties the user's temporary folder (%TEMP%)
     ''' </summary>
-    Public Sub c()
+    Public Sub CleanUserTemp()
         Clean(Environment.GetEnvironmentVariable("TEMP"))
     End Sub
 
     ''' <summary>
     ''' Deletes the registration of an entry without a key name: it has none, so the caller only takes it off the tree
     ''' </summary>
-    Public Sub c(ByVal keyName As Object)
+    Public Sub DeleteUnregisteredEntry(ByVal keyName As Object)
     End Sub
 
     ''' <summary>
     ''' Empties the recycle bin of the system drive
     ''' </summary>
-    Public Sub d()
+    Public Sub CleanRecycleBin()
         Clean(Environment.ExpandEnvironmentVariables("%SystemDrive%\$Recycle.Bin"))
     End Sub
 
     ''' <summary>
     ''' Empties Windows' temporary folder
     ''' </summary>
-    Public Sub e()
+    Public Sub CleanWindowsTemp()
         Clean(Environment.ExpandEnvironmentVariables("%windir%\Temp"))
     End Sub
 
     ''' <summary>
     ''' Empties the browser history
     ''' </summary>
-    Public Sub f()
+    Public Sub CleanHistory()
         Clean(Environment.GetFolderPath(Environment.SpecialFolder.History))
     End Sub
 
     ''' <summary>
     ''' Empties the browser cache
     ''' </summary>
-    Public Sub g()
+    Public Sub CleanInternetCache()
         Clean(Environment.GetFolderPath(Environment.SpecialFolder.InternetCache))
     End Sub
 
     ''' <summary>
     ''' Empties the list of recently opened files
     ''' </summary>
-    Public Sub h()
+    Public Sub CleanRecentFiles()
         Clean(Environment.GetFolderPath(Environment.SpecialFolder.Recent))
     End Sub
 

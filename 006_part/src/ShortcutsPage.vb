@@ -3,7 +3,7 @@ Imports DevExpress.XtraBars
 Public Class ShortcutsPage
     Implements IIconEditor
 
-    Private _isModified As Boolean
+    Private _isLoaded As Boolean
     Private iconsMenu As ContextMenuStrip
 
     Public Sub New()
@@ -37,12 +37,12 @@ Public Class ShortcutsPage
         AppState.RunWithMessage(FindForm(), Localizator.SG.Tr("Отримання даних...", 1564), AddressOf BuildContextMenu)
     End Sub
 
-    Property IsModified() As Boolean Implements IIconEditor.IsInitialized
+    Property IsLoaded() As Boolean Implements IIconEditor.IsInitialized
         Get
-            Return _isModified
+            Return _isLoaded
         End Get
         Set(ByVal value As Boolean)
-            _isModified = value
+            _isLoaded = value
         End Set
     End Property
 

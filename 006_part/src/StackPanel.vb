@@ -9,7 +9,7 @@ Public Class StackPanel
     Private Shared ReadOnly WatermarkHeight As Integer
     Private Shared ReadOnly WatermarkWidth As Integer
 
-    Public Property IsFilterStorageNodeCollapsedWhenOpenning As Boolean Implements IIconEditor.IsInitialized
+    Public Property IsInitialized As Boolean Implements IIconEditor.IsInitialized
 
     Shared Sub New()
         Try

@@ -6,7 +6,7 @@ Partial Public Class StartupEntriesForm
 #Region "Fields"
     Private ReadOnly autorunBase As StartupItemStore
     Private count As Integer
-    Private mIsReady As Boolean
+    Private mIsLoaded As Boolean
 
     Private ReadOnly dt As DataTable = _
         New DataTable("Standard Autorun Manager")
@@ -36,12 +36,12 @@ Partial Public Class StartupEntriesForm
     End Sub
 #End Region
 
-    Public Property IsReady() As Boolean Implements IIconEditor.IsInitialized
+    Public Property IsLoaded() As Boolean Implements IIconEditor.IsInitialized
         Get
-            Return mIsReady
+            Return mIsLoaded
         End Get
         Set(ByVal value As Boolean)
-            mIsReady = value
+            mIsLoaded = value
         End Set
     End Property
 

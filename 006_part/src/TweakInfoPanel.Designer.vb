@@ -71,7 +71,7 @@ Partial Class TweakInfoPanel
     Me.CancelButton.Size = New Size(99, 19)
     Me.CancelButton.TabIndex = 10
     Me.CancelButton.Text = SG.Tr(StringTable.a(49, 0), 1307)
-    Me.TweakCheck.c = False
+    Me.TweakCheck.Inverted = False
     Me.TweakCheck.Location = New Point(0, 0)
     Me.TweakCheck.Name = StringTable.a(34, 2)
     Me.TweakCheck.Properties.Appearance.BackColor = Color.Transparent
@@ -84,8 +84,8 @@ Partial Class TweakInfoPanel
     Me.TweakCheck.Properties.LookAndFeel.UseDefaultLookAndFeel = False
     Me.TweakCheck.Size = New Size(48, 18)
     Me.TweakCheck.TabIndex = 7
-    Me.TweakCheck.b = Nothing
-    Me.TweakCheck.a = True
+    Me.TweakCheck.Tweaker = Nothing
+    Me.TweakCheck.AppliesChanges = True
     Me.FooterLabel.AutoEllipsis = True
     Me.FooterLabel.ForeColor = SystemColors.ControlDarkDark
     Me.FooterLabel.Location = New Point(-3, 90)

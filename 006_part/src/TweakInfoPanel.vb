@@ -12,7 +12,7 @@ Public Class TweakInfoPanel
     Me.TweakCheck.Properties.LookAndFeel.SkinName = StringTable.a(56, 4)
     Me.CancelButton.LookAndFeel.SkinName = StringTable.a(25, 1)
     Me.TitleLabel.Text = String.Format(SG.Tr(StringTable.a(44, 5), 1310), New Object(2) {app.Name(), app.Version(), app.Publisher()})
-    Me.TweakCheck.b = New NamedBooleanTweaker(String.Format(StringTable.a(20, 2), app.Name()))
+    Me.TweakCheck.Tweaker = New NamedBooleanTweaker(String.Format(StringTable.a(20, 2), app.Name()))
     Me.TweakCheck.Text = app.Name()
     Me.ApplyLocalization()
   End Sub
