@@ -21,8 +21,8 @@ Public Class OptionsForm
         m_browserMng = New FileListLoader
         m_itemList = New ContextMenuStrip(Me.components)
         m_itemList.ImageScalingSize = New Size(24, 24)
-        m_itemList.Items.Add(SG.Tr(SG.cBrowser, 1608), CType(ResourceImages.GetImage(SG.BTN_PIC_CLEAR_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTC_Click))
-        m_itemList.Items.Add(SG.Tr(SG.cEventsViewer, 1780), CType(ResourceImages.GetImage(SG.BTN_PIC_CLEARALL_16), Drawing.Image), New EventHandler(AddressOf Me.m_btnIconsTD_Click))
+        m_itemList.Items.Add(SG.Tr(SG.cBrowser, 1608), ResourceImages.GetImage(SG.BTN_PIC_CLEAR_16), New EventHandler(AddressOf Me.m_btnIconsTC_Click))
+        m_itemList.Items.Add(SG.Tr(SG.cEventsViewer, 1780), ResourceImages.GetImage(SG.BTN_PIC_CLEARALL_16), New EventHandler(AddressOf Me.m_btnIconsTD_Click))
         CheckedList.ContextMenuStrip = m_itemList
         m_barManager.AllowQuickCustomization = False
         m_barManager.AllowCustomization = False
@@ -59,8 +59,8 @@ Public Class OptionsForm
     Private Sub m_btnIconsTD_Click(ByVal sender As Object, ByVal e As EventArgs)
         m_btnIconsTD_Click(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
-    Public Sub SaveWithProgress() Implements IIconEditor.Init
-        AppState.RunWithMessage(FindForm(), SG.Tr(SG.cBrowserText, 1781), New MethodInvoker(AddressOf View))
+    Public Sub Init() Implements IIconEditor.Init
+        AppState.RunWithMessage(FindForm(), SG.Tr(SG.cBrowserText, 1781), New MethodInvoker(AddressOf FillLists))
     End Sub
 
     Public Property IsLoaded() As Boolean Implements IIconEditor.IsInitialized
@@ -172,7 +172,7 @@ Public Class OptionsForm
     End Sub
 
 
-    Private Sub View()
+    Private Sub FillLists()
 
         m_browserMng.PopulateLists(Me.SecondaryList, Me.CheckedList)
 

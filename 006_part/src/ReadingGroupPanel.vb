@@ -39,7 +39,7 @@ Public Class ReadingGroupPanel
             Dim _minColumnIndex As Integer = GetMinColumnIndex(_deviceColumns)
             Dim _positionY As Integer = GetColumnHeight(_deviceColumns(_minColumnIndex))
 
-            _groupControl.Location = New Point(_minColumnIndex * 425 + 10 * _minColumnIndex + mPanel.AutoScrollPosition.X, _positionY + mPanel.AutoScrollPosition.Y)
+            _groupControl.Location = New Point(_minColumnIndex * m_groupWidth + 10 * _minColumnIndex + mPanel.AutoScrollPosition.X, _positionY + mPanel.AutoScrollPosition.Y)
 
             _deviceColumns(_minColumnIndex).Add(_groupControl)
         Next
@@ -86,7 +86,7 @@ Public Class ReadingGroupPanel
             AddDataRow(_group, _index, _spd)
         Next
         m_groups.Add(_group)
-        m_groups.Sort(AddressOf CompareGroupBositions)
+        m_groups.Sort(AddressOf CompareGroupHeights)
         mPanel.Controls.Add(_group)
     End Sub
 
@@ -100,7 +100,7 @@ Public Class ReadingGroupPanel
     End Sub
 
 
-    Private Shared Function CompareGroupBositions(ByVal x As DevExpress.XtraEditors.GroupControl, _
+    Private Shared Function CompareGroupHeights(ByVal x As DevExpress.XtraEditors.GroupControl, _
                                                   ByVal y As DevExpress.XtraEditors.GroupControl) As Integer
         If x Is Nothing OrElse y Is Nothing Then Return 0
         If x Is y Then Return 0

@@ -42,10 +42,9 @@ Partial Public Class ReportDetailView
         Try
             If sysInfo.Hdds()(numberHardDisk).DeviceIconName() IsNot Nothing Then
                 pictureHDDS.BackgroundImage = _
-                    CType(
                         ResourceImages.GetImageFromAssembly(Assembly.GetAssembly(GetType(ReportDetailView)),
                                          "Resources." & sysInfo.Hdds()(numberHardDisk).DeviceIconName().ToLowerInvariant() &
-                                         ".ico"), Image)
+                                         ".ico")
             End If
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)

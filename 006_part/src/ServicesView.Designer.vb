@@ -133,8 +133,8 @@ Partial Class ServicesView
         Me.slvwMain.UseCompatibleStateImageBehavior = False
         Me.slvwMain.View = System.Windows.Forms.View.Details
         AddHandler Me.slvwMain.ColumnClick, AddressOf Me.slvwMain_ColumnClick
-        AddHandler Me.slvwMain.SelectedIndexChanged, AddressOf Me.menOperProc1Start_EnabledChanged
-        AddHandler Me.slvwMain.DoubleClick, AddressOf Me.menOptions_ItemClick
+        AddHandler Me.slvwMain.SelectedIndexChanged, AddressOf Me.slvwMain_SelectedIndexChanged
+        AddHandler Me.slvwMain.DoubleClick, AddressOf Me.slvwMain_DoubleClick
         AddHandler Me.slvwMain.Resize, AddressOf Me.ResizeMyControlsServices
         '
         'colservice
@@ -208,63 +208,63 @@ Partial Class ServicesView
         Me.barbtnRefresh.Caption = "Refresh"
         Me.barbtnRefresh.Id = 1
         Me.barbtnRefresh.Name = "barbtnRefresh"
-        AddHandler Me.barbtnRefresh.ItemClick, AddressOf Me.menWindowRefresh_ItemClick
+        AddHandler Me.barbtnRefresh.ItemClick, AddressOf Me.barbtnRefresh_ItemClick
         '
         'barbtnFindInGoogle
         '
         Me.barbtnFindInGoogle.Caption = "Find in Google"
         Me.barbtnFindInGoogle.Id = 6
         Me.barbtnFindInGoogle.Name = "barbtnFindInGoogle"
-        AddHandler Me.barbtnFindInGoogle.ItemClick, AddressOf Me.menWindowErrorMessage_ItemClick
+        AddHandler Me.barbtnFindInGoogle.ItemClick, AddressOf Me.barbtnFindInGoogle_ItemClick
         '
         'barbtnOpenFolder
         '
         Me.barbtnOpenFolder.Caption = "Browse"
         Me.barbtnOpenFolder.Id = 7
         Me.barbtnOpenFolder.Name = "barbtnOpenFolder"
-        AddHandler Me.barbtnOpenFolder.ItemClick, AddressOf Me.menDefragment_ItemClick
+        AddHandler Me.barbtnOpenFolder.ItemClick, AddressOf Me.barbtnOpenFolder_ItemClick
         '
         'barbtnRun
         '
         Me.barbtnRun.Caption = "Run"
         Me.barbtnRun.Id = 8
         Me.barbtnRun.Name = "barbtnRun"
-        AddHandler Me.barbtnRun.ItemClick, AddressOf Me.menOperProc1ReStart_ItemClick
+        AddHandler Me.barbtnRun.ItemClick, AddressOf Me.barbtnRun_ItemClick
         '
         'barbutStop
         '
         Me.barbutStop.Caption = "Stop"
         Me.barbutStop.Id = 19
         Me.barbutStop.Name = "barbutStop"
-        AddHandler Me.barbutStop.ItemClick, AddressOf Me.menOperProc2ReStart_ItemClick
+        AddHandler Me.barbutStop.ItemClick, AddressOf Me.barbutStop_ItemClick
         '
         'menStartTypeAuto
         '
         Me.menStartTypeAuto.Caption = "Automatically"
         Me.menStartTypeAuto.Id = 11
         Me.menStartTypeAuto.Name = "menStartTypeAuto"
-        AddHandler Me.menStartTypeAuto.ItemClick, AddressOf Me.menOperProc1Stop_ItemClick
+        AddHandler Me.menStartTypeAuto.ItemClick, AddressOf Me.menStartTypeAuto_ItemClick
         '
         'menStartTypeManual
         '
         Me.menStartTypeManual.Caption = "Manual"
         Me.menStartTypeManual.Id = 12
         Me.menStartTypeManual.Name = "menStartTypeManual"
-        AddHandler Me.menStartTypeManual.ItemClick, AddressOf Me.menOperProc2Pause_ItemClick
+        AddHandler Me.menStartTypeManual.ItemClick, AddressOf Me.menStartTypeManual_ItemClick
         '
         'menStartTypeDisabled
         '
         Me.menStartTypeDisabled.Caption = "Disabled"
         Me.menStartTypeDisabled.Id = 13
         Me.menStartTypeDisabled.Name = "menStartTypeDisabled"
-        AddHandler Me.menStartTypeDisabled.ItemClick, AddressOf Me.menOperProc2Stop_ItemClick
+        AddHandler Me.menStartTypeDisabled.ItemClick, AddressOf Me.menStartTypeDisabled_ItemClick
         '
         'barbtnDelete
         '
         Me.barbtnDelete.Caption = "Delete"
         Me.barbtnDelete.Id = 14
         Me.barbtnDelete.Name = "barbtnDelete"
-        AddHandler Me.barbtnDelete.ItemClick, AddressOf Me.menOperProc2Start_ItemClick
+        AddHandler Me.barbtnDelete.ItemClick, AddressOf Me.barbtnDelete_ItemClick
         '
         'barsubTweaks
         '
@@ -278,14 +278,14 @@ Partial Class ServicesView
         Me.barbtnRefreshStates.Caption = "Refresh all states"
         Me.barbtnRefreshStates.Id = 4
         Me.barbtnRefreshStates.Name = "barbtnRefreshStates"
-        AddHandler Me.barbtnRefreshStates.ItemClick, AddressOf Me.menWindowStarted_ItemClick
+        AddHandler Me.barbtnRefreshStates.ItemClick, AddressOf Me.barbtnRefreshStates_ItemClick
         '
         'barbtnRefreshSelected
         '
         Me.barbtnRefreshSelected.Caption = "Refresh selected"
         Me.barbtnRefreshSelected.Id = 5
         Me.barbtnRefreshSelected.Name = "barbtnRefreshSelected"
-        AddHandler Me.barbtnRefreshSelected.ItemClick, AddressOf Me.menWindowBreak_ItemClick
+        AddHandler Me.barbtnRefreshSelected.ItemClick, AddressOf Me.barbtnRefreshSelected_ItemClick
         '
         'barToolBar
         '
@@ -368,14 +368,14 @@ Partial Class ServicesView
         Me.barbtnPause.Caption = "Pause"
         Me.barbtnPause.Id = 9
         Me.barbtnPause.Name = "barbtnPause"
-        AddHandler Me.barbtnPause.ItemClick, AddressOf Me.menOperProc1Pause_ItemClick
+        AddHandler Me.barbtnPause.ItemClick, AddressOf Me.barbtnPause_ItemClick
         '
         'menInfoAboutTool
         '
         Me.menInfoAboutTool.Caption = "About"
         Me.menInfoAboutTool.Id = 15
         Me.menInfoAboutTool.Name = "menInfoAboutTool"
-        AddHandler Me.menInfoAboutTool.ItemClick, AddressOf Me.menOperProcStartType_ItemClick
+        AddHandler Me.menInfoAboutTool.ItemClick, AddressOf Me.menInfoAboutTool_ItemClick
         '
         'barbtnProperties
         '

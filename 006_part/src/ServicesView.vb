@@ -36,15 +36,15 @@ Public Class ServicesView
             ' Setup menu popup voice for ListView control -------------------------------
             popmenListProcess = New System.Windows.Forms.ContextMenuStrip()
             popmenListProcess.ImageScalingSize = New System.Drawing.Size(24, 24)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$Run$", 1243), ResourceImages.GetImage("$RunImage$"), AddressOf ResetProc_ItemClick)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$Run$", 1243), ResourceImages.GetImage("$RunImage$"), AddressOf popmenRefresh)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$Browse$", 1813), ResourceImages.GetImage("$BrowseImage$"), AddressOf popmenRefreshSelected)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$GoogleThis$", 1694), ResourceImages.GetImage("$GoogleImage$"), AddressOf menOperProc1Start_ItemClick)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$GoogleThis$", 1694), ResourceImages.GetImage("$GoogleImage$"), AddressOf popmenFindInGoogle)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$DisableProperty$", 1814), ResourceImages.GetImage("$DisablePropertyImage$"), AddressOf popmenStart)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$EnableProperty$", 1815), ResourceImages.GetImage("$EnablePropertyImage$"), AddressOf popmenStop)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$Delete$", 1786), ResourceImages.GetImage("$DeleteImage$"), AddressOf popmenStartTypeAuto)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$StartTypeManual$", 1778), ResourceImages.GetImage("$StartTypeManualImage$"), AddressOf popmenStartTypeManual)
             popmenListProcess.Items.Add(Localizator.SG.Tr("$StartTypeDisabled$", 1779), ResourceImages.GetImage("$StartTypeDisabledImage$"), AddressOf popmenStartTypeDisabled)
-            popmenListProcess.Items.Add(Localizator.SG.Tr("$DeleteService$", 1307), ResourceImages.GetImage("$DeleteServiceImage$"), AddressOf barbtnStart_ItemClick)
+            popmenListProcess.Items.Add(Localizator.SG.Tr("$DeleteService$", 1307), ResourceImages.GetImage("$DeleteServiceImage$"), AddressOf popmenDelete)
             slvwMain.ContextMenuStrip = popmenListProcess
             barbtnRefresh.Glyph = ResourceImages.GetImage("$RunImage$")
             barbtnFindInGoogle.Glyph = ResourceImages.GetImage("$EnableImage$")
@@ -120,31 +120,31 @@ Public Class ServicesView
 
 #Region "Обработчики клавиатуры"
 
-    Private Sub barbtnStart_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        menOperProc2Start_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+    Private Sub popmenDelete(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        barbtnDelete_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
 
     Private Sub popmenStartTypeDisabled(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        menOperProc2Stop_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+        menStartTypeDisabled_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
 
     Private Sub popmenStartTypeManual(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        menOperProc2Pause_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+        menStartTypeManual_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
 
     Private Sub popmenStartTypeAuto(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        menOperProc1Stop_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+        menStartTypeAuto_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
 
     Private Sub popmenStop(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        menOperProc2ReStart_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+        barbutStop_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
 
     Private Sub popmenStart(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        menOperProc1ReStart_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+        barbtnRun_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
 
-    Private Sub menOperProc1Start_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub popmenFindInGoogle(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr("$Pause$", 1034) Then
             Try
@@ -155,10 +155,10 @@ Public Class ServicesView
     End Sub
 
     Private Sub popmenRefreshSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        menWindowBreak_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+        barbtnRefreshSelected_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
     End Sub
 
-    Private Sub ResetProc_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub popmenRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs)
         RefreshList()
     End Sub
 
@@ -176,10 +176,10 @@ Public Class ServicesView
     End Sub
 
     Private Sub bworkStartType_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf NewMethod))
+        Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf RefreshAllStates))
     End Sub
 
-    Private Sub NewMethod()
+    Private Sub RefreshAllStates()
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             For Each SLitem As System.Windows.Forms.ListViewItem In slvwMain.Items
@@ -202,9 +202,9 @@ Public Class ServicesView
 
 #Region "Обрабтчики меню"
 
-    Private Sub menWindowRefresh_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnRefresh_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         RefreshList()
-    End Sub 'menWindowRefresh_ItemClick
+    End Sub 'barbtnRefresh_ItemClick
 
     Private Sub RefreshList()
         Try
@@ -217,19 +217,19 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menWindowBreak_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnRefreshSelected_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         FileListLoader.FillOneServiceState(slvwMain.SelectedItems(0), "")
     End Sub
 
-    Private Sub menWindowStarted_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnRefreshStates_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         menModeBasic.Enabled = False
         menModeAdvanced.Enabled = False
         slvwMain.Enabled = False
         bworkStartType.RunWorkerAsync()
     End Sub
 
-    Private Sub menWindowErrorMessage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnFindInGoogle_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         If slvwMain.SelectedItems(0).SubItems(4).Text <> Localizator.SG.Tr("$Running$", 1034) Then
             Try
@@ -241,7 +241,7 @@ Public Class ServicesView
         End If
     End Sub
 
-    Private Sub menDefragment_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnOpenFolder_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             ShellExecuteInfo.OpenPath(ExecutablePathResolver.ResolveExecutablePath(slvwMain.SelectedItems(0).SubItems(3).Text))
         Catch ex As Exception
@@ -250,7 +250,7 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menOperProc1ReStart_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnRun_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Start, AppConstants.ServiceScope.None)
@@ -265,7 +265,7 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menOperProc1Pause_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnPause_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Stop, AppConstants.ServiceScope.None)
@@ -280,13 +280,13 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menOperProc1Stop_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub menStartTypeAuto_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Automatic)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr("$Pause$", 1786)
-                menOperProc1Start_EnabledChanged(sender, e)
+                slvwMain_SelectedIndexChanged(sender, e)
             Else
                 System.Windows.Forms.MessageBox.Show(rez)
             End If
@@ -296,7 +296,7 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menOperProc1Start_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub slvwMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             If slvwMain.SelectedItems.Count > 0 Then
                 lblDescription.Text = slvwMain.SelectedItems(0).SubItems(5).Text
@@ -310,13 +310,13 @@ Public Class ServicesView
         ColumnSorter.SortMyColumns(slvwMain, e)
     End Sub
 
-    Private Sub menOperProc2Pause_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub menStartTypeManual_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Manual)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr("$Delete$", 1778)
-                menOperProc1Start_EnabledChanged(sender, e)
+                slvwMain_SelectedIndexChanged(sender, e)
             Else
                 System.Windows.Forms.MessageBox.Show(rez)
             End If
@@ -326,13 +326,13 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menOperProc2Stop_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub menStartTypeDisabled_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.ChangeStartType, AppConstants.ServiceScope.Disabled)
             If rez = Localizator.SG.Tr("$TweaksMustbeAdmin$", 1752) Then
                 slvwMain.SelectedItems(0).SubItems(2).Text = Localizator.SG.Tr("$Pause$", 1779)
-                menOperProc1Start_EnabledChanged(sender, e)
+                slvwMain_SelectedIndexChanged(sender, e)
             Else
                 System.Windows.Forms.MessageBox.Show(rez)
             End If
@@ -342,7 +342,7 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menOperProc2Start_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbtnDelete_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If slvwMain.SelectedItems.Count = 0 Then Exit Sub
         Dim ItemIndex As Short
         ItemIndex = slvwMain.SelectedItems.Item(0).Index
@@ -371,7 +371,7 @@ Public Class ServicesView
         slvwMain.Focus()
     End Sub
 
-    Private Sub menOperProcStartType_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub menInfoAboutTool_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -413,7 +413,7 @@ Public Class ServicesView
 
 #Region "Параметры"
 
-    Private Sub menOperProc2ReStart_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub barbutStop_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim rez As String = AppConstants.RunServiceAction(AppConstants.ProcessWorkClass, slvwMain.SelectedItems(0).Text, AppConstants.ServiceAction.Stop, AppConstants.ServiceScope.None)
@@ -428,10 +428,10 @@ Public Class ServicesView
         End Try
     End Sub
 
-    Private Sub menOptions_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub slvwMain_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-            menDefragment_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
+            barbtnOpenFolder_ItemClick(sender, TryCast(e, DevExpress.XtraBars.ItemClickEventArgs))
         Finally
             Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try

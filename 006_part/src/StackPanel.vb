@@ -155,7 +155,7 @@ Public Class StackPanel
                 Dim x As Integer = rowLocation.X
                 Dim prevRow = _rows(_rows.IndexOf(row) - 1)
                 Dim y As Integer = prevRow.Location.Y + prevRow.Size.Height
-                row.Location = New Point(x, y + 2)
+                row.Location = New Point(x, y + PaddingY)
             End If
         Next
     End Sub
@@ -236,8 +236,8 @@ Public Class StackPanel
             refreshable.RefreshValue()
         End If
 
-        For Each chilControl As Control In c.Controls
-            RefreshValueRecursively(chilControl)
+        For Each childControl As Control In c.Controls
+            RefreshValueRecursively(childControl)
         Next
     End Sub
 End Class
