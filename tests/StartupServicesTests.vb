@@ -46,7 +46,7 @@ Public Class StartupEntriesTests
     Public Sub DeleteRemovesTheEntryFromItsPlace()
         Registry.LocalMachine.CreateSubKey(RunKey.Replace("Run", "RunOnce")).SetValue("Once", "/bin/true")
         Dim store As New StartupItemStore()
-        store.DeleteAutorunByIndex(Entry(store, "Once"))
+        store.DeleteAutorun(Entry(store, "Once"))
         Assert.Null(Entry(store, "Once"))
         Assert.Null(Registry.LocalMachine.OpenSubKey(RunKey.Replace("Run", "RunOnce")).GetValue("Once"))
     End Sub

@@ -2,7 +2,7 @@ Public Class ReadingRow
 
     Private ReadOnly m_deviceIndex As Integer
     Private ReadOnly m_paramIndex As Integer
-    Public Sub New(ByVal da As EntryCatalog, ByVal device_index As Integer, ByVal param_index As Integer)
+    Public Sub New(ByVal catalog As EntryCatalog, ByVal device_index As Integer, ByVal param_index As Integer)
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
         Me.m_deviceIndex = device_index
@@ -15,7 +15,7 @@ Public Class ReadingRow
         lblValue.Text = Localizator.SG.Tr(StringTable.Get("", 8), 1398)
         lblWorst.Text = Localizator.SG.Tr(StringTable.Get("", 1), 1399)
 
-        UpdateValues(da)
+        UpdateValues(catalog)
     End Sub
 
     Private Shared Function GetStatus(ByVal data As Reading) As String
@@ -52,58 +52,58 @@ Public Class ReadingRow
         Return status
     End Function
 
-    Private Shared Function GetUnates(ByVal data As Reading) As String
-        Dim unates As String
+    Private Shared Function GetUnits(ByVal data As Reading) As String
+        Dim units As String
         Select Case data.Flags
             Case ReadingFlags.Good
-                unates = StringTable.Get("", 0)
+                units = StringTable.Get("", 0)
             Case ReadingFlags.Warning
-                unates = ""
+                units = ""
             Case ReadingFlags.Good3
-                unates = StringTable.Get("", 0)
+                units = StringTable.Get("", 0)
             Case ReadingFlags.Critical2
-                unates = Localizator.SG.Tr(StringTable.Get("", 1), 1396)
+                units = Localizator.SG.Tr(StringTable.Get("", 1), 1396)
             Case ReadingFlags.Warning2
-                unates = ""
+                units = ""
             Case ReadingFlags.Unknown3
-                unates = StringTable.Get("", 6)
+                units = StringTable.Get("", 6)
             Case ReadingFlags.Unknown2
-                unates = ""
+                units = ""
             Case ReadingFlags.good2
-                unates = StringTable.Get("", 2)
+                units = StringTable.Get("", 2)
             Case ReadingFlags.Unknown
-                unates = ""
+                units = ""
             Case ReadingFlags.Good5
-                unates = StringTable.Get("", 4)
+                units = StringTable.Get("", 4)
             Case ReadingFlags.Good4
-                unates = StringTable.Get("", 0)
+                units = StringTable.Get("", 0)
             Case ReadingFlags.OverHeatCritive
-                unates = "%"
+                units = "%"
             Case Else
-                unates = ""
+                units = ""
         End Select
-        Return unates
+        Return units
     End Function
 
 
-    Public Sub UpdateValues(ByVal da1 As EntryCatalog)
+    Public Sub UpdateValues(ByVal catalog As EntryCatalog)
         Try
-            Dim d As Reading = da1.Sections()(m_deviceIndex).attr()(m_paramIndex)
-            Dim _status As String = GetStatus(d)
+            Dim reading As Reading = catalog.Sections()(m_deviceIndex).attr()(m_paramIndex)
+            Dim _status As String = GetStatus(reading)
             Dim _statusTemp As String
             If _status.Length > 0 Then
                 If ProductInfo.UseFriendlyNames Then
-                    Dim _name As String = d.Name
+                    Dim _name As String = reading.Name
                     _name = _name.Replace(StringTable.Get("88CFD77AA0156B9535BE18DDC98A9A3142C289835C47010B63DB9D2758B4E95F2D30F0C5A7D74A2BBA24866F34EB52AD", 3), StringTable.Get("88CF2076A7", 6))
                     _name = _name.Replace(StringTable.Get("88CFFA6BA1", 1), StringTable.Get("88C9F07BBB030    e4c9871c7f2ba766f99b069a999b5fd457406b58b8c34386e7128490df1466$87628FC3CD", 4))
                     _name = _name.Replace(StringTable.Get("88CFA3248B03", 4), StringTable.Get("88CE4A7CA74A1e            385db4318651d566be18b49881948389391234310090f946a4c752f539704b8861c661    8ca325c0622c17137460555288303833LevelTransId0861a169350920655811148400d84459284106534209cd090197241227061994c637f00ISLanguageCodeIds2866ca53741943a588146913b369c56618acadb6f36ba7b84bf52ff7c1f21", 5))
                     _name = _name.Replace(StringTable.Get("88CFA3248B03", 4), StringTable.Get("88CE4A7CA74A1e919dc5843ffa921375765edef11383c1a75289dc7fbe997709790126331466f919437183b45b8cfc3296aa8002ee9915A867059782805bc3b1eae057756e", 8))
                     _name = _name.Replace(StringTable.Get("88CFA3248B03", 4), StringTable.Get("37FF", 2))
                     _statusTemp = String.Format(StringTable.Get("88CD2b24b255values81938f16b5698cfa1b297629c8cd39836374666349fb91d93917e62510e54a844b33", 3), _status, _name)
-                Else : _statusTemp = String.Format(StringTable.Get("88CF040CAF0E4292a2820a7c1faa388a1e44e22f028253b3bcd2b80ebb6e716e5e264f2eb36c1995   d70cb98f50a029739f1e3e78c566ac9d6411a8728cd6ea31a99bf90c65c5615776a1c3ea11a8efc13b47bc3de8916abff5fb8b166a208d610882b340e1cac09af329826Smart  ID  name:", 7), d.Name, _status)
+                Else : _statusTemp = String.Format(StringTable.Get("88CF040CAF0E4292a2820a7c1faa388a1e44e22f028253b3bcd2b80ebb6e716e5e264f2eb36c1995   d70cb98f50a029739f1e3e78c566ac9d6411a8728cd6ea31a99bf90c65c5615776a1c3ea11a8efc13b47bc3de8916abff5fb8b166a208d610882b340e1cac09af329826Smart  ID  name:", 7), reading.Name, _status)
                 End If
             Else
-                _statusTemp = d.Name
+                _statusTemp = reading.Name
             End If
             lblID.Text = _statusTemp
             If ProductInfo.UseFriendlyNames Then
@@ -136,16 +136,16 @@ Public Class ReadingRow
             Dim _worstFormating As String
             Dim _threshFormating As String
 
-            Dim _unates As String = GetUnates(d)
+            Dim _units As String = GetUnits(reading)
 
-            If d.Flags = ReadingFlags.Good5 Then
-                _valueFormating = String.Format(StringTable.Get("AF6C021A", 2), d.Value, (d.Value * 1.8 + 32))
-                _worstFormating = String.Format(StringTable.Get("2D910B1ACB3B", 8), d.Worst, (d.Worst * 1.8 + 32))
-                _threshFormating = String.Format(StringTable.Get("2D910B1ACB3B", 8), d.Threshold, (d.Threshold * 1.8 + 32))
+            If reading.Flags = ReadingFlags.Good5 Then
+                _valueFormating = String.Format(StringTable.Get("AF6C021A", 2), reading.Value, (reading.Value * 1.8 + 32))
+                _worstFormating = String.Format(StringTable.Get("2D910B1ACB3B", 8), reading.Worst, (reading.Worst * 1.8 + 32))
+                _threshFormating = String.Format(StringTable.Get("2D910B1ACB3B", 8), reading.Threshold, (reading.Threshold * 1.8 + 32))
             Else
-                _valueFormating = String.Format(StringTable.Get("AF6C021A", 1), d.Value, _unates)
-                _worstFormating = String.Format(StringTable.Get("2D910B1ACB", 5), d.Worst, _unates)
-                _threshFormating = String.Format(StringTable.Get("2D910B1ACB3B", 7), d.Threshold, _unates)
+                _valueFormating = String.Format(StringTable.Get("AF6C021A", 1), reading.Value, _units)
+                _worstFormating = String.Format(StringTable.Get("2D910B1ACB", 5), reading.Worst, _units)
+                _threshFormating = String.Format(StringTable.Get("2D910B1ACB3B", 7), reading.Threshold, _units)
             End If
             edValue.Text = _valueFormating
             edWorst.Text = _worstFormating

@@ -165,13 +165,13 @@ Partial Public Class ReportDetailView
     Private Sub VolumeReader(sysInfo As EntryCatalog,
                              volumeNumber As Integer,
                              volumeName As Control,
-                             volumeSerialNumberTextbox As Control,
-                             volumeFreeSpace As Control,
-                             textFreeSpace As Control, volumeFreeSpacePercent As Control)
-        volumeFreeSpacePercent.Enabled = True
-        textFreeSpace.Enabled = True
-        volumeFreeSpace.Enabled = True
-        volumeSerialNumberTextbox.Enabled = True
+                             fileSystemBox As Control,
+                             freeSpaceBox As Control,
+                             totalSpaceBox As Control, freePercentBox As Control)
+        freePercentBox.Enabled = True
+        totalSpaceBox.Enabled = True
+        freeSpaceBox.Enabled = True
+        fileSystemBox.Enabled = True
         volumeName.Enabled = True
 
 
@@ -189,10 +189,10 @@ Partial Public Class ReportDetailView
         End If
 
         volumeName.Text = String.Format(StringTable.Get("", 6), volume.Label(), tVolHint)
-        volumeSerialNumberTextbox.Text = volume.FsName() & Localizator.SG.Tr("Free disk space: ", 1441)
-        volumeFreeSpace.Text = StringTable.Get("", 0) & volume.FreeMb()
-        textFreeSpace.Text = volume.TotalMb() & Localizator.SG.Tr("Mb total available space", 2553)
-        volumeFreeSpacePercent.Text = volume.FreePercent() & Localizator.SG.Tr("% disk space is free", 1442)
+        fileSystemBox.Text = volume.FsName() & Localizator.SG.Tr("Free disk space: ", 1441)
+        freeSpaceBox.Text = StringTable.Get("", 0) & volume.FreeMb()
+        totalSpaceBox.Text = volume.TotalMb() & Localizator.SG.Tr("Mb total available space", 2553)
+        freePercentBox.Text = volume.FreePercent() & Localizator.SG.Tr("% disk space is free", 1442)
     End Sub
 
 

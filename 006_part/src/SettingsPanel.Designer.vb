@@ -35,7 +35,7 @@ Partial Class SettingsPanel
     Private BarDockControlBottom1 As DevExpress.XtraBars.BarDockControl
     Private BarDockControlTop1 As DevExpress.XtraBars.BarDockControl
     Private StandaloneBarManager1 As DevExpress.XtraBars.BarManager
-    Private StandaloneBarManager1_BarsArray_7 As DevExpress.XtraBars.Bar
+    Private StandaloneMainMenuBar As DevExpress.XtraBars.Bar
     Private SmartLauncherPanelControl As DevExpress.XtraEditors.PanelControl
     Private RightPanelGroupControlAppSettings As DevExpress.XtraEditors.GroupControl
     Private LocalPanelGroupControlIconsSettings As DevExpress.XtraEditors.GroupControl
@@ -87,7 +87,7 @@ Partial Class SettingsPanel
         Me.BarManagerDefaultBarAndDockingController = New DevExpress.XtraBars.DefaultBarAndDockingController(Me.components)
         Me.SoftImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.StandaloneBarManager1 = New DevExpress.XtraBars.BarManager(Me.components)
-        Me.StandaloneBarManager1_BarsArray_7 = New DevExpress.XtraBars.Bar()
+        Me.StandaloneMainMenuBar = New DevExpress.XtraBars.Bar()
         Me.BarDockControlTop1 = New DevExpress.XtraBars.BarDockControl()
         Me.BarDockControlBottom1 = New DevExpress.XtraBars.BarDockControl()
         Me.BarDockControlLeft1 = New DevExpress.XtraBars.BarDockControl()
@@ -364,24 +364,24 @@ Partial Class SettingsPanel
         '
         'StandaloneBarManager1
         '
-        Me.StandaloneBarManager1.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.StandaloneBarManager1_BarsArray_7})
+        Me.StandaloneBarManager1.Bars.AddRange(New DevExpress.XtraBars.Bar() {Me.StandaloneMainMenuBar})
         Me.StandaloneBarManager1.DockControls.Add(Me.BarDockControlTop1)
         Me.StandaloneBarManager1.DockControls.Add(Me.BarDockControlBottom1)
         Me.StandaloneBarManager1.DockControls.Add(Me.BarDockControlLeft1)
         Me.StandaloneBarManager1.DockControls.Add(Me.BarDockControlRight1)
         Me.StandaloneBarManager1.Form = Me
-        Me.StandaloneBarManager1.MainMenu = Me.StandaloneBarManager1_BarsArray_7
+        Me.StandaloneBarManager1.MainMenu = Me.StandaloneMainMenuBar
         Me.StandaloneBarManager1.MaxItemId = 0
         '
-        'StandaloneBarManager1_BarsArray_7
+        'StandaloneMainMenuBar
         '
-        Me.StandaloneBarManager1_BarsArray_7.BarName = ""
-        Me.StandaloneBarManager1_BarsArray_7.DockCol = 0
-        Me.StandaloneBarManager1_BarsArray_7.DockRow = 0
-        Me.StandaloneBarManager1_BarsArray_7.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
-        Me.StandaloneBarManager1_BarsArray_7.OptionsBar.MultiLine = True
-        Me.StandaloneBarManager1_BarsArray_7.OptionsBar.UseWholeRow = True
-        Me.StandaloneBarManager1_BarsArray_7.Text = ""
+        Me.StandaloneMainMenuBar.BarName = ""
+        Me.StandaloneMainMenuBar.DockCol = 0
+        Me.StandaloneMainMenuBar.DockRow = 0
+        Me.StandaloneMainMenuBar.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
+        Me.StandaloneMainMenuBar.OptionsBar.MultiLine = True
+        Me.StandaloneMainMenuBar.OptionsBar.UseWholeRow = True
+        Me.StandaloneMainMenuBar.Text = ""
         '
         'BarDockControlTop1
         '

@@ -71,8 +71,8 @@ Public NotInheritable Class SettingsPanel
         colProgramFriendlyName.Caption = Localizator.SG.Tr("", 1541)
         colProgramClassName.Caption = Localizator.SG.Tr("", 1542)
 
-        StandaloneBarManager1_BarsArray_7.BarName = Localizator.SG.Tr("", 1252)
-        StandaloneBarManager1_BarsArray_7.Text = Localizator.SG.Tr("", 1252)
+        StandaloneMainMenuBar.BarName = Localizator.SG.Tr("", 1252)
+        StandaloneMainMenuBar.Text = Localizator.SG.Tr("", 1252)
 
         RightPanelGroupControlAppSettings.Text = Localizator.SG.Tr("", 1543)
 

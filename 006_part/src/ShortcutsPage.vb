@@ -62,15 +62,15 @@ Public Class ShortcutsPage
             End If
         End If
         Try
-            Dim ifo As String = shortcutsList.SelectedItems(0).SubItems(2).Text
-            Dim fs As String = IconExtractor.ParseIconLocation(ifo)(0)
-            Dim iconIndex As Integer = CInt(IconExtractor.ParseIconLocation(ifo)(1))
-            Dim buf As New System.Text.StringBuilder(fs, 500)
+            Dim location As String = shortcutsList.SelectedItems(0).SubItems(2).Text
+            Dim iconFile As String = IconExtractor.ParseIconLocation(location)(0)
+            Dim iconIndex As Integer = CInt(IconExtractor.ParseIconLocation(location)(1))
+            Dim buf As New System.Text.StringBuilder(iconFile, 500)
             Dim result As Integer = IconExtractor.PickIconDlg(Me.Handle, buf, buf.Capacity, iconIndex)
-            fs = buf.ToString()
+            iconFile = buf.ToString()
             If Not (result = 0) Then
-                Dim newIcon As Icon = IconExtractor.LoadIcon(fs, iconIndex)
-                shortcutsList.SelectedItems(0).SubItems(2).Text = fs & "," & iconIndex
+                Dim newIcon As Icon = IconExtractor.LoadIcon(iconFile, iconIndex)
+                shortcutsList.SelectedItems(0).SubItems(2).Text = iconFile & "," & iconIndex
                 iconImages.Images.Add(newIcon)
                 System.Windows.Forms.Application.DoEvents()
                 shortcutsList.SelectedItems(0).ImageIndex = -1
@@ -92,11 +92,11 @@ Public Class ShortcutsPage
         Try
             If shortcutsList.SelectedItems.Count > 0 Then
                 changeIconItem.Enabled = True
-                Dim ifo As String = shortcutsList.SelectedItems(0).SubItems(2).Text
-                Dim ifo2 As String = shortcutsList.SelectedItems(0).SubItems(4).Text
+                Dim location As String = shortcutsList.SelectedItems(0).SubItems(2).Text
+                Dim backupLocation As String = shortcutsList.SelectedItems(0).SubItems(4).Text
                 If _
-                ifo2 <> "" Then
-                    If Environment.ExpandEnvironmentVariables(ifo).ToLower() <> Environment.ExpandEnvironmentVariables(ifo2).ToLower() Then
+                backupLocation <> "" Then
+                    If Environment.ExpandEnvironmentVariables(location).ToLower() <> Environment.ExpandEnvironmentVariables(backupLocation).ToLower() Then
                         revertIconItem.Enabled = True
                     Else
                         revertIconItem.Enabled = False
@@ -120,10 +120,10 @@ Public Class ShortcutsPage
             ShortcutStore.RemoveBackup(shortcutsList.SelectedItems(0).SubItems(3).Text)
             shortcutsList.SelectedItems(0).SubItems(2).Text = shortcutsList.SelectedItems(0).SubItems(4).Text
             shortcutsList.SelectedItems(0).SubItems(4).Text = ""
-            Dim ifo As String = shortcutsList.SelectedItems(0).SubItems(2).Text
-            Dim fs As String = IconExtractor.ParseIconLocation(ifo)(0)
-            Dim iconIndex As Integer = CInt(IconExtractor.ParseIconLocation(ifo)(1))
-            Dim newIcon As Icon = IconExtractor.LoadIcon(fs, iconIndex)
+            Dim location As String = shortcutsList.SelectedItems(0).SubItems(2).Text
+            Dim iconFile As String = IconExtractor.ParseIconLocation(location)(0)
+            Dim iconIndex As Integer = CInt(IconExtractor.ParseIconLocation(location)(1))
+            Dim newIcon As Icon = IconExtractor.LoadIcon(iconFile, iconIndex)
             iconImages.Images.Add(newIcon)
             System.Windows.Forms.Application.DoEvents()
             shortcutsList.SelectedItems(0).ImageIndex = -1

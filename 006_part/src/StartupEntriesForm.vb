@@ -185,14 +185,14 @@ Partial Public Class StartupEntriesForm
     Private Sub DeleteAutorunItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Dim itemName As String = gridView.GetRowCellDisplayText(CInt(gridView.GetSelectedRows().GetValue(0)), gridView.Columns(Localizator.SG.Tr("fItemExecute_btnPath", 1239)))
-            Dim itemINT As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(CInt(gridView.GetSelectedRows().GetValue(0)), Localizator.SG.Tr("№", 1238))))
+            Dim item As ListViewItem = autorunBase.execCollection(CInt(gridView.GetRowCellValue(CInt(gridView.GetSelectedRows().GetValue(0)), Localizator.SG.Tr("№", 1238))))
 
             Dim dialogRes As DialogResult = MessageBoxHelper.ShowQuestion(String.Format(Localizator.SG.Tr("fItemAutorun_delAutorunElementQuestion", 1216), itemName))
 
             If dialogRes = Windows.Forms.DialogResult.Yes Then
                 Try
                     Cursor = Cursors.WaitCursor
-                    autorunBase.DeleteAutorunByIndex(itemINT)
+                    autorunBase.DeleteAutorun(item)
                 Catch ex As Exception
                     ErrorLogger.LogToEventLog(ex)
                 Finally

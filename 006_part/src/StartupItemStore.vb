@@ -47,7 +47,7 @@ Public Class StartupItemStore
     ''' <summary>
     ''' Removes the entry from its place
     ''' </summary>
-    Public Sub DeleteAutorunByIndex(ByVal item As ListViewItem)
+    Public Sub DeleteAutorun(ByVal item As ListViewItem)
         Dim place As String = CurrentPlace(item)
         If IsKey(item) Then
             Using key As RegistryKey = OpenKey(place)

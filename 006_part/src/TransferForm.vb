@@ -77,9 +77,9 @@ Public Class TransferForm
         If Check_Destination() Then
             Cursor = Cursors.WaitCursor
             Try
-                If Rg_KeyValueType.SelectedIndex.ToString() = "1" Then
+                If Rg_KeyValueType.SelectedIndex = 1 Then
                     ExecuteTransfer("HKEY_CURRENT_USER", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
-                ElseIf Rg_KeyValueType.SelectedIndex.ToString() = "3" Then
+                ElseIf Rg_KeyValueType.SelectedIndex = 3 Then
                     ExecuteTransfer("HKEY_LOCAL_MACHINE", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
                 Else
                     ExecuteTransfer("HKEY_CLASSES_ROOT", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text, Tx_Destination.Text)
@@ -274,26 +274,25 @@ Public Class TransferForm
     End Function
 
     Public Function IsDefaultLocation(ByVal Reg_Value As String, ByVal Reg_Path As String) As Boolean
-        Dim Result As Boolean = False
         Dim Reg_Sector_In As String = "" ' Временная переменная для пути по умолчанию
-        Dim Reg_User_Name As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) ' Определяем путь к профилю текущего пользователя
+        Dim userProfile As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) ' Определяем путь к профилю текущего пользователя
         Reg_Value = Reg_Value.ToLower() ' Приводим все символы строки к нижнему регистру
         ' Определяем путь по умолчанию
         Select Case Reg_Value
             Case "allusersprofile"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "appdata"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "commonprogramfiles"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "commonprogramfiles(x86)"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "folderid_AdminTools"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "folderid_Fonts"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "folderid_InternetCache"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "folderid_ProgramFiles"
                 Reg_Sector_In = Path.GetPathRoot(Environment.SystemDirectory)
             Case "folderid_ProgramFilesX64"
@@ -303,19 +302,19 @@ Public Class TransferForm
             Case "folderid_Windows"
                 Reg_Sector_In = Path.GetPathRoot(Environment.SystemDirectory)
             Case "folder_downloads"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "local appdata"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "my music"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "my pictures"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "my video"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "personal"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "programdata"
-                Reg_Sector_In = Reg_User_Name + "\"
+                Reg_Sector_In = userProfile + "\"
             Case "programfiles"
                 Reg_Sector_In = Path.GetPathRoot(Environment.SystemDirectory)
             Case "programfiles(x86)"
@@ -334,12 +333,11 @@ Public Class TransferForm
                 If Reg_Path.ToLower() = Reg_Sector_In.ToLower() Then
                     Return True
                 End If
-                Result = False
             Catch ex As Exception
                 ErrorLogger.LogToEventLog(ex)
             End Try
         End If
-        Return Result
+        Return False
     End Function
 
 #End Region
@@ -466,9 +464,9 @@ Public Class TransferForm
         End If
         If MessageBox.Show(SG.Tr("Уверены, что хотите удалить переменную '", 1641) + Lb_SourceValue.Text + SG.Tr("'?", 1642), SG.Tr("Удаление переменной", 1035), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.No Then
             Try
-                If Rg_KeyValueType.SelectedIndex.ToString() = "2" Then
+                If Rg_KeyValueType.SelectedIndex = 2 Then
                     SaveRegistryEntry("HKEY_CURRENT_USER", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
-                ElseIf Rg_KeyValueType.SelectedIndex.ToString() = "1" Then
+                ElseIf Rg_KeyValueType.SelectedIndex = 1 Then
                     SaveRegistryEntry("HKEY_LOCAL_MACHINE", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
                 Else
                     SaveRegistryEntry("HKEY_CURRENT_USER", _listHost.FolderList.SelectedItems(0).SubItems(3).Text, _listHost.FolderList.SelectedItems(0).SubItems(2).Text, Lb_SourceArg.Text)
@@ -490,77 +488,77 @@ Public Class TransferForm
     Public Sub SaveRegistryEntry(ByVal Reg_Root As String, ByVal Reg_Key As String, ByVal Reg_Value As String, ByVal Reg_Sector As String)
         Dim KeyValue As String = "" ' Временная переменная для записываемого значения
         Dim Reg_Sector_Out As String = "" ' Временная переменная для целевого каталога
-        Dim Reg_User_Name As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) ' Определяем путь к профилю текущего пользователя
+        Dim userProfile As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) ' Определяем путь к профилю текущего пользователя
         Reg_Value = Reg_Value.ToLower() ' Приводим все символы строки к нижнему регистру
         ' Определяем пути для перемещения
         If Reg_Key = "HKEY_CURRENT_USER" Then
             Select Case Reg_Value
                 Case "allusersprofile"
                     KeyValue = "allusersprofile"
-                    Reg_Sector_Out = Reg_User_Name + "\Programdata"
+                    Reg_Sector_Out = userProfile + "\Programdata"
                 Case "appdata"
                     KeyValue = "appdata"
-                    Reg_Sector_Out = Reg_User_Name + "\AppData\Roaming"
+                    Reg_Sector_Out = userProfile + "\AppData\Roaming"
                 Case "commonprogramfiles"
                     KeyValue = "commonprogramfiles"
-                    Reg_Sector_Out = Reg_User_Name + "\Program"
+                    Reg_Sector_Out = userProfile + "\Program"
                 Case "commonprogramfiles(x86)"
                     KeyValue = "commonprogramfiles(x86)"
-                    Reg_Sector_Out = Reg_User_Name + "\Program (x86)"
+                    Reg_Sector_Out = userProfile + "\Program (x86)"
                 Case "folderid_AdminTools"
                     KeyValue = "tools"
-                    Reg_Sector_Out = Reg_User_Name + "\Application Data\Меню Пуск\Programs\Utilities"
+                    Reg_Sector_Out = userProfile + "\Application Data\Меню Пуск\Programs\Utilities"
                 Case "folderid_Fonts"
                     KeyValue = "fonts"
-                    Reg_Sector_Out = Reg_User_Name + "\System Data\Шрифты"
+                    Reg_Sector_Out = userProfile + "\System Data\Шрифты"
                 Case "folderid_InternetCache"
                     KeyValue = "cache"
-                    Reg_Sector_Out = Reg_User_Name + "\AppData\Local\Microsoft\Windows\Temporary Internet Files"
+                    Reg_Sector_Out = userProfile + "\AppData\Local\Microsoft\Windows\Temporary Internet Files"
                 Case "folderid_ProgramFiles"
                     KeyValue = "programfiles"
-                    Reg_Sector_Out = Reg_User_Name + "\Programs"
+                    Reg_Sector_Out = userProfile + "\Programs"
                 Case "folderid_ProgramFilesX64"
                     KeyValue = "increasedx64"
-                    Reg_Sector_Out = Reg_User_Name + "\Programx64"
+                    Reg_Sector_Out = userProfile + "\Programx64"
                 Case "folderid_ProgramFilesX86"
                     KeyValue = "programfilesx86"
-                    Reg_Sector_Out = Reg_User_Name + "\Programs (x86)"
+                    Reg_Sector_Out = userProfile + "\Programs (x86)"
                 Case "folderid_Windows"
                     KeyValue = "windows"
-                    Reg_Sector_Out = Reg_User_Name + "\Windows"
+                    Reg_Sector_Out = userProfile + "\Windows"
                 Case "folder_downloads"
                     KeyValue = "downloads"
-                    Reg_Sector_Out = Reg_User_Name + "\Downloads"
+                    Reg_Sector_Out = userProfile + "\Downloads"
                 Case "local appdata"
                     KeyValue = "localappdata"
-                    Reg_Sector_Out = Reg_User_Name + "\AppData\Local"
+                    Reg_Sector_Out = userProfile + "\AppData\Local"
                 Case "my music"
                     KeyValue = "music"
-                    Reg_Sector_Out = Reg_User_Name + "\My Documents\My Music"
+                    Reg_Sector_Out = userProfile + "\My Documents\My Music"
                 Case "my pictures"
                     KeyValue = "pictures"
-                    Reg_Sector_Out = Reg_User_Name + "\My Documents\My Pictures"
+                    Reg_Sector_Out = userProfile + "\My Documents\My Pictures"
                 Case "my video"
                     KeyValue = "video"
-                    Reg_Sector_Out = Reg_User_Name + "\My Documents\My Video"
+                    Reg_Sector_Out = userProfile + "\My Documents\My Video"
                 Case "personal"
                     KeyValue = "personal"
-                    Reg_Sector_Out = Reg_User_Name + "\My Documents"
+                    Reg_Sector_Out = userProfile + "\My Documents"
                 Case "programdata"
                     KeyValue = "programdata"
-                    Reg_Sector_Out = Reg_User_Name + "\Programdata"
+                    Reg_Sector_Out = userProfile + "\Programdata"
                 Case "programfiles"
                     KeyValue = "programfiles"
-                    Reg_Sector_Out = Reg_User_Name + "\Programs"
+                    Reg_Sector_Out = userProfile + "\Programs"
                 Case "programfiles(x86)"
                     KeyValue = "programfiles(x86)"
-                    Reg_Sector_Out = Reg_User_Name + "\Programs (x86)"
+                    Reg_Sector_Out = userProfile + "\Programs (x86)"
                 Case "systemroot"
                     KeyValue = "systemroot"
-                    Reg_Sector_Out = Reg_User_Name + "\Windows"
+                    Reg_Sector_Out = userProfile + "\Windows"
                 Case "windir"
                     KeyValue = "windir"
-                    Reg_Sector_Out = Reg_User_Name + "\Windows"
+                    Reg_Sector_Out = userProfile + "\Windows"
             End Select
         ElseIf Reg_Key = "HKEY_LOCAL_MACHINE" Then
             KeyValue = "BootDir"
