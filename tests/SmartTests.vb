@@ -69,10 +69,10 @@ Public Class SmartPanelTests
     Public Sub AnAttributeBelowItsThresholdFails()
         UseDisks(String.Format(Hdd, 38))
         Dim data As EntryCatalog = New SmartReaderSource().GetSnapshot()
-        Dim table As Reading() = data.Sections()(0).attr()
+        Dim table As Reading() = data.Sections()(0).Attributes()
         Assert.Equal(ReadingFlags.Critical2, table(0).Flags)
         Assert.Equal(ReadingFlags.Good, table(1).Flags)
-        Assert.Equal(ReadingFlags.Good5, table(2).Flags)
+        Assert.Equal(ReadingFlags.Temperature, table(2).Flags)
         Assert.Contains("Reallocated Sectors Count", Texts(New ReadingRow(data, 0, 0)))
         Assert.False(data.Hdds()(0).IsHealthy())
     End Sub

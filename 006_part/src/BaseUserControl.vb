@@ -13,7 +13,7 @@ Public Class BaseUserControl
         End Get
     End Property
 
-    Public Event ResizeEventHandler As EventHandler
+    Public Event Resized As EventHandler
     Public Event ToggleStateChanged As EventHandler
     Public Event CollapsedByStateChange As EventHandler
     Public Event CollapseCompleted As EventHandler
@@ -34,7 +34,7 @@ Public Class BaseUserControl
 
     Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
         MyBase.OnSizeChanged(e)
-        RaiseEvent ResizeEventHandler(Me, e)
+        RaiseEvent Resized(Me, e)
     End Sub
 
     ''' <summary>

@@ -63,7 +63,7 @@ Public Class Reading
         Raw = Long.Parse(row(5))
         If Id = ReadingSource.TemperatureId OrElse Id = ReadingSource.AirflowTemperatureId Then
             Value = CInt(Raw And &HFF)
-            Flags = ReadingFlags.Good5
+            Flags = ReadingFlags.Temperature
         Else
             Value = Integer.Parse(row(2))
             If Threshold > 0 AndAlso Value <= Threshold Then
@@ -78,7 +78,7 @@ Public Class Reading
 End Class
 
 ''' <summary>
-''' State of a SMART attribute: Critical2 is below its threshold now, Warning2 was below it once, Good5 is a temperature
+''' State of a SMART attribute: Critical2 is below its threshold now, Warning2 was below it once, Temperature marks a temperature reading
 ''' </summary>
 Public Enum ReadingFlags
     Good
@@ -90,7 +90,7 @@ Public Enum ReadingFlags
     Unknown2
     good2
     Unknown
-    Good5
+    Temperature
     Good4
     OverHeatCritive
 End Enum
@@ -120,7 +120,7 @@ Public Class Section
         Return _disk.Model()
     End Function
 
-    Public Function attr() As Reading()
+    Public Function Attributes() As Reading()
         Return _disk.SmartRaw()
     End Function
 End Class
@@ -174,7 +174,7 @@ Public Class ReadingSource
     End Function
 
     Private Function Temperatures() As IEnumerable(Of Single)
-        Return _readings.Where(Function(r) r.Flags = ReadingFlags.Good5).Select(Function(r) CSng(r.Value))
+        Return _readings.Where(Function(r) r.Flags = ReadingFlags.Temperature).Select(Function(r) CSng(r.Value))
     End Function
 
     Private Function RawOf(ByVal id As Integer) As Long

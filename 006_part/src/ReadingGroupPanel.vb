@@ -13,7 +13,7 @@ Public Class ReadingGroupPanel
 
         For index = 0 To (data.Sections().Length - 1)
             AddDeviceData(data.Sections()(index), index, data)
-            Me.Height = 27 + data.Sections()(index).attr().Length * 23
+            Me.Height = 27 + data.Sections()(index).Attributes().Length * 23
         Next
 
     End Sub
@@ -80,7 +80,7 @@ Public Class ReadingGroupPanel
         _group.Text = data.Name().Replace("\", Localizator.SG.Tr(StringTable.Get("", 7), 2561))
         _group.Size = New Size(430, 10)
         Dim _index As Integer
-        For _index = 0 To (data.attr().Length - 1)
+        For _index = 0 To (data.Attributes().Length - 1)
             Dim _spd As New ReadingRow(phydata, device_index, _index)
             m_smartPageData.Add(_spd)
             AddDataRow(_group, _index, _spd)

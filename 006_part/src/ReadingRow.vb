@@ -39,7 +39,7 @@ Public Class ReadingRow
                 status = Localizator.SG.Tr(StringTable.Get("", 3), 1392)
             Case ReadingFlags.Unknown
                 status = Localizator.SG.Tr(StringTable.Get("", 8), 1393)
-            Case ReadingFlags.Good5
+            Case ReadingFlags.Temperature
                 status = Localizator.SG.Tr(StringTable.Get("", 3), 1322)
             Case ReadingFlags.Good4
                 status = ""
@@ -73,7 +73,7 @@ Public Class ReadingRow
                 units = StringTable.Get("", 2)
             Case ReadingFlags.Unknown
                 units = ""
-            Case ReadingFlags.Good5
+            Case ReadingFlags.Temperature
                 units = StringTable.Get("", 4)
             Case ReadingFlags.Good4
                 units = StringTable.Get("", 0)
@@ -88,7 +88,7 @@ Public Class ReadingRow
 
     Public Sub UpdateValues(ByVal catalog As EntryCatalog)
         Try
-            Dim reading As Reading = catalog.Sections()(m_deviceIndex).attr()(m_paramIndex)
+            Dim reading As Reading = catalog.Sections()(m_deviceIndex).Attributes()(m_paramIndex)
             Dim _status As String = GetStatus(reading)
             Dim _statusTemp As String
             If _status.Length > 0 Then
@@ -138,7 +138,7 @@ Public Class ReadingRow
 
             Dim _units As String = GetUnits(reading)
 
-            If reading.Flags = ReadingFlags.Good5 Then
+            If reading.Flags = ReadingFlags.Temperature Then
                 _valueFormating = String.Format(StringTable.Get("AF6C021A", 2), reading.Value, (reading.Value * 1.8 + 32))
                 _worstFormating = String.Format(StringTable.Get("2D910B1ACB3B", 8), reading.Worst, (reading.Worst * 1.8 + 32))
                 _threshFormating = String.Format(StringTable.Get("2D910B1ACB3B", 8), reading.Threshold, (reading.Threshold * 1.8 + 32))

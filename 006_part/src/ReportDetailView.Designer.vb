@@ -19,40 +19,40 @@ Partial Class ReportDetailView
         Me.txtHDDModel = New DevExpress.XtraEditors.TextEdit()
         Me.cNameLabel = New DevExpress.XtraEditors.LabelControl()
         Me.txtHddSerialNumberLabel = New DevExpress.XtraEditors.LabelControl()
-        Me.osLabel = New DevExpress.XtraEditors.LabelControl()
-        Me.cPUNameLabel = New DevExpress.XtraEditors.LabelControl()
-        Me.cPUCoreNumText = New DevExpress.XtraEditors.LabelControl()
-        Me.cPUProcNumText = New DevExpress.XtraEditors.LabelControl()
-        Me.cPUProcSpeedText = New DevExpress.XtraEditors.LabelControl()
-        Me.SerialLabel = New DevExpress.XtraEditors.LabelControl()
+        Me.firmwareLabel = New DevExpress.XtraEditors.LabelControl()
+        Me.totalVolumesLabel = New DevExpress.XtraEditors.LabelControl()
+        Me.readsNotFoundLabel = New DevExpress.XtraEditors.LabelControl()
+        Me.writesNotFoundLabel = New DevExpress.XtraEditors.LabelControl()
+        Me.readsWritesLabel = New DevExpress.XtraEditors.LabelControl()
+        Me.writesPerSecondLabel = New DevExpress.XtraEditors.LabelControl()
         Me.rLabel2 = New DevExpress.XtraEditors.LabelControl()
         Me.rLabel1 = New DevExpress.XtraEditors.LabelControl()
         Me.hL1 = New DevExpress.XtraEditors.LabelControl()
         Me.hL2 = New DevExpress.XtraEditors.LabelControl()
-        Me.linkLabel4 = New DevExpress.XtraEditors.LabelControl()
+        Me.smartAttributesLabel = New DevExpress.XtraEditors.LabelControl()
         Me.txtHddSerialNumber = New DevExpress.XtraEditors.TextEdit()
-        Me.txtMainboard = New DevExpress.XtraEditors.TextEdit()
+        Me.txtFirmware = New DevExpress.XtraEditors.TextEdit()
         Me.txtTotalVolumes = New DevExpress.XtraEditors.TextEdit()
         Me.txtReadsStatistics = New DevExpress.XtraEditors.TextEdit()
         Me.txtWritesStatistics = New DevExpress.XtraEditors.TextEdit()
-        Me.txtCPUCacheL1 = New DevExpress.XtraEditors.TextEdit()
+        Me.txtReadsToWritesPercent = New DevExpress.XtraEditors.TextEdit()
         Me.txtMaxTemperature = New DevExpress.XtraEditors.TextEdit()
-        Me.txtRAMSlots = New DevExpress.XtraEditors.TextEdit()
+        Me.txtWritesPerSecond = New DevExpress.XtraEditors.TextEdit()
         Me.txtPowerCycleCount = New DevExpress.XtraEditors.TextEdit()
         Me.txtThermalCondition = New DevExpress.XtraEditors.TextEdit()
         Me.txtPoweredOnCount = New DevExpress.XtraEditors.TextEdit()
-        Me.txtlifeBattary = New DevExpress.XtraEditors.TextEdit()
+        Me.txtSmartAttributes = New DevExpress.XtraEditors.TextEdit()
         Me.groupHrdInfo = New DevExpress.XtraEditors.GroupControl()
         Me.pictureHDDS = New System.Windows.Forms.PictureBox()
-        Me.txtRamTotal = New DevExpress.XtraEditors.TextEdit()
-        Me.txtHddTotal = New DevExpress.XtraEditors.TextEdit()
+        Me.txtStatisticsCount = New DevExpress.XtraEditors.TextEdit()
+        Me.txtSmartAttributeCount = New DevExpress.XtraEditors.TextEdit()
         Me.labTotalVolume = New DevExpress.XtraEditors.LabelControl()
         Me.labVolumeInfo = New DevExpress.XtraEditors.LabelControl()
         Me.txtPartitionId = New DevExpress.XtraEditors.TextEdit()
         Me.txtTrackSize = New DevExpress.XtraEditors.TextEdit()
         Me.hL3 = New DevExpress.XtraEditors.LabelControl()
         Me.rLabel3 = New DevExpress.XtraEditors.LabelControl()
-        Me.batteryGroupBox = New DevExpress.XtraEditors.GroupControl()
+        Me.driveHealthGroupBox = New DevExpress.XtraEditors.GroupControl()
         Me.labelBatteryLife = New DevExpress.XtraEditors.LabelControl()
         Me.labelBatteryCurrent = New DevExpress.XtraEditors.LabelControl()
         Me.HL4 = New DevExpress.XtraEditors.LabelControl()
@@ -100,26 +100,26 @@ Partial Class ReportDetailView
         Me.pInfo = New ChartControl()
         CType(Me.txtHDDModel.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtHddSerialNumber.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtMainboard.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtFirmware.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtTotalVolumes.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtReadsStatistics.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtWritesStatistics.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtCPUCacheL1.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtReadsToWritesPercent.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtMaxTemperature.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtRAMSlots.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtWritesPerSecond.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtPowerCycleCount.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtThermalCondition.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtPoweredOnCount.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtlifeBattary.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtSmartAttributes.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.groupHrdInfo, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.groupHrdInfo.SuspendLayout()
         CType(Me.pictureHDDS, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtRamTotal.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.txtHddTotal.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtStatisticsCount.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.txtSmartAttributeCount.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtPartitionId.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtTrackSize.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.batteryGroupBox, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.batteryGroupBox.SuspendLayout()
+        CType(Me.driveHealthGroupBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.driveHealthGroupBox.SuspendLayout()
         CType(Me.txtAttrWorst6.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtAttrWorst5.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txtAttrName6.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -190,65 +190,65 @@ Partial Class ReportDetailView
         Me.txtHddSerialNumberLabel.TabIndex = 8
         Me.txtHddSerialNumberLabel.Text = StringTable.Get("", 8)
         '
-        'osLabel
+        'firmwareLabel
         '
-        Me.osLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
-        Me.osLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.osLabel.Location = New System.Drawing.Point(3, 84)
-        Me.osLabel.Name = StringTable.Get("", 8)
-        Me.osLabel.Size = New System.Drawing.Size(74, 13)
-        Me.osLabel.TabIndex = 9
-        Me.osLabel.Text = StringTable.Get("", 1)
+        Me.firmwareLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.firmwareLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.firmwareLabel.Location = New System.Drawing.Point(3, 84)
+        Me.firmwareLabel.Name = StringTable.Get("", 8)
+        Me.firmwareLabel.Size = New System.Drawing.Size(74, 13)
+        Me.firmwareLabel.TabIndex = 9
+        Me.firmwareLabel.Text = StringTable.Get("", 1)
         '
-        'cPUNameLabel
+        'totalVolumesLabel
         '
-        Me.cPUNameLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
-        Me.cPUNameLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.cPUNameLabel.Location = New System.Drawing.Point(3, 110)
-        Me.cPUNameLabel.Name = StringTable.Get("", 2)
-        Me.cPUNameLabel.Size = New System.Drawing.Size(74, 13)
-        Me.cPUNameLabel.TabIndex = 10
-        Me.cPUNameLabel.Text = StringTable.Get("", 2)
+        Me.totalVolumesLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.totalVolumesLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.totalVolumesLabel.Location = New System.Drawing.Point(3, 110)
+        Me.totalVolumesLabel.Name = StringTable.Get("", 2)
+        Me.totalVolumesLabel.Size = New System.Drawing.Size(74, 13)
+        Me.totalVolumesLabel.TabIndex = 10
+        Me.totalVolumesLabel.Text = StringTable.Get("", 2)
         '
-        'cPUCoreNumText
+        'readsNotFoundLabel
         '
-        Me.cPUCoreNumText.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
-        Me.cPUCoreNumText.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.cPUCoreNumText.Location = New System.Drawing.Point(240, 110)
-        Me.cPUCoreNumText.Name = StringTable.Get("", 7)
-        Me.cPUCoreNumText.Size = New System.Drawing.Size(86, 13)
-        Me.cPUCoreNumText.TabIndex = 11
-        Me.cPUCoreNumText.Text = StringTable.Get("", 3)
+        Me.readsNotFoundLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.readsNotFoundLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.readsNotFoundLabel.Location = New System.Drawing.Point(240, 110)
+        Me.readsNotFoundLabel.Name = StringTable.Get("", 7)
+        Me.readsNotFoundLabel.Size = New System.Drawing.Size(86, 13)
+        Me.readsNotFoundLabel.TabIndex = 11
+        Me.readsNotFoundLabel.Text = StringTable.Get("", 3)
         '
-        'cPUProcNumText
+        'writesNotFoundLabel
         '
-        Me.cPUProcNumText.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
-        Me.cPUProcNumText.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.cPUProcNumText.Location = New System.Drawing.Point(3, 136)
-        Me.cPUProcNumText.Name = StringTable.Get("", 3)
-        Me.cPUProcNumText.Size = New System.Drawing.Size(74, 17)
-        Me.cPUProcNumText.TabIndex = 12
-        Me.cPUProcNumText.Text = StringTable.Get("", 1)
+        Me.writesNotFoundLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.writesNotFoundLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.writesNotFoundLabel.Location = New System.Drawing.Point(3, 136)
+        Me.writesNotFoundLabel.Name = StringTable.Get("", 3)
+        Me.writesNotFoundLabel.Size = New System.Drawing.Size(74, 17)
+        Me.writesNotFoundLabel.TabIndex = 12
+        Me.writesNotFoundLabel.Text = StringTable.Get("", 1)
         '
-        'cPUProcSpeedText
+        'readsWritesLabel
         '
-        Me.cPUProcSpeedText.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
-        Me.cPUProcSpeedText.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.cPUProcSpeedText.Location = New System.Drawing.Point(3, 162)
-        Me.cPUProcSpeedText.Name = StringTable.Get("", 4)
-        Me.cPUProcSpeedText.Size = New System.Drawing.Size(74, 13)
-        Me.cPUProcSpeedText.TabIndex = 13
-        Me.cPUProcSpeedText.Text = StringTable.Get("", 7)
+        Me.readsWritesLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.readsWritesLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.readsWritesLabel.Location = New System.Drawing.Point(3, 162)
+        Me.readsWritesLabel.Name = StringTable.Get("", 4)
+        Me.readsWritesLabel.Size = New System.Drawing.Size(74, 13)
+        Me.readsWritesLabel.TabIndex = 13
+        Me.readsWritesLabel.Text = StringTable.Get("", 7)
         '
-        'SerialLabel
+        'writesPerSecondLabel
         '
-        Me.SerialLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
-        Me.SerialLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.SerialLabel.Location = New System.Drawing.Point(3, 188)
-        Me.SerialLabel.Name = StringTable.Get("", 2)
-        Me.SerialLabel.Size = New System.Drawing.Size(74, 13)
-        Me.SerialLabel.TabIndex = 14
-        Me.SerialLabel.Text = StringTable.Get("", 8)
+        Me.writesPerSecondLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.writesPerSecondLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.writesPerSecondLabel.Location = New System.Drawing.Point(3, 188)
+        Me.writesPerSecondLabel.Name = StringTable.Get("", 2)
+        Me.writesPerSecondLabel.Size = New System.Drawing.Size(74, 13)
+        Me.writesPerSecondLabel.TabIndex = 14
+        Me.writesPerSecondLabel.Text = StringTable.Get("", 8)
         '
         'rLabel2
         '
@@ -290,15 +290,15 @@ Partial Class ReportDetailView
         Me.hL2.TabIndex = 18
         Me.hL2.Text = StringTable.Get("", 4)
         '
-        'linkLabel4
+        'smartAttributesLabel
         '
-        Me.linkLabel4.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
-        Me.linkLabel4.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.linkLabel4.Location = New System.Drawing.Point(3, 240)
-        Me.linkLabel4.Name = StringTable.Get("", 8)
-        Me.linkLabel4.Size = New System.Drawing.Size(74, 13)
-        Me.linkLabel4.TabIndex = 19
-        Me.linkLabel4.Text = StringTable.Get("", 8)
+        Me.smartAttributesLabel.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+        Me.smartAttributesLabel.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.smartAttributesLabel.Location = New System.Drawing.Point(3, 240)
+        Me.smartAttributesLabel.Name = StringTable.Get("", 8)
+        Me.smartAttributesLabel.Size = New System.Drawing.Size(74, 13)
+        Me.smartAttributesLabel.TabIndex = 19
+        Me.smartAttributesLabel.Text = StringTable.Get("", 8)
         '
         'txtHddSerialNumber
         '
@@ -312,17 +312,17 @@ Partial Class ReportDetailView
         Me.txtHddSerialNumber.Size = New System.Drawing.Size(160, 20)
         Me.txtHddSerialNumber.TabIndex = 20
         '
-        'txtMainboard
+        'txtFirmware
         '
-        Me.txtMainboard.Location = New System.Drawing.Point(80, 81)
-        Me.txtMainboard.Name = StringTable.Get("", 8)
-        Me.txtMainboard.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.txtMainboard.Properties.Appearance.Options.UseBackColor = True
-        Me.txtMainboard.Properties.Appearance.Options.UseTextOptions = True
-        Me.txtMainboard.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.txtMainboard.Properties.ReadOnly = True
-        Me.txtMainboard.Size = New System.Drawing.Size(304, 20)
-        Me.txtMainboard.TabIndex = 21
+        Me.txtFirmware.Location = New System.Drawing.Point(80, 81)
+        Me.txtFirmware.Name = StringTable.Get("", 8)
+        Me.txtFirmware.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.txtFirmware.Properties.Appearance.Options.UseBackColor = True
+        Me.txtFirmware.Properties.Appearance.Options.UseTextOptions = True
+        Me.txtFirmware.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.txtFirmware.Properties.ReadOnly = True
+        Me.txtFirmware.Size = New System.Drawing.Size(304, 20)
+        Me.txtFirmware.TabIndex = 21
         '
         'txtTotalVolumes
         '
@@ -360,17 +360,17 @@ Partial Class ReportDetailView
         Me.txtWritesStatistics.Size = New System.Drawing.Size(408, 20)
         Me.txtWritesStatistics.TabIndex = 24
         '
-        'txtCPUCacheL1
+        'txtReadsToWritesPercent
         '
-        Me.txtCPUCacheL1.Location = New System.Drawing.Point(80, 159)
-        Me.txtCPUCacheL1.Name = StringTable.Get("", 5)
-        Me.txtCPUCacheL1.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.txtCPUCacheL1.Properties.Appearance.Options.UseBackColor = True
-        Me.txtCPUCacheL1.Properties.Appearance.Options.UseTextOptions = True
-        Me.txtCPUCacheL1.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.txtCPUCacheL1.Properties.ReadOnly = True
-        Me.txtCPUCacheL1.Size = New System.Drawing.Size(160, 20)
-        Me.txtCPUCacheL1.TabIndex = 25
+        Me.txtReadsToWritesPercent.Location = New System.Drawing.Point(80, 159)
+        Me.txtReadsToWritesPercent.Name = StringTable.Get("", 5)
+        Me.txtReadsToWritesPercent.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.txtReadsToWritesPercent.Properties.Appearance.Options.UseBackColor = True
+        Me.txtReadsToWritesPercent.Properties.Appearance.Options.UseTextOptions = True
+        Me.txtReadsToWritesPercent.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.txtReadsToWritesPercent.Properties.ReadOnly = True
+        Me.txtReadsToWritesPercent.Size = New System.Drawing.Size(160, 20)
+        Me.txtReadsToWritesPercent.TabIndex = 25
         '
         'txtMaxTemperature
         '
@@ -384,17 +384,17 @@ Partial Class ReportDetailView
         Me.txtMaxTemperature.Size = New System.Drawing.Size(160, 20)
         Me.txtMaxTemperature.TabIndex = 26
         '
-        'txtRAMSlots
+        'txtWritesPerSecond
         '
-        Me.txtRAMSlots.Location = New System.Drawing.Point(80, 185)
-        Me.txtRAMSlots.Name = StringTable.Get("", 1)
-        Me.txtRAMSlots.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.txtRAMSlots.Properties.Appearance.Options.UseBackColor = True
-        Me.txtRAMSlots.Properties.Appearance.Options.UseTextOptions = True
-        Me.txtRAMSlots.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.txtRAMSlots.Properties.ReadOnly = True
-        Me.txtRAMSlots.Size = New System.Drawing.Size(160, 20)
-        Me.txtRAMSlots.TabIndex = 27
+        Me.txtWritesPerSecond.Location = New System.Drawing.Point(80, 185)
+        Me.txtWritesPerSecond.Name = StringTable.Get("", 1)
+        Me.txtWritesPerSecond.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.txtWritesPerSecond.Properties.Appearance.Options.UseBackColor = True
+        Me.txtWritesPerSecond.Properties.Appearance.Options.UseTextOptions = True
+        Me.txtWritesPerSecond.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.txtWritesPerSecond.Properties.ReadOnly = True
+        Me.txtWritesPerSecond.Size = New System.Drawing.Size(160, 20)
+        Me.txtWritesPerSecond.TabIndex = 27
         '
         'txtPowerCycleCount
         '
@@ -432,55 +432,55 @@ Partial Class ReportDetailView
         Me.txtPoweredOnCount.Size = New System.Drawing.Size(160, 20)
         Me.txtPoweredOnCount.TabIndex = 30
         '
-        'txtlifeBattary
+        'txtSmartAttributes
         '
-        Me.txtlifeBattary.Location = New System.Drawing.Point(80, 237)
-        Me.txtlifeBattary.Name = StringTable.Get("", 3)
-        Me.txtlifeBattary.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.txtlifeBattary.Properties.Appearance.Options.UseBackColor = True
-        Me.txtlifeBattary.Properties.Appearance.Options.UseTextOptions = True
-        Me.txtlifeBattary.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.txtlifeBattary.Properties.ReadOnly = True
-        Me.txtlifeBattary.Size = New System.Drawing.Size(408, 20)
-        Me.txtlifeBattary.TabIndex = 31
+        Me.txtSmartAttributes.Location = New System.Drawing.Point(80, 237)
+        Me.txtSmartAttributes.Name = StringTable.Get("", 3)
+        Me.txtSmartAttributes.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.txtSmartAttributes.Properties.Appearance.Options.UseBackColor = True
+        Me.txtSmartAttributes.Properties.Appearance.Options.UseTextOptions = True
+        Me.txtSmartAttributes.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.txtSmartAttributes.Properties.ReadOnly = True
+        Me.txtSmartAttributes.Size = New System.Drawing.Size(408, 20)
+        Me.txtSmartAttributes.TabIndex = 31
         '
         'groupHrdInfo
         '
         Me.groupHrdInfo.Controls.Add(Me.pictureHDDS)
-        Me.groupHrdInfo.Controls.Add(Me.txtRamTotal)
-        Me.groupHrdInfo.Controls.Add(Me.txtHddTotal)
+        Me.groupHrdInfo.Controls.Add(Me.txtStatisticsCount)
+        Me.groupHrdInfo.Controls.Add(Me.txtSmartAttributeCount)
         Me.groupHrdInfo.Controls.Add(Me.labTotalVolume)
         Me.groupHrdInfo.Controls.Add(Me.labVolumeInfo)
         Me.groupHrdInfo.Controls.Add(Me.txtHDDModel)
-        Me.groupHrdInfo.Controls.Add(Me.txtlifeBattary)
+        Me.groupHrdInfo.Controls.Add(Me.txtSmartAttributes)
         Me.groupHrdInfo.Controls.Add(Me.cNameLabel)
         Me.groupHrdInfo.Controls.Add(Me.txtPoweredOnCount)
         Me.groupHrdInfo.Controls.Add(Me.txtHddSerialNumberLabel)
         Me.groupHrdInfo.Controls.Add(Me.txtThermalCondition)
-        Me.groupHrdInfo.Controls.Add(Me.osLabel)
+        Me.groupHrdInfo.Controls.Add(Me.firmwareLabel)
         Me.groupHrdInfo.Controls.Add(Me.txtPowerCycleCount)
-        Me.groupHrdInfo.Controls.Add(Me.cPUNameLabel)
-        Me.groupHrdInfo.Controls.Add(Me.txtRAMSlots)
-        Me.groupHrdInfo.Controls.Add(Me.cPUCoreNumText)
+        Me.groupHrdInfo.Controls.Add(Me.totalVolumesLabel)
+        Me.groupHrdInfo.Controls.Add(Me.txtWritesPerSecond)
+        Me.groupHrdInfo.Controls.Add(Me.readsNotFoundLabel)
         Me.groupHrdInfo.Controls.Add(Me.txtMaxTemperature)
         Me.groupHrdInfo.Controls.Add(Me.txtPartitionId)
-        Me.groupHrdInfo.Controls.Add(Me.cPUProcNumText)
-        Me.groupHrdInfo.Controls.Add(Me.txtCPUCacheL1)
-        Me.groupHrdInfo.Controls.Add(Me.cPUProcSpeedText)
+        Me.groupHrdInfo.Controls.Add(Me.writesNotFoundLabel)
+        Me.groupHrdInfo.Controls.Add(Me.txtReadsToWritesPercent)
+        Me.groupHrdInfo.Controls.Add(Me.readsWritesLabel)
         Me.groupHrdInfo.Controls.Add(Me.txtWritesStatistics)
         Me.groupHrdInfo.Controls.Add(Me.txtTrackSize)
-        Me.groupHrdInfo.Controls.Add(Me.SerialLabel)
+        Me.groupHrdInfo.Controls.Add(Me.writesPerSecondLabel)
         Me.groupHrdInfo.Controls.Add(Me.txtReadsStatistics)
         Me.groupHrdInfo.Controls.Add(Me.rLabel2)
         Me.groupHrdInfo.Controls.Add(Me.txtTotalVolumes)
         Me.groupHrdInfo.Controls.Add(Me.rLabel1)
-        Me.groupHrdInfo.Controls.Add(Me.txtMainboard)
+        Me.groupHrdInfo.Controls.Add(Me.txtFirmware)
         Me.groupHrdInfo.Controls.Add(Me.hL1)
         Me.groupHrdInfo.Controls.Add(Me.hL3)
         Me.groupHrdInfo.Controls.Add(Me.txtHddSerialNumber)
         Me.groupHrdInfo.Controls.Add(Me.rLabel3)
         Me.groupHrdInfo.Controls.Add(Me.hL2)
-        Me.groupHrdInfo.Controls.Add(Me.linkLabel4)
+        Me.groupHrdInfo.Controls.Add(Me.smartAttributesLabel)
         Me.groupHrdInfo.Location = New System.Drawing.Point(3, 21)
         Me.groupHrdInfo.Name = StringTable.Get("", 6)
         Me.groupHrdInfo.Size = New System.Drawing.Size(494, 316)
@@ -497,29 +497,29 @@ Partial Class ReportDetailView
         Me.pictureHDDS.TabIndex = 36
         Me.pictureHDDS.TabStop = False
         '
-        'txtRamTotal
+        'txtStatisticsCount
         '
-        Me.txtRamTotal.Location = New System.Drawing.Point(327, 263)
-        Me.txtRamTotal.Name = StringTable.Get("", 7)
-        Me.txtRamTotal.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.txtRamTotal.Properties.Appearance.Options.UseBackColor = True
-        Me.txtRamTotal.Properties.Appearance.Options.UseTextOptions = True
-        Me.txtRamTotal.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.txtRamTotal.Properties.ReadOnly = True
-        Me.txtRamTotal.Size = New System.Drawing.Size(160, 20)
-        Me.txtRamTotal.TabIndex = 35
+        Me.txtStatisticsCount.Location = New System.Drawing.Point(327, 263)
+        Me.txtStatisticsCount.Name = StringTable.Get("", 7)
+        Me.txtStatisticsCount.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.txtStatisticsCount.Properties.Appearance.Options.UseBackColor = True
+        Me.txtStatisticsCount.Properties.Appearance.Options.UseTextOptions = True
+        Me.txtStatisticsCount.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.txtStatisticsCount.Properties.ReadOnly = True
+        Me.txtStatisticsCount.Size = New System.Drawing.Size(160, 20)
+        Me.txtStatisticsCount.TabIndex = 35
         '
-        'txtHddTotal
+        'txtSmartAttributeCount
         '
-        Me.txtHddTotal.Location = New System.Drawing.Point(80, 263)
-        Me.txtHddTotal.Name = StringTable.Get("", 5)
-        Me.txtHddTotal.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.txtHddTotal.Properties.Appearance.Options.UseBackColor = True
-        Me.txtHddTotal.Properties.Appearance.Options.UseTextOptions = True
-        Me.txtHddTotal.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.txtHddTotal.Properties.ReadOnly = True
-        Me.txtHddTotal.Size = New System.Drawing.Size(160, 20)
-        Me.txtHddTotal.TabIndex = 34
+        Me.txtSmartAttributeCount.Location = New System.Drawing.Point(80, 263)
+        Me.txtSmartAttributeCount.Name = StringTable.Get("", 5)
+        Me.txtSmartAttributeCount.Properties.Appearance.BackColor = System.Drawing.SystemColors.ControlLightLight
+        Me.txtSmartAttributeCount.Properties.Appearance.Options.UseBackColor = True
+        Me.txtSmartAttributeCount.Properties.Appearance.Options.UseTextOptions = True
+        Me.txtSmartAttributeCount.Properties.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.txtSmartAttributeCount.Properties.ReadOnly = True
+        Me.txtSmartAttributeCount.Size = New System.Drawing.Size(160, 20)
+        Me.txtSmartAttributeCount.TabIndex = 34
         '
         'labTotalVolume
         '
@@ -587,33 +587,33 @@ Partial Class ReportDetailView
         Me.rLabel3.TabIndex = 36
         Me.rLabel3.Text = StringTable.Get("", 6)
         '
-        'batteryGroupBox
+        'driveHealthGroupBox
         '
-        Me.batteryGroupBox.Controls.Add(Me.labelBatteryLife)
-        Me.batteryGroupBox.Controls.Add(Me.labelBatteryCurrent)
-        Me.batteryGroupBox.Controls.Add(Me.HL4)
-        Me.batteryGroupBox.Controls.Add(Me.HL5)
-        Me.batteryGroupBox.Controls.Add(Me.HL6)
-        Me.batteryGroupBox.Controls.Add(Me.HL7)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrWorst6)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrWorst5)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrName6)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrName5)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrWorst4)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrWorst3)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrWorst2)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrWorst1)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrName4)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrName3)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrName2)
-        Me.batteryGroupBox.Controls.Add(Me.labProcesInfo)
-        Me.batteryGroupBox.Controls.Add(Me.labHDDStatus)
-        Me.batteryGroupBox.Controls.Add(Me.txtAttrName1)
-        Me.batteryGroupBox.Location = New System.Drawing.Point(3, 343)
-        Me.batteryGroupBox.Name = StringTable.Get("", 4)
-        Me.batteryGroupBox.Size = New System.Drawing.Size(494, 97)
-        Me.batteryGroupBox.TabIndex = 33
-        Me.batteryGroupBox.Text = StringTable.Get("", 7)
+        Me.driveHealthGroupBox.Controls.Add(Me.labelBatteryLife)
+        Me.driveHealthGroupBox.Controls.Add(Me.labelBatteryCurrent)
+        Me.driveHealthGroupBox.Controls.Add(Me.HL4)
+        Me.driveHealthGroupBox.Controls.Add(Me.HL5)
+        Me.driveHealthGroupBox.Controls.Add(Me.HL6)
+        Me.driveHealthGroupBox.Controls.Add(Me.HL7)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrWorst6)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrWorst5)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrName6)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrName5)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrWorst4)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrWorst3)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrWorst2)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrWorst1)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrName4)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrName3)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrName2)
+        Me.driveHealthGroupBox.Controls.Add(Me.labProcesInfo)
+        Me.driveHealthGroupBox.Controls.Add(Me.labHDDStatus)
+        Me.driveHealthGroupBox.Controls.Add(Me.txtAttrName1)
+        Me.driveHealthGroupBox.Location = New System.Drawing.Point(3, 343)
+        Me.driveHealthGroupBox.Name = StringTable.Get("", 4)
+        Me.driveHealthGroupBox.Size = New System.Drawing.Size(494, 97)
+        Me.driveHealthGroupBox.TabIndex = 33
+        Me.driveHealthGroupBox.Text = StringTable.Get("", 7)
         '
         'labelBatteryLife
         '
@@ -1203,38 +1203,38 @@ Partial Class ReportDetailView
         Me.pageTitle = StringTable.Get("", 0)
         Me.Controls.Add(Me.pInfo)
         Me.Controls.Add(Me.extGroupRAMInfo)
-        Me.Controls.Add(Me.batteryGroupBox)
+        Me.Controls.Add(Me.driveHealthGroupBox)
         Me.Controls.Add(Me.groupHrdInfo)
         Me.Name = StringTable.Get("", 7)
         Me.Size = New System.Drawing.Size(914, 446)
         Me.Controls.SetChildIndex(Me.HeaderLabel, 0)
         Me.Controls.SetChildIndex(Me.groupHrdInfo, 0)
-        Me.Controls.SetChildIndex(Me.batteryGroupBox, 0)
+        Me.Controls.SetChildIndex(Me.driveHealthGroupBox, 0)
         Me.Controls.SetChildIndex(Me.extGroupRAMInfo, 0)
         Me.Controls.SetChildIndex(Me.pInfo, 0)
         CType(Me.txtHDDModel.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtHddSerialNumber.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtMainboard.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtFirmware.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtTotalVolumes.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtReadsStatistics.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtWritesStatistics.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtCPUCacheL1.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtReadsToWritesPercent.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtMaxTemperature.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtRAMSlots.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtWritesPerSecond.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtPowerCycleCount.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtThermalCondition.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtPoweredOnCount.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtlifeBattary.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtSmartAttributes.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.groupHrdInfo, System.ComponentModel.ISupportInitialize).EndInit()
         Me.groupHrdInfo.ResumeLayout(False)
         CType(Me.pictureHDDS, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtRamTotal.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.txtHddTotal.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtStatisticsCount.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.txtSmartAttributeCount.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtPartitionId.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtTrackSize.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.batteryGroupBox, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.batteryGroupBox.ResumeLayout(False)
-        Me.batteryGroupBox.PerformLayout()
+        CType(Me.driveHealthGroupBox, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.driveHealthGroupBox.ResumeLayout(False)
+        Me.driveHealthGroupBox.PerformLayout()
         CType(Me.txtAttrWorst6.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtAttrWorst5.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.txtAttrName6.Properties, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1272,31 +1272,31 @@ Partial Class ReportDetailView
     Private txtHDDModel As DevExpress.XtraEditors.TextEdit
     Private cNameLabel As DevExpress.XtraEditors.LabelControl
     Private txtHddSerialNumberLabel As DevExpress.XtraEditors.LabelControl
-    Private osLabel As DevExpress.XtraEditors.LabelControl
-    Private cPUNameLabel As DevExpress.XtraEditors.LabelControl
-    Private cPUCoreNumText As DevExpress.XtraEditors.LabelControl
-    Private cPUProcNumText As DevExpress.XtraEditors.LabelControl
-    Private cPUProcSpeedText As DevExpress.XtraEditors.LabelControl
-    Private SerialLabel As DevExpress.XtraEditors.LabelControl
+    Private firmwareLabel As DevExpress.XtraEditors.LabelControl
+    Private totalVolumesLabel As DevExpress.XtraEditors.LabelControl
+    Private readsNotFoundLabel As DevExpress.XtraEditors.LabelControl
+    Private writesNotFoundLabel As DevExpress.XtraEditors.LabelControl
+    Private readsWritesLabel As DevExpress.XtraEditors.LabelControl
+    Private writesPerSecondLabel As DevExpress.XtraEditors.LabelControl
     Private rLabel2 As DevExpress.XtraEditors.LabelControl
     Private rLabel1 As DevExpress.XtraEditors.LabelControl
     Private hL1 As DevExpress.XtraEditors.LabelControl
     Private hL2 As DevExpress.XtraEditors.LabelControl
-    Private linkLabel4 As DevExpress.XtraEditors.LabelControl
+    Private smartAttributesLabel As DevExpress.XtraEditors.LabelControl
     Private txtHddSerialNumber As DevExpress.XtraEditors.TextEdit
-    Private txtMainboard As DevExpress.XtraEditors.TextEdit
+    Private txtFirmware As DevExpress.XtraEditors.TextEdit
     Private txtTotalVolumes As DevExpress.XtraEditors.TextEdit
     Private txtReadsStatistics As DevExpress.XtraEditors.TextEdit
     Private txtWritesStatistics As DevExpress.XtraEditors.TextEdit
-    Private txtCPUCacheL1 As DevExpress.XtraEditors.TextEdit
+    Private txtReadsToWritesPercent As DevExpress.XtraEditors.TextEdit
     Private txtMaxTemperature As DevExpress.XtraEditors.TextEdit
-    Private txtRAMSlots As DevExpress.XtraEditors.TextEdit
+    Private txtWritesPerSecond As DevExpress.XtraEditors.TextEdit
     Private txtPowerCycleCount As DevExpress.XtraEditors.TextEdit
     Private txtThermalCondition As DevExpress.XtraEditors.TextEdit
     Private txtPoweredOnCount As DevExpress.XtraEditors.TextEdit
-    Private txtlifeBattary As DevExpress.XtraEditors.TextEdit
+    Private txtSmartAttributes As DevExpress.XtraEditors.TextEdit
     Private groupHrdInfo As DevExpress.XtraEditors.GroupControl
-    Private batteryGroupBox As DevExpress.XtraEditors.GroupControl
+    Private driveHealthGroupBox As DevExpress.XtraEditors.GroupControl
     Private labProcesInfo As DevExpress.XtraEditors.LabelControl
     Private labHDDStatus As DevExpress.XtraEditors.LabelControl
     Private txtAttrName1 As DevExpress.XtraEditors.TextEdit
@@ -1332,8 +1332,8 @@ Partial Class ReportDetailView
     Private txtVolumeFree2 As DevExpress.XtraEditors.TextEdit
     Private labVolume2 As DevExpress.XtraEditors.LabelControl
     Private txtVolumeFs2 As DevExpress.XtraEditors.TextEdit
-    Private txtRamTotal As DevExpress.XtraEditors.TextEdit
-    Private txtHddTotal As DevExpress.XtraEditors.TextEdit
+    Private txtStatisticsCount As DevExpress.XtraEditors.TextEdit
+    Private txtSmartAttributeCount As DevExpress.XtraEditors.TextEdit
     Private labTotalVolume As DevExpress.XtraEditors.LabelControl
     Private labVolumeInfo As DevExpress.XtraEditors.LabelControl
     Private labelBatteryLife As DevExpress.XtraEditors.LabelControl

@@ -15,21 +15,21 @@ Partial Public Class ReportDetailView
 
         txtHDDModel.Text = sysInfo.Hdds()(numberHardDisk).Model()
         txtHddSerialNumber.Text = sysInfo.Hdds()(numberHardDisk).SerialNumber()
-        txtMainboard.Text = sysInfo.Hdds()(numberHardDisk).Firmware()
+        txtFirmware.Text = sysInfo.Hdds()(numberHardDisk).Firmware()
         txtTotalVolumes.Text = sysInfo.Hdds()(numberHardDisk).TotalVolumes() & StringTable.Get("", 2) &
             sysInfo.Hdds()(numberHardDisk).TotalVolumesUnit()
         txtReadsStatistics.Text = sysInfo.Hdds()(numberHardDisk).ReadsNotFound() & StringTable.Get("", 3)
         txtWritesStatistics.Text = sysInfo.Hdds()(numberHardDisk).WritesNotFound()
-        txtCPUCacheL1.Text = String.Format(StringTable.Get("", 2), sysInfo.Hdds()(numberHardDisk).ReadsToWritesPercent())
-        txtRAMSlots.Text = String.Format(StringTable.Get("", 5), sysInfo.Hdds()(numberHardDisk).WritesPerSecond())
+        txtReadsToWritesPercent.Text = String.Format(StringTable.Get("", 2), sysInfo.Hdds()(numberHardDisk).ReadsToWritesPercent())
+        txtWritesPerSecond.Text = String.Format(StringTable.Get("", 5), sysInfo.Hdds()(numberHardDisk).WritesPerSecond())
         txtThermalCondition.Text = String.Format(StringTable.Get("", 5), sysInfo.Hdds()(numberHardDisk).TemperatureInCelsius())
         txtMaxTemperature.Text = String.Format(StringTable.Get("", 0), sysInfo.Hdds()(numberHardDisk).MaxTemperature())
         txtPowerCycleCount.Text = String.Format(StringTable.Get("", 4), sysInfo.Hdds()(numberHardDisk).PowerCycleCount())
         txtPoweredOnCount.Text = sysInfo.Hdds()(numberHardDisk).PoweredOnCount()
-        txtlifeBattary.Text =
+        txtSmartAttributes.Text =
             String.Join(StringTable.Get("", 2), sysInfo.Hdds()(numberHardDisk).SmartAttributes())
-        txtHddTotal.Text = sysInfo.Hdds()(numberHardDisk).SmartRaw().Length.ToString()
-        txtRamTotal.Text = sysInfo.Hdds()(numberHardDisk).StatisticsCount().ToString()
+        txtSmartAttributeCount.Text = sysInfo.Hdds()(numberHardDisk).SmartRaw().Length.ToString()
+        txtStatisticsCount.Text = sysInfo.Hdds()(numberHardDisk).StatisticsCount().ToString()
         txtTrackSize.Text = String.Format(StringTable.Get("", 0), sysInfo.Hdds()(numberHardDisk).TrackSizePerBlock())
         txtPartitionId.Text = String.Format(StringTable.Get("", 3), sysInfo.Hdds()(numberHardDisk).PartitionId())
 
@@ -66,7 +66,7 @@ Partial Public Class ReportDetailView
         InitializeActions()
 
         extGroupRAMInfo.BackColor = ProductInfo.PanelColor
-        batteryGroupBox.BackColor = ProductInfo.PanelColor
+        driveHealthGroupBox.BackColor = ProductInfo.PanelColor
         groupHrdInfo.BackColor = ProductInfo.PanelColor
     End Sub
 
@@ -94,17 +94,17 @@ Partial Public Class ReportDetailView
 
         cNameLabel.Text = Localizator.SG.Tr("Hardrive name:", 1251)
         txtHddSerialNumberLabel.Text = Localizator.SG.Tr("Serial Number:", 1402)
-        osLabel.Text = Localizator.SG.Tr("Firmware", 1444)
-        cPUNameLabel.Text = Localizator.SG.Tr("Total volumes:", 1404)
-        cPUCoreNumText.Text = Localizator.SG.Tr("Reads statistics not found:", 1445)
-        cPUProcNumText.Text = Localizator.SG.Tr("Writes statistics not found:", 1446)
-        cPUProcSpeedText.Text = Localizator.SG.Tr("Reads / Writes statistics:", 1447)
-        SerialLabel.Text = Localizator.SG.Tr("Writes per second:", 1327)
+        firmwareLabel.Text = Localizator.SG.Tr("Firmware", 1444)
+        totalVolumesLabel.Text = Localizator.SG.Tr("Total volumes:", 1404)
+        readsNotFoundLabel.Text = Localizator.SG.Tr("Reads statistics not found:", 1445)
+        writesNotFoundLabel.Text = Localizator.SG.Tr("Writes statistics not found:", 1446)
+        readsWritesLabel.Text = Localizator.SG.Tr("Reads / Writes statistics:", 1447)
+        writesPerSecondLabel.Text = Localizator.SG.Tr("Writes per second:", 1327)
         rLabel2.Text = Localizator.SG.Tr("Temperature in celsius:", 1448)
         rLabel1.Text = Localizator.SG.Tr("Maximum temperature:", 1449)
         hL1.Text = Localizator.SG.Tr("Power cycle count:", 1450)
         hL2.Text = Localizator.SG.Tr("Powered On Count:", 1451)
-        linkLabel4.Text = Localizator.SG.Tr("Smart Attributes:", 1452)
+        smartAttributesLabel.Text = Localizator.SG.Tr("Smart Attributes:", 1452)
 
 
         groupHrdInfo.Text = Localizator.SG.Tr("Main information", 1443)
@@ -114,7 +114,7 @@ Partial Public Class ReportDetailView
         rLabel3.Text = Localizator.SG.Tr("Track Size Per Block:", 1456)
 
         'Drive health section
-        batteryGroupBox.Text = Localizator.SG.Tr("Drive Health Info", 1457)
+        driveHealthGroupBox.Text = Localizator.SG.Tr("Drive Health Info", 1457)
         labelBatteryLife.Text = Localizator.SG.Tr("Model:", 1458)
         labelBatteryCurrent.Text = Localizator.SG.Tr("Status", 1459)
         HL4.Text = Localizator.SG.Tr("Serial Number:", 1460)

@@ -131,7 +131,7 @@ Public Class StackPanel
         Next
 
         For Each row As BaseUserControl In _rows
-            AddHandler row.ResizeEventHandler, AddressOf GroupSizeChanged
+            AddHandler row.Resized, AddressOf GroupSizeChanged
             AddHandler row.ToggleStateChanged, AddressOf GroupToggleStateChanged
         Next
 
