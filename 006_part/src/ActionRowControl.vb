@@ -10,7 +10,7 @@ Public Class ActionRowControl
         InitializeComponent()
         SetText()
 
-        Me.Caption = header
+        Me.Row = header
         OnResize(EventArgs.Empty)
     End Sub
 
@@ -20,7 +20,7 @@ Public Class ActionRowControl
         grCaption.Text = Localizator.SG.Tr("A firewall component", 1852, New Object() {})
     End Sub
 
-    Public Property Caption As RowInfo
+    Public Property Row As RowInfo
         Get
             Return _row
         End Get
@@ -42,7 +42,7 @@ Public Class ActionRowControl
     End Property
 
     Private Function GetPropertyColor() As Color
-        Select Case _row.ComponentType
+        Select Case _row.RowState
             Case RowSeverity.Neutral
                 Return Color.LightBlue
             Case RowSeverity.Inactive

@@ -10,7 +10,7 @@ Partial Public Class FileListLoader
     ''' Creates the loader over this machine's WMI disk-drive class
     ''' </summary>
     Public Sub New()
-        _host = New ManagementClass(Smart.Consts.DRTP + AppConstants.D_DEV)
+        _host = New ManagementClass(Smart.Consts.WmiClassPrefix + AppConstants.D_DEV)
     End Sub
 
 
@@ -27,7 +27,7 @@ Partial Public Class FileListLoader
 
             list.Items.Clear()
             Application.DoEvents()
-            _sourceItems = _host.GetInstances(Smart.Consts.DRTP + AppConstants.D_DEV)
+            _sourceItems = _host.GetInstances(Smart.Consts.WmiClassPrefix + AppConstants.D_DEV)
 
             For Each instance In _sourceItems
                 Application.DoEvents()
@@ -38,8 +38,8 @@ Partial Public Class FileListLoader
                     Application.DoEvents()
                     columns(2) = _currentItem.Caption.ToString()
                     columns(3) = _currentItem.PNPDeviceID.ToString()
-                    If InStr(columns(3).ToLower, Smart.Consts.IDESCSIDev & "\") > 0 AndAlso InStr(columns(3).ToLower, Smart.Consts.IDEDev) = 0 Then
-                        columns(3) = columns(3).Replace("\", Smart.Consts.IDEDev)
+                    If InStr(columns(3).ToLower, Smart.Consts.IdeBus & "\") > 0 AndAlso InStr(columns(3).ToLower, Smart.Consts.EscapedSeparator) = 0 Then
+                        columns(3) = columns(3).Replace("\", Smart.Consts.EscapedSeparator)
                     End If
                     columns(7) = ExecutablePathResolver.GetPNPDeviceDriveLetter(columns(3))
 
@@ -47,12 +47,12 @@ Partial Public Class FileListLoader
 
                     If columns(7) <> "" Then
                         If ExecutablePathResolver.IsSystemDriveLetter(columns(7)) Then
-                            columns(4) = Localizator.SG.Tr(Smart.Consts.D_YES, 1034)
+                            columns(4) = Localizator.SG.Tr(Smart.Consts.YesText, 1034)
                         Else
-                            columns(4) = Localizator.SG.Tr(Smart.Consts.IDEDev, 1237)
+                            columns(4) = Localizator.SG.Tr(Smart.Consts.EscapedSeparator, 1237)
                         End If
                     Else
-                        columns(4) = Localizator.SG.Tr(Smart.Consts.D_YES, 1237)
+                        columns(4) = Localizator.SG.Tr(Smart.Consts.YesText, 1237)
                     End If
 
                     Try
@@ -70,7 +70,7 @@ Partial Public Class FileListLoader
                     Dim item As New ListViewItem(columns)
 
 
-                    If columns(4) = Localizator.SG.Tr(Smart.Consts.D_YES, 1237) Then
+                    If columns(4) = Localizator.SG.Tr(Smart.Consts.YesText, 1237) Then
                         item.ForeColor = Color.Maroon
                     End If
                     Application.DoEvents()

@@ -78,16 +78,16 @@ Public Class OptionsForm
 
     Private Sub m_btnIconsTC_Click(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If (MessageBox.Show(SG.Tr(SG.cBrowserText, 1782), SG.Tr(SG.cMenu, 1725), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
-            AppState.RunWithMessage(FindForm(), SG.Tr(SG.cBrowserText, 1783), New MethodInvoker(AddressOf ValuesClean))
+            AppState.RunWithMessage(FindForm(), SG.Tr(SG.cBrowserText, 1783), New MethodInvoker(AddressOf ResetAll))
         End If
     End Sub
 
     Private Sub m_btnIconsTD_Click(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-        AppState.RunWithMessage(FindForm(), SG.cMenu, New MethodInvoker(AddressOf LastRuns))
+        AppState.RunWithMessage(FindForm(), SG.cMenu, New MethodInvoker(AddressOf ApplyChanges))
     End Sub
 
     ' In this procedure we change all statuses in the listview to desired one
-    Private Sub CheckState(ByVal status As String)
+    Private Sub ApplyStates(ByVal status As String)
         If (status = SG.cEventsViewerNameApp) Then
 
             For Each m_item As ListViewItem In SecondaryList.Items
@@ -179,12 +179,12 @@ Public Class OptionsForm
     End Sub
 
 
-    Private Sub ValuesClean()
-        CheckState(SG.cBrowser)
+    Private Sub ResetAll()
+        ApplyStates(SG.cBrowser)
     End Sub
 
-    Private Sub LastRuns()
-        CheckState(SG.cEventsViewerNameApp)
+    Private Sub ApplyChanges()
+        ApplyStates(SG.cEventsViewerNameApp)
     End Sub
 
 End Class

@@ -1,7 +1,7 @@
 Public Class ReadingGroupPanel
     'Smart parameter page place in DevExpress.XtraEditors.GroupControl
 
-    Private ReadOnly m_smartPageData As New List(Of ReadingRow)
+    Private ReadOnly m_rows As New List(Of ReadingRow)
 
     Private ReadOnly m_groups As List(Of DevExpress.XtraEditors.GroupControl)
     Private Const m_groupWidth As Integer = 425
@@ -19,8 +19,8 @@ Public Class ReadingGroupPanel
     End Sub
 
     Public Sub RefreshRows(ByVal data As EntryCatalog)
-        For Each _spd As ReadingRow In m_smartPageData
-            _spd.UpdateValues(data)
+        For Each row As ReadingRow In m_rows
+            row.UpdateValues(data)
         Next
     End Sub
 
@@ -67,23 +67,23 @@ Public Class ReadingGroupPanel
     Private Shared Function GetColumnHeight(ByVal controls As IEnumerable(Of Control)) As Integer
         Dim _res As Integer = 0
 
-        For Each controll In controls
-            _res += controll.Height + 5
+        For Each control In controls
+            _res += control.Height + 5
         Next
         Return _res
     End Function
 
-    Private Sub AddDeviceData(ByVal data As Section, ByVal device_index As Integer, _
-                              ByVal phydata As EntryCatalog)
+    Private Sub AddDeviceData(ByVal section As Section, ByVal device_index As Integer, _
+                              ByVal catalog As EntryCatalog)
 
         Dim _group As New DevExpress.XtraEditors.GroupControl
-        _group.Text = data.Name().Replace("\", Localizator.SG.Tr(StringTable.Get("", 7), 2561))
+        _group.Text = section.Name().Replace("\", Localizator.SG.Tr(StringTable.Get("", 7), 2561))
         _group.Size = New Size(430, 10)
         Dim _index As Integer
-        For _index = 0 To (data.Attributes().Length - 1)
-            Dim _spd As New ReadingRow(phydata, device_index, _index)
-            m_smartPageData.Add(_spd)
-            AddDataRow(_group, _index, _spd)
+        For _index = 0 To (section.Attributes().Length - 1)
+            Dim row As New ReadingRow(catalog, device_index, _index)
+            m_rows.Add(row)
+            AddDataRow(_group, _index, row)
         Next
         m_groups.Add(_group)
         m_groups.Sort(AddressOf CompareGroupHeights)

@@ -11,7 +11,7 @@ Public Class RowInfo
     Public Property PerformActionButtonAction As Action
     Public Property PerformActionButtonActionWithArgs As Action(Of Object)
     Public Property PerformActionButtonActionArgs As Object
-    Public Property ComponentType As RowSeverity
+    Public Property RowState As RowSeverity
 
     Private ReadOnly _state As Func(Of Boolean)
 
@@ -29,7 +29,7 @@ Public Class RowInfo
     ''' </summary>
     Public Sub UpdateState()
         If _state Is Nothing Then Return
-        ComponentType = If(_state(), RowSeverity.Active, RowSeverity.Inactive)
+        RowState = If(_state(), RowSeverity.Active, RowSeverity.Inactive)
     End Sub
 End Class
 

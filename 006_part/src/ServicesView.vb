@@ -7,7 +7,7 @@ Public Class ServicesView
 #Region "Свойства"
 
     Private popmenListProcess As System.Windows.Forms.ContextMenuStrip
-    Private m_Controller_TweaksServices As FileListLoader
+    Private m_serviceLoader As FileListLoader
 
 #End Region
 
@@ -30,7 +30,7 @@ Public Class ServicesView
 
     Public Sub BuildMenus() Implements IIconEditor.Init
         Try
-            m_Controller_TweaksServices = New FileListLoader
+            m_serviceLoader = New FileListLoader
             ' Resize
             AddHandler Me.Resize, AddressOf ResizeMyControlsServices
             ' Setup menu popup voice for ListView control -------------------------------
@@ -209,7 +209,7 @@ Public Class ServicesView
     Private Sub RefreshList()
         Try
             Application.DoEvents()
-            m_Controller_TweaksServices.PopulateServiceList(slvwMain, ilistMain)
+            m_serviceLoader.PopulateServiceList(slvwMain, ilistMain)
             slvwMain.Items(0).Selected = True
             slvwMain.Focus()
         Catch ex As System.Exception

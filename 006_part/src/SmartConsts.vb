@@ -4,12 +4,12 @@ Namespace Smart
     ''' </summary>
     Public Class Consts
         ''' <summary> Prefix of the WMI classes </summary>
-        Public Const DRTP As String = "Win32_"
+        Public Const WmiClassPrefix As String = "Win32_"
         ''' <summary> Bus part of an IDE device's PNP id </summary>
-        Public Const IDESCSIDev As String = "ide"
+        Public Const IdeBus As String = "ide"
         ''' <summary> A PNP id's separator as a WMI query writes it </summary>
-        Public Const IDEDev As String = "\\"
+        Public Const EscapedSeparator As String = "\\"
         ''' <summary> Shown when the drive holds the system </summary>
-        Public Const D_YES As String = "Yes"
+        Public Const YesText As String = "Yes"
     End Class
 End Namespace

@@ -348,29 +348,29 @@ Public Class TransferForm
     Private Progress As String ' Текст сообщения выполнения
     Private Show_Progress As Boolean ' Переменная, отображающая прогресс выполнения процеса
     Private Total As Long ' Общее количество файлов в целевом каталоге источника
-    Private Move_Destination_Key_Value As String ' Целевой каталог
-    Private Source_Key_Value As String ' Исходный каталог
+    Private _destinationFolder As String ' Целевой каталог
+    Private _sourceFolder As String ' Исходный каталог
     Private Copy_Failed As Boolean ' Не все файлы скопированы: исходный каталог не удаляется
 #End Region
 
 #Region "Копирование и перемещение каталога"
 
-    Public Sub StartCopy(ByVal KeyValue_Source As String, ByVal KeyValue_Destination As String, ByVal ShowProgress As Boolean)
-        Source_Key_Value = KeyValue_Source ' Определяем исходный каталог
-        Move_Destination_Key_Value = KeyValue_Destination ' Определяем целевой каталог
+    Public Sub StartCopy(ByVal source As String, ByVal destination As String, ByVal ShowProgress As Boolean)
+        _sourceFolder = source ' Определяем исходный каталог
+        _destinationFolder = destination ' Определяем целевой каталог
         Show_Progress = ShowProgress ' Определяем, отображать ли процесс выполнения
         Progress = "Перемещение" ' Определяем текст сообщения выполнения
         RunTransfer()
     End Sub
 
-    Public Sub StartMove(ByVal KeyValue_Source As String, ByVal KeyValue_Destination As String, ByVal ShowProgress As Boolean)
-        Source_Key_Value = KeyValue_Source ' Определяем исходный каталог
-        Move_Destination_Key_Value = KeyValue_Destination ' Определяем целевой каталог
+    Public Sub StartMove(ByVal source As String, ByVal destination As String, ByVal ShowProgress As Boolean)
+        _sourceFolder = source ' Определяем исходный каталог
+        _destinationFolder = destination ' Определяем целевой каталог
         Show_Progress = ShowProgress ' Определяем, отображать ли процесс выполнения
         Progress = "Копирование" ' Определяем текст сообщения выполнения
         RunTransfer()
         Try
-            If Not Copy_Failed Then System.IO.Directory.Delete(Source_Key_Value, True)
+            If Not Copy_Failed Then System.IO.Directory.Delete(_sourceFolder, True)
         Catch
         End Try
 
@@ -383,10 +383,10 @@ Public Class TransferForm
     Private Sub RunTransfer()
         Copy_Failed = False
         Try
-            If Not Directory.Exists(Move_Destination_Key_Value) Then Directory.CreateDirectory(Move_Destination_Key_Value)
+            If Not Directory.Exists(_destinationFolder) Then Directory.CreateDirectory(_destinationFolder)
             Application.DoEvents()
-            Move_CopyFiles(Source_Key_Value, Move_Destination_Key_Value)
-            Move_Key_Value_Local(Source_Key_Value)
+            CopyFiles(_sourceFolder, _destinationFolder)
+            CopySubfolders(_sourceFolder)
         Catch ex As Exception
             Copy_Failed = True
             ErrorLogger.LogToEventLog(ex)
@@ -395,42 +395,42 @@ Public Class TransferForm
 
     Private Sub StartDelete()
         Try
-            Count_Files_Del(Source_Key_Value)
-            Delete_Key_Value(Source_Key_Value)
+            Count_Files_Del(_sourceFolder)
+            CountSubfolderFiles(_sourceFolder)
         Catch ex As Exception
             ErrorLogger.LogToEventLog(ex)
         End Try
     End Sub
 
-    Private Sub Delete_Key_Value(ByVal KeyValue_Source0 As String)
+    Private Sub CountSubfolderFiles(ByVal folder As String)
         ' Для всех папок в текущей директории
-        For Each Dir_Info_Del As String In Directory.GetDirectories(KeyValue_Source0)
+        For Each Dir_Info_Del As String In Directory.GetDirectories(folder)
             Try
                 Count_Files_Del(Dir_Info_Del)
-                Delete_Key_Value(Dir_Info_Del) ' Рекурсивный вызов функции с обработкой текущего каталога
+                CountSubfolderFiles(Dir_Info_Del) ' Рекурсивный вызов функции с обработкой текущего каталога
             Catch ex As Exception
                 ErrorLogger.LogToEventLog(ex)
             End Try
         Next
     End Sub
 
-    Private Sub Count_Files_Del(ByVal KeyValue_Source As String)
-        Total += Directory.GetFiles(KeyValue_Source).Length
+    Private Sub Count_Files_Del(ByVal source As String)
+        Total += Directory.GetFiles(source).Length
     End Sub
 
 #End Region
 
 #Region "Перемещение файлов в другую директорию"
 
-    Private Sub Move_Key_Value_Local(ByVal KeyValue_Source0 As String)
+    Private Sub CopySubfolders(ByVal folder As String)
         ' Для всех папок в текущей директории
-        For Each Dir_Info As String In Directory.GetDirectories(KeyValue_Source0)
+        For Each Dir_Info As String In Directory.GetDirectories(folder)
             ' Создаём соответствующую папку в каталоге назначения
-            Dim ShadowDir As String = Move_Destination_Key_Value + "\" + Dir_Info.Remove(0, Source_Key_Value.Length + 1)
+            Dim ShadowDir As String = _destinationFolder + "\" + Dir_Info.Remove(0, _sourceFolder.Length + 1)
             Directory.CreateDirectory(ShadowDir)
             Try
-                Move_CopyFiles(Dir_Info, ShadowDir)
-                Move_Key_Value_Local(Dir_Info) ' Рекурсивный вызов функции с обработкой текущего каталога
+                CopyFiles(Dir_Info, ShadowDir)
+                CopySubfolders(Dir_Info) ' Рекурсивный вызов функции с обработкой текущего каталога
             Catch ex As Exception
                 Copy_Failed = True
                 ErrorLogger.LogToEventLog(ex)
@@ -439,10 +439,10 @@ Public Class TransferForm
         Next
     End Sub
 
-    Private Sub Move_CopyFiles(ByVal KeyValue_Source As String, ByVal KeyValue_Destination_Key_Value As String)
-        For Each Dir_Info_Files As String In Directory.GetFiles(KeyValue_Source)
+    Private Sub CopyFiles(ByVal source As String, ByVal destination As String)
+        For Each Dir_Info_Files As String In Directory.GetFiles(source)
             Try
-                File.Copy(Dir_Info_Files, KeyValue_Destination_Key_Value + "\" + Path.GetFileName(Dir_Info_Files), True)
+                File.Copy(Dir_Info_Files, destination + "\" + Path.GetFileName(Dir_Info_Files), True)
             Catch ex As Exception
                 Copy_Failed = True
                 ErrorLogger.LogToEventLog(ex)
